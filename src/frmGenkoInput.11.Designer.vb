@@ -1,0 +1,57 @@
+Partial Class frmGenkoInput
+    Inherits AsysExtendControl.AefBase
+
+    Friend WithEvents lblGaiji10 As AsysExtendControl.AecLabel
+    Friend WithEvents txtGaijiStr10 As AsysExtendControl.AecTextBox
+    Friend WithEvents lblGaijiChar9 As AsysExtendControl.AecLabel
+    Friend WithEvents cbGaiji9 As AsysExtendControl.AecComboBox
+    Friend WithEvents lblGaiji9 As AsysExtendControl.AecLabel
+    Friend WithEvents txtGaijiStr9 As AsysExtendControl.AecTextBox
+    Friend WithEvents lblGaijiChar8 As AsysExtendControl.AecLabel
+    Friend WithEvents cbGaiji8 As AsysExtendControl.AecComboBox
+    Friend WithEvents lblGaiji8 As AsysExtendControl.AecLabel
+    Friend WithEvents txtGaijiStr8 As AsysExtendControl.AecTextBox
+    Friend WithEvents lblGaijiChar7 As AsysExtendControl.AecLabel
+    Friend WithEvents cbGaiji7 As AsysExtendControl.AecComboBox
+    Friend WithEvents lblGaiji7 As AsysExtendControl.AecLabel
+    Friend WithEvents txtGaijiStr7 As AsysExtendControl.AecTextBox
+    Friend WithEvents lblGaijiChar6 As AsysExtendControl.AecLabel
+    Friend WithEvents cbGaiji6 As AsysExtendControl.AecComboBox
+    Friend WithEvents lblGaiji6 As AsysExtendControl.AecLabel
+    Friend WithEvents txtGaijiStr6 As AsysExtendControl.AecTextBox
+    Friend WithEvents btnEdit As AsysExtendControl.AecButton
+    Friend WithEvents btnPreview As AsysExtendControl.AecButton
+    Friend WithEvents btnClose As AsysExtendControl.AecButton
+    Friend WithEvents btnSave As AsysExtendControl.AecButton
+    Friend WithEvents btnOutput As AsysExtendControl.AecButton
+    Friend WithEvents btnClear As AsysExtendControl.AecButton
+    Friend WithEvents pnHead As AsysExtendControl.AecPanel
+    Friend WithEvents gbPrintSide As AsysExtendControl.AecGroupBox
+    Friend WithEvents rbUra As AsysExtendControl.AecRadioButton
+    Friend WithEvents rbOmote As AsysExtendControl.AecRadioButton
+    Friend WithEvents gbPrintType As AsysExtendControl.AecGroupBox
+    Friend WithEvents rbRyomen As AsysExtendControl.AecRadioButton
+    Friend WithEvents rbKatamen As AsysExtendControl.AecRadioButton
+    Friend WithEvents txtDataNo As AsysExtendControl.AecTextBox
+    Friend WithEvents lblMoskmID As AsysExtendControl.AecLabel
+    Friend WithEvents lblHaisoContact As AsysExtendControl.AecLabel
+    Friend WithEvents txtHaisoContact As AsysExtendControl.AecTextBox
+    Friend WithEvents txtOrderTantoMei As AsysExtendControl.AecTextBox
+    Friend WithEvents txtOrderTantoSei As AsysExtendControl.AecTextBox
+    Friend WithEvents pnRubiNormal As AsysExtendControl.AecPanel
+    Friend WithEvents txtRubiMei As AsysExtendControl.AecTextBox
+    Friend WithEvents txtRubiSei As AsysExtendControl.AecTextBox
+    Friend WithEvents pnRubiMono As AsysExtendControl.AecPanel
+    Friend WithEvents txtRubiMono10 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtRubiMono9 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtRubiMono8 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtRubiMono7 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtRubiMono6 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtRubiMono5 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtRubiMono4 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtRubiMono3 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtRubiMono2 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtRubiMono1 As AsysExtendControl.AecTextBox
+    Friend WithEvents btnZipCode3 As AsysExtendControl.AecButton
+    Friend WithEvents btnZipCode2 As AsysExtendControl.AecButton
+End Class

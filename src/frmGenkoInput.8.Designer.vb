@@ -1,0 +1,67 @@
+Imports ZendaroExtendControl
+Partial Class frmGenkoInput
+    Inherits AefBase
+
+    Friend WithEvents txtNameMei As AecTextBox
+    Friend WithEvents txtNameSei As AecTextBox
+    Friend WithEvents lblBusyoNm1 As AecLabel
+    Friend WithEvents lblYakuNm1 As AecLabel
+    Friend WithEvents lblShikakuNm1 As AecLabel
+    Friend WithEvents lblName As AecLabel
+    Friend WithEvents lblComName As AecLabel
+    Friend WithEvents cbComNm As AecComboBox
+    Friend WithEvents tcGenkoInput As AecTabControl
+    Friend WithEvents tbMain As TabPage
+    Friend WithEvents tbAddress As TabPage
+    Friend WithEvents txtRubiWidth As AecTextBox
+    Friend WithEvents lblRubiWidth As AecLabel
+    Friend WithEvents chkJidori As AecCheckBox
+    Friend WithEvents chkNameOut As AecCheckBox
+    Friend WithEvents lblURL As AecLabel
+    Friend WithEvents lblEmail3 As AecLabel
+    Friend WithEvents lblEmail2 As AecLabel
+    Friend WithEvents lblEmail1 As AecLabel
+    Friend WithEvents lblKeitai3 As AecLabel
+    Friend WithEvents lblKeitai2 As AecLabel
+    Friend WithEvents lblKeitai1 As AecLabel
+    Friend WithEvents lblRubi As AecLabel
+    Friend WithEvents lblRubiType As AecLabel
+    Friend WithEvents cbRubiType As AecComboBox
+    Friend WithEvents cbSikakuNm2 As AecComboBox
+    Friend WithEvents cbSikakuNm1 As AecComboBox
+    Friend WithEvents cbYakuNm2 As AecComboBox
+    Friend WithEvents cbYakuNm1 As AecComboBox
+    Friend WithEvents cbBusyoNm3 As AecComboBox
+    Friend WithEvents cbBusyoNm2 As AecComboBox
+    Friend WithEvents cbBusyoNm1 As AecComboBox
+    Friend WithEvents lblShikakuNm2 As AecLabel
+    Friend WithEvents lblYakuNm2 As AecLabel
+    Friend WithEvents lblBusyoNm3 As AecLabel
+    Friend WithEvents lblBusyoNm2 As AecLabel
+    Friend WithEvents cbSosikiNm As AecComboBox
+    Friend WithEvents lblSosikiNm As AecLabel
+    Friend WithEvents cbPattern As AecComboBox
+    Friend WithEvents lblPattern As AecLabel
+    Friend WithEvents cbBunrui2 As AecComboBox
+    Friend WithEvents lblBunrui2 As AecLabel
+    Friend WithEvents cbBunrui1 As AecComboBox
+    Friend WithEvents lblBunrui1 As AecLabel
+    Friend WithEvents lblTelFax3_6 As AecLabel
+    Friend WithEvents lblTelFax3_5 As AecLabel
+    Friend WithEvents lblTelFax3_4 As AecLabel
+    Friend WithEvents lblTelFax3_3 As AecLabel
+    Friend WithEvents lblTelFax3_2 As AecLabel
+    Friend WithEvents lblTelFax3_1 As AecLabel
+    Friend WithEvents lblAdd3_3 As AecLabel
+    Friend WithEvents lblAdd3_2 As AecLabel
+    Friend WithEvents lblAdd3_1 As AecLabel
+    Friend WithEvents lblYubin3 As AecLabel
+    Friend WithEvents lblAddressNm3 As AecLabel
+    Friend WithEvents lblTelFax2_6 As AecLabel
+    Friend WithEvents lblTelFax2_5 As AecLabel
+    Friend WithEvents lblTelFax2_4 As AecLabel
+    Friend WithEvents lblTelFax2_3 As AecLabel
+    Friend WithEvents lblTelFax2_2 As AecLabel
+    Friend WithEvents lblTelFax2_1 As AecLabel
+    Friend WithEvents lblAdd2_3 As AecLabel
+End Class

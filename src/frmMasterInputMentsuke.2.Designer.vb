@@ -1,0 +1,72 @@
+Partial Class frmMasterInputMentsuke
+    Inherits AsysExtendControl.AefBase
+
+    Friend WithEvents pnMenu As AsysExtendControl.AecPanel
+    Friend WithEvents lblMasterName As AsysExtendControl.AecLabel
+    Friend WithEvents btnSave As AsysExtendControl.AecButton
+    Friend WithEvents pnFooter As AsysExtendControl.AecPanel
+    Friend WithEvents btnClose As AsysExtendControl.AecButton
+    Friend WithEvents lblMentsukeList As AsysExtendControl.AecLabel
+    Friend WithEvents clstBox As AsysExtendControl.AecCheckedListBox
+    Friend WithEvents gbPreview As AsysExtendControl.AecGroupBox
+    Friend WithEvents gbMentsuke As AsysExtendControl.AecGroupBox
+    Friend WithEvents gbDobu As AsysExtendControl.AecGroupBox
+    Friend WithEvents txtMenTate As AsysExtendControl.AecTextBox
+    Friend WithEvents txtMenYoko As AsysExtendControl.AecTextBox
+    Friend WithEvents btnDobuYokoDown As AsysExtendControl.AecButton
+    Friend WithEvents btnDobuYokoUp As AsysExtendControl.AecButton
+    Friend WithEvents btnDobuTateDown As AsysExtendControl.AecButton
+    Friend WithEvents btnDobuTateUp As AsysExtendControl.AecButton
+    Friend WithEvents txtDobuYoko6 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuTate6 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuYoko5 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuYoko4 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuYoko3 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuYoko2 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuYoko1 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuTate1 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuTate2 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuTate3 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuTate4 As AsysExtendControl.AecTextBox
+    Friend WithEvents txtDobuTate5 As AsysExtendControl.AecTextBox
+    Friend WithEvents btnPreviewMentsuke As AsysExtendControl.AecButton
+
+    Friend WithEvents gbSenserMark As AsysExtendControl.AecGroupBox
+    Friend WithEvents lblSenserMarkBottom As AsysExtendControl.AecLabel
+    Friend WithEvents rbMarkOff As AsysExtendControl.AecRadioButton
+    Friend WithEvents txtMarkBottom As AsysExtendControl.AecTextBox
+    Friend WithEvents rbMarkOn As AsysExtendControl.AecRadioButton
+    Friend WithEvents lblSenserMarkLeft As AsysExtendControl.AecLabel
+    Friend WithEvents txtMarkWidth As AsysExtendControl.AecTextBox
+    Friend WithEvents txtMarkLeft As AsysExtendControl.AecTextBox
+    Friend WithEvents lblSenserMarkWidth As AsysExtendControl.AecLabel
+    Friend WithEvents lblSenserMarkHeight As AsysExtendControl.AecLabel
+    Friend WithEvents txtMarkHeight As AsysExtendControl.AecTextBox
+    Friend WithEvents gbTombo As AsysExtendControl.AecGroupBox
+    Friend WithEvents rbTonboOff As AsysExtendControl.AecRadioButton
+    Friend WithEvents rbTonboOn As AsysExtendControl.AecRadioButton
+
+    Friend WithEvents lblStartPositionBottom As AsysExtendControl.AecLabel
+    Friend WithEvents txtPrintStartBottom As AsysExtendControl.AecTextBox
+    Friend WithEvents lblStartPositionLeft As AsysExtendControl.AecLabel
+    Friend WithEvents txtPrintStartLeft As AsysExtendControl.AecTextBox
+    Friend WithEvents lblStartPosition As AsysExtendControl.AecLabel
+    Friend WithEvents lblPaperHeight As AsysExtendControl.AecLabel
+    Friend WithEvents txtPaperSizeHeight As AsysExtendControl.AecTextBox
+    Friend WithEvents lblPaperWidth As AsysExtendControl.AecLabel
+    Friend WithEvents txtPaperSizeWidth As AsysExtendControl.AecTextBox
+    Friend WithEvents cbPaperSize As AsysExtendControl.AecComboBox
+    Friend WithEvents lblPaperSize As AsysExtendControl.AecLabel
+    Friend WithEvents lblTanmenHeight As AsysExtendControl.AecLabel
+    Friend WithEvents txtPrintSizeHeight As AsysExtendControl.AecTextBox
+    Friend WithEvents lblTanmenWidth As AsysExtendControl.AecLabel
+    Friend WithEvents txtPrintSizeWidth As AsysExtendControl.AecTextBox
+    Friend WithEvents lblTanmenSize As AsysExtendControl.AecLabel
+    Friend WithEvents cbLotate As AsysExtendControl.AecComboBox
+    Friend WithEvents txtMentsukeName As AsysExtendControl.AecTextBox
+    Friend WithEvents lblMentsukeName As AsysExtendControl.AecLabel
+    Friend WithEvents cbMentsuke As AsysExtendControl.AecComboBox
+    Friend WithEvents lblMentsukeNum As AsysExtendControl.AecLabel
+    Friend WithEvents cbTanmenSize As AsysExtendControl.AecComboBox
+    Friend WithEvents txtDobuYoko7 As AsysExtendControl.AecTextBox
+End Class
