@@ -437,7 +437,7 @@ Public Class clsMailRecieve
                         If String.IsNullOrEmpty(sAttachName) OrElse sAttachName = "." OrElse sAttachName = ".." Then
                             clsLog.info("添付ファイル名が不正なため、取り込まない。メールID：" & mail.UID & " 添付ファイル名：" & tFile.FileName)
                         '同一ファイル名は取り込まない
-                        ElseIf File.Exists(sFileNamePath) Then
+                        ElseIf IO.File.Exists(sFileNamePath) Then
                             'ファイルを取得したとき排除したが、ファイルが存在した場合を考慮
                             clsLog.info("添付ファイルがすでに存在するため、取り込まない。メールID：" & mail.UID & " 添付ファイル名：" & tFile.FileName)
                         Else
