@@ -89,7 +89,7 @@ Public Class clsXML
         Return dcReturn
     End Function
 
-    Public Shared Function ReadXML(ByVal sFileName As String, ByVal sReadNode As String, ByVal sParentKey As String, ByRef sErrorMsg As String) As Dictionary(Of String, String)
+    Public Shared Function ReadXML(ByVal sFileName As String, ByVal sReadNode As String, Optional ByVal sParentKey As String = "", Optional ByRef sErrorMsg As String = "") As Dictionary(Of String, String)
 
         Dim xmlDoc As New System.Xml.XmlDocument
         Dim rootEle As System.Xml.XmlElement

@@ -169,7 +169,7 @@ Public Class frmGenkoList
         End If
 
         btnGenkoListAssocia.Visible = False
-        If gf_Config_Get(ConfigKeys.Associa_Mode) = CStr(1) Then
+        If gf_Config_Get(ConfigKeys.Lordara_Mode) = CStr(1) Then
             btnGenkoListAssocia.Visible = True
             ls_Move_GenkoList(emListType.eAssocia)
         End If
@@ -912,7 +912,7 @@ Public Class frmGenkoList
                 End If
 
                 Dim bAssociaMode As Boolean = False
-                If gf_Config_Get(ConfigKeys.Associa_Mode) = CStr(1) Then
+                If gf_Config_Get(ConfigKeys.Lordara_Mode) = CStr(1) Then
                     bAssociaMode = True
                 End If
 
@@ -1352,17 +1352,17 @@ Public Class frmGenkoList
         ' A list never searched still has "0=1", which matches nothing. The configured initial
         ' condition is used instead, so the sort has rows to show.
         If _sWhere = "0=1" Then
-            _sWhere = clsXML.get__dcXMLValue(ConfigKeys.Paspo_SortInitWhere)
+            _sWhere = clsXML._dcXMLValue(ConfigKeys.Paspo_SortInitWhere)
         End If
-        _sSort = clsXML.get__dcXMLValue(ConfigKeys.Paspo_SortHaiso)
+        _sSort = clsXML._dcXMLValue(ConfigKeys.Paspo_SortHaiso)
         ListRefresh()
     End Sub
 
     Private Sub btnSideSort_Click(sender As Object, e As EventArgs) Handles btnSideSort.Click
         If _sWhere = "0=1" Then
-            _sWhere = clsXML.get__dcXMLValue(ConfigKeys.Paspo_SortInitWhere)
+            _sWhere = clsXML._dcXMLValue(ConfigKeys.Paspo_SortInitWhere)
         End If
-        _sSort = clsXML.get__dcXMLValue(ConfigKeys.Paspo_SortSide)
+        _sSort = clsXML._dcXMLValue(ConfigKeys.Paspo_SortSide)
         ListRefresh()
     End Sub
 End Class

@@ -72,14 +72,14 @@ Public Class frmMasterInputFontRuleInput : Inherits AefBase
         Dim bResult As Boolean
         bResult = ExistInputErrorAllControl(sInputName)     '必須エラーチェック
         If bResult Then
-            ShowMessage(emMessageType.EMessage,
+            ShowMessage(C_MSG_ERROR,
                         My.Resources.Msg_E_Message, sInputName)
             Exit Sub
         End If
 
         'ルール適用バイト数は必須入力。これは、必須ではない設定（なし・変形率）と併用されているため
         If Val(txtRuleByte.Text) <= 0 Then
-            ShowMessage(emMessageType.EMessage,
+            ShowMessage(C_MSG_ERROR,
                        My.Resources.Msg_E_FontRule_RuleLengthFail)
             Exit Sub
         End If

@@ -399,7 +399,7 @@ Public Class frmMasterInputPattern
         'パターンパス
         Call GetInitFolderFromConfig(sFolder, "Pattern")
 
-        gf_Dialog_FileSelect(txtPatternFileName, emFileSelect.Pattern, sFolder)
+        gf_Dialog_FileSelect(txtPatternFileName, 6, sFolder)
 
         ' An unchanged path, including a cancelled dialog, leaves the name and direction
         ' untouched.

@@ -88,7 +88,7 @@ Public Class frmMenteChangeFontSize
 
             'パターンファイル抽出（LOF）
             Dim LOFList() As String = System.IO.Directory.GetFiles(EachFolder, "*.LOF", IO.SearchOption.TopDirectoryOnly)
-            For Each LOF In LOFList
+            For Each LOF As String In LOFList
 
                 Dim Original As New List(Of String)
                 Dim Revised As New List(Of String)

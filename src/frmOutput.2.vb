@@ -43,7 +43,7 @@ Partial Public Class frmOutput
         _lstButtonLocate.Add(btnOutputCSV.Left)
         If gf_Config_Get(ConfigKeys.PBS) = "1" Then _lstButtonLocate.Add(btnPBSEnvelop.Left)
         If gf_Config_Get(ConfigKeys.SetAutoPrinter) = "1" Then _lstButtonLocate.Add(btnSetDefaultPrinter.Left)
-        If gf_Config_Get(ConfigKeys.Print_QuavelinPrint) = "1" Then _lstButtonLocate.Add(btnQuavelinPrint.Left)
+        If gf_Config_Get(ConfigKeys.Print_BenrinetPrint) = "1" Then _lstButtonLocate.Add(btnQuavelinPrint.Left)
         fDummy = ParentForm
     End Sub
 
@@ -93,7 +93,7 @@ Partial Public Class frmOutput
                 End If
 
                 'MYPlus用ラベル出力
-                If gf_Config_Get(ConfigKeys.ZenlaFen_LabelPrint) = "1" Then
+                If gf_Config_Get(ConfigKeys.MYPlus_LabelPrint) = "1" Then
                     lstOutput.Items.Add(My.Resources.Column_Output_Label) ''ラベル出力
                     Form_Init_ZenlaFenLabelPrint()
                 End If
@@ -164,7 +164,7 @@ Partial Public Class frmOutput
 
         ''CSVPASPO
         rbCSVPASPO.Visible = False
-        If gf_Config_Get(ConfigKeys.Valratix_CSV) = "1" Then
+        If gf_Config_Get(ConfigKeys.Paspo_CSV) = "1" Then
             rbCSVPASPO.Visible = True
         End If
 
@@ -196,7 +196,7 @@ Partial Public Class frmOutput
         End If
         ' Runs last of the three date rules: a non-empty print-area setting blanks the delivery
         ' date, even after the lines above set it to today.
-        If gf_Config_Get(ConfigKeys.Report_QuavelinPrintArea).ToString.Length > 0 Then
+        If gf_Config_Get(ConfigKeys.Report_BenrinetPrintArea).ToString.Length > 0 Then
             txtNohinDate.Text = ""
         End If
 

@@ -703,9 +703,9 @@ Partial Public Class frmOutput
         End If
 
         If gf_Config_Get(ConfigKeys.CharCode) = "Shift-JIS" Then
-            SetTableVersionAoki_SJIS(CInt(eRelease.Version2))
+            SetTableVersionAoki_SJIS(2)
         Else
-            SetTableVersionAoki(CInt(eRelease.Version2))
+            SetTableVersionAoki(2)
         End If
 
         '面付け実行

@@ -465,10 +465,10 @@ Partial Public Class frmOutput
                 pnNohin.Visible = True
                 btnOutputReport.Visible = True
                 btnOutputReport.Left = _lstButtonLocate(0)
-                If gf_Config_Get(ConfigKeys.Print_QuavelinPrint) = "1" Then
+                If gf_Config_Get(ConfigKeys.Print_BenrinetPrint) = "1" Then
                     btnQuavelinPrint.Visible = True
                     btnQuavelinPrint.Left = _lstButtonLocate(1)
-                    btnQuavelinPrint.Text = gf_Config_Get(ConfigKeys.Print_QuavelinPrintTitle)
+                    btnQuavelinPrint.Text = gf_Config_Get(ConfigKeys.Print_BenrinetPrintTitle)
                 End If
             Case My.Resources.Column_Output_Meisai
                 pnMeisai.Visible = True
@@ -521,8 +521,8 @@ Partial Public Class frmOutput
         ElseIf strOutputName = My.Resources.Column_Output_Label Then
             clsLog.info("ls_Label_Print 開始")
             ' When both label-printer flags are "1", ZenlaFen takes precedence.
-            If gf_Config_Get(ConfigKeys.ZenlaFen_LabelPrint) = "1" Then
-                ls_Label_Print_ZenlaFen(lblStartPosition.Text)
+            If gf_Config_Get(ConfigKeys.MYPlus_LabelPrint) = "1" Then
+                ls_Label_Print_MYPlus(lblStartPosition.Text)
             ElseIf gf_Config_Get(ConfigKeys.Galnofen_LabelPrint) = "1" Then
                 ls_Label_Print_Galnofen(lblStartPosition.Text)
             Else
@@ -675,7 +675,7 @@ Partial Public Class frmOutput
             '送付用帳票がある場合
 
             'レポート出力の際に必要な下処理を行う（ページ数取得等）
-            lstOrderPageCount = gf_Report_MubpNohinJuryoCountPage(_cPrintData, True)
+            lstOrderPageCount = gf_Report_BelvorioNohinJuryoCountPage(_cPrintData, True)
 
         Else
             '送付用帳票がない場合
@@ -686,7 +686,7 @@ Partial Public Class frmOutput
 
         If gf_Config_Get(ConfigKeys.SouhuNohinPrint) = "1" Then
             clsLog.info("送付票納品書出力　START")
-            bR = gf_Report_MubpNohinMake(gf_FileFolder_Get("送付票納品書.xlsx", False), gf_FileFolder_Get("納品書.xlsx", False), _cPrintData, dicReportCondition, lstOrderPageCount)
+            bR = gf_Report_BelvorioNohinMake(gf_FileFolder_Get("送付票納品書.xlsx", False), gf_FileFolder_Get("納品書.xlsx", False), _cPrintData, dicReportCondition, lstOrderPageCount)
             clsLog.info("送付票納品書出力　E N D 　結果：" & bR)
         Else
             clsLog.info("納品書出力　START")
@@ -752,7 +752,7 @@ Partial Public Class frmOutput
         If gf_Config_Get(ConfigKeys.SouhuNohinPrint) = "1" Then
             '送付用帳票がある場合
             'レポート出力の際に必要な下処理を行う（ページ数取得等）
-            lstOrderPageCount = gf_Report_MubpNohinJuryoCountPage(_cPrintData, False)
+            lstOrderPageCount = gf_Report_BelvorioNohinJuryoCountPage(_cPrintData, False)
 
         Else
             '送付用帳票がない場合
@@ -763,7 +763,7 @@ Partial Public Class frmOutput
 
         If gf_Config_Get(ConfigKeys.SouhuNohinPrint) = "1" Then
             clsLog.info("受領書出力　START")
-            bR = gf_Report_MubpJuryoMake(gf_FileFolder_Get("受領書兼確認書.xlsx", False), gf_FileFolder_Get("受領書.xlsx", False), _cPrintData, dicReportCondition, lstOrderPageCount)
+            bR = gf_Report_BelvorioJuryoMake(gf_FileFolder_Get("受領書兼確認書.xlsx", False), gf_FileFolder_Get("受領書.xlsx", False), _cPrintData, dicReportCondition, lstOrderPageCount)
             clsLog.info("受領書出力　E N D 　結果：" & bR)
         Else
             clsLog.info("受領書出力　START")

@@ -230,7 +230,7 @@ Partial Public Class frmOutput
         Cursor = Cursors.WaitCursor
 
         clsLog.info("ラベル出力　START")
-        bResult = gf_Report_LabelMake_MYPlus(gf_FileFolder_Get("ラベル印刷.xlsx", False), _cPrintData, intStartPosition)
+        bResult = gf_Report_LabelMake_ZenlaFen(gf_FileFolder_Get("ラベル印刷.xlsx", False), _cPrintData, intStartPosition)
         clsLog.info("ラベル出力　E N D 　結果：" & bResult)
 
         Cursor = Cursors.Default

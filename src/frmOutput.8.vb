@@ -443,7 +443,7 @@ Partial Public Class frmOutput
         ' those layouts skip some labels. In the default mode the number comes from the name
         ' suffix, for example "lblLabelStartPosition07" becomes 7. Either way, non-numeric text
         ' makes the Integer conversion throw.
-        If gf_Config_Get(ConfigKeys.ZenlaFen_LabelPrint) = "1" Then
+        If gf_Config_Get(ConfigKeys.MYPlus_LabelPrint) = "1" Then
             sNumber = CType(sender, AsysExtendControl.AecLabel).Text
         ElseIf gf_Config_Get(ConfigKeys.Galnofen_LabelPrint) = "1" Then
             sNumber = CType(sender, AsysExtendControl.AecLabel).Text
@@ -488,7 +488,7 @@ Partial Public Class frmOutput
 
         ' This mode has 12 positions on a three-column grid, using only the first two labels of
         ' each row. Position 3 maps to label 04 and position 12 to label 17.
-        If gf_Config_Get(ConfigKeys.ZenlaFen_LabelPrint) = "1" Then
+        If gf_Config_Get(ConfigKeys.MYPlus_LabelPrint) = "1" Then
             Select Case iStart
                 Case 1
                     lblLabelStartPosition01.BackColor = clrSelect

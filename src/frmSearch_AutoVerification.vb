@@ -77,7 +77,7 @@ Public Class frmSearch_AutoVerification
         ' The relative path resolves against the current directory. Without the file, the designer
         ' defaults stay.
         If IO.File.Exists("Search.xml") Then
-            Dim oDic As Dictionary(Of String, String) = clsXML.ReadXML("Search.xml", "Search", "GenkoSearch_AutoVerification", "")
+            Dim oDic As Dictionary(Of String, String) = clsXML.ReadXML("Search.xml", "GenkoSearch_AutoVerification", "", "")
             Me.SetFormControl(oDic)
         End If
     End Sub

@@ -57,7 +57,7 @@ Public Class frmSearch_Pattern
     Private Sub GetSearchStringFromXML()
         ' With no saved file, the designer defaults stay in place.
         If System.IO.File.Exists("Search.xml") = True Then
-            Dim myDic As Dictionary(Of String, String) = clsXML.ReadXML("Search.xml", "Search", _sType)
+            Dim myDic As Dictionary(Of String, String) = clsXML.ReadXML("Search.xml", _sType)
             SetFormControl(myDic, Nothing)
         End If
     End Sub

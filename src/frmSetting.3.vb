@@ -379,11 +379,11 @@ Partial Public Class frmSetting
                 If lstSetting.Text = My.Resources.Column_Setting_GenkoList Then
                     ' Columns with lHiddenCol = 1 are left out of the grid, so they cannot be
                     ' reordered or changed here.
-                    sWhere = "lType=" & clsViewList.ListType.List & " and lHiddenCol <> 1"
+                    sWhere = "lType=" & ViewListType.GenkoMain & " and lHiddenCol <> 1"
                 ElseIf lstSetting.Text = My.Resources.Column_Setting_PrintHistory Then
-                    sWhere = "lType=" & clsViewList.ListType.PrintHistory & " and lHiddenCol <> 1"
+                    sWhere = "lType=" & ViewListType.PrintRireki & " and lHiddenCol <> 1"
                 ElseIf lstSetting.Text = My.Resources.Column_Setting_GenkoListEasy Then
-                    sWhere = "lType=" & clsViewList.ListType.EasyList & " and lHiddenCol <> 1"
+                    sWhere = "lType=" & ViewListType.GenkoMain_Easy & " and lHiddenCol <> 1"
                 End If
 
 

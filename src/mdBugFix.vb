@@ -781,7 +781,7 @@ Module mdBugFix
 
         DBCon.DBBeginTransaction()
 
-        For Each sql In strSQL
+        For Each sql As String In strSQL
             If bRtn = True Then bRtn = DBCon.QueryExecute(sql, False)
         Next
 

@@ -46,10 +46,27 @@ Module mdCommon
         Public sList As String
         Public sSearchStr As String
         Public sTableName As String
+
+        '検索タイプ（tblViewList/tblSearch の lType）
+        Public Const C_SEARCH_TYPE_DATE As Integer = 1
+        Public Const C_SEARCH_TYPE_DATE_BLANK As Integer = 2
+        Public Const C_SEARCH_TYPE_COMBO As Integer = 3
+        Public Const C_SEARCH_TYPE_START As Integer = 4
+        Public Const C_SEARCH_TYPE_SEARCH_MULTI As Integer = 6
+        Public Const C_SEARCH_TYPE_SEARCH_MULTI_BLANK As Integer = 7
+        Public Const C_SEARCH_TYPE_EDIT_MULTI As Integer = 8
+        Public Const C_SEARCH_TYPE_EDIT_MULTI_BLANK As Integer = 9
+        Public Const C_SEARCH_TYPE_SEND As Integer = 10
+        Public Const C_SEARCH_TYPE_EXIST As Integer = 11
+        Public Const C_SEARCH_TYPE_NOTEXIST As Integer = 12
+        Public Const C_SEARCH_TYPE_BLANK As Integer = 13
     End Structure
 
+    '検索条件の保存ファイル
+    Public Const Xml_FileName As String = "Search.xml"
+
     Public Function gf_Config_Get(ByVal sKey As String) As String
-        Return clsXML.Get__dcXMLValue(sKey)
+        Return clsXML._dcXMLValue(sKey)
     End Function
 
     Public Enum StrKPrintMode
@@ -2875,7 +2892,7 @@ Module mdCommon
             Case "sDeliveryTo"
                 '納品場所　|区切りの先頭を取得
 
-                If clsXML.Get__dcXMLValue(ConfigKeys.Valratix_CSV) = "1" Then
+                If clsXML._dcXMLValue(ConfigKeys.Paspo_CSV) = "1" Then
                     Dim sDeliveryto As String() = Nothing
                     Try
                         sDeliveryto = sValue.Split("|"c)

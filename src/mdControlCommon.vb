@@ -1013,7 +1013,7 @@ Module mdControlCommon
     ''' <param name="sWhere">設定するデータの抽出条件</param>
     ''' <param name="oSel">表示・選択されているデータ</param>
     ''' <remarks></remarks>
-    Public Sub ComboBox_Set(ByRef cbCombo As AecComboBox, ByVal sTableName As String, ByVal sWhere As String, ByRef oSel As Object, ByVal bFirstIsEmpty As Boolean)
+    Public Sub ComboBox_Set(ByRef cbCombo As AecComboBox, ByVal sTableName As String, Optional ByVal sWhere As String = "", Optional ByRef oSel As Object = Nothing, Optional ByVal bFirstIsEmpty As Boolean = True)
 
         Dim dicIDColumn, dicValColumn, dicSort As New Dictionary(Of String, String)
         Dim dbCombo As clsDataTable
@@ -1213,5 +1213,19 @@ Module mdControlCommon
         End If
 
     End Sub
+
+    '******************************************************************************
+    '引数　：parent 対象コントロール
+    '戻り値：配下の全コントロール（子孫を含む）
+    '機能　：コントロール配下のコントロールを再帰的に取得する
+    '******************************************************************************
+    Public Function GetAllControls(ByVal parent As Control) As Control()
+        Dim lstControl As New List(Of Control)
+        For Each ctl As Control In parent.Controls
+            lstControl.Add(ctl)
+            lstControl.AddRange(GetAllControls(ctl))
+        Next
+        Return lstControl.ToArray()
+    End Function
 
 End Module

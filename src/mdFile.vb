@@ -17,7 +17,7 @@ Module mdFile
     Public Function gf_TextFile_Open( _
         ByVal sFileName As String _
         , ByRef lstRead As List(Of String) _
-        , ByVal sEncodeType As String _
+        , Optional ByVal sEncodeType As String = "Default" _
     ) As Boolean
         gf_TextFile_Open = False
         Try
@@ -179,8 +179,8 @@ END_FUNCTION:
     Public Function gf_File_GetFolderAllFile( _
         ByVal sFolder As String _
         , ByVal sFileType As String _
-        , ByVal bGetFullPath As Boolean _
-        , ByVal bSubFolderSearch As Boolean _
+        , Optional ByVal bGetFullPath As Boolean = True _
+        , Optional ByVal bSubFolderSearch As Boolean = False _
         , Optional ByVal bProgress As Boolean = False _
         ,  Optional ByVal pgProgress As ProgressBar = Nothing _
     ) As List(Of String)
@@ -588,7 +588,7 @@ END_FUNCTION:
     ''' <param name="sPathto">コピー先ファイルパス</param>
     ''' <param name="bOverWrite">ファイルが存在している場合上書きするかどうか</param>
     ''' <returns></returns>
-    Public Function gf_File_Copy(ByVal sPathFrom As String, ByVal sPathTo As String, ByVal bOverWrite As Boolean) As Boolean
+    Public Function gf_File_Copy(ByVal sPathFrom As String, ByVal sPathTo As String, Optional ByVal bOverWrite As Boolean = True) As Boolean
         gf_File_Copy = True
         Try
             ' Errors are logged and returned as False, never thrown to the caller.

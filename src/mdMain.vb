@@ -137,7 +137,7 @@ Module mdMain
                 If IO.File.Exists(strBasePath & "内訳明細書.xlsx") Then
                     gf_File_Copy(strBasePath & "内訳明細書.xlsx", strBCPInstallPath & "内訳明細書.xlsx", True)
                 End If
-                If gf_Config_Get(ConfigKeys.Associa_Mode) = "1" Then
+                If gf_Config_Get(ConfigKeys.Lordara_Mode) = "1" Then
                     If IO.File.Exists(strBasePath & "宛名印刷.xlsx") Then
                         gf_File_Copy(strBasePath & "宛名印刷.xlsx", strBCPInstallPath & "宛名印刷.xlsx", True)
                     End If
@@ -159,7 +159,7 @@ Module mdMain
 
                 ' Both label-print flags copy the same file to the same target, so either flag
                 ' alone is enough.
-                If gf_Config_Get(ConfigKeys.ZenlaFen_LabelPrint) = "1" Then
+                If gf_Config_Get(ConfigKeys.MYPlus_LabelPrint) = "1" Then
                     If IO.File.Exists(strBasePath & "ラベル印刷.xlsx") Then
                         gf_File_Copy(strBasePath & "ラベル印刷.xlsx", strBCPInstallPath & "ラベル印刷.xlsx", True)
                     End If
@@ -373,9 +373,9 @@ Module mdMain
         End If
 
         '納品CSV出力の変更 20241008
-        If gf_Config_Get(ConfigKeys.ZenlaFen_LabelPrint) = "1" Then
-            If gf_Config_Get(ConfigKeys.Fixed_ZENLAFEN_Sort) = "" Then
-                gf_BugFix_ZenlaFen_Sort(sqlCon)
+        If gf_Config_Get(ConfigKeys.MYPlus_LabelPrint) = "1" Then
+            If gf_Config_Get(ConfigKeys.Fixed_MYPLUS_Sort) = "" Then
+                gf_BugFix_MYPlus_Sort(sqlCon)
             End If
         Else
             '共通

@@ -338,6 +338,15 @@ Module mdNotation
     Public Const C_CSVEXPORTDEF_PRINTHISTORY_Shukei As Integer = 40
     Public Const C_CSVEXPORTDEF_PRINTHISTORY_ShukeiCost As Integer = 41
 
+    ' 項目変換種別（GetColumnConvertName の iType = 一覧の ViewListType）。受注単位の一覧は印刷面を片面／両面で表示する
+    Public Const C_DEF_EXPORTTYPE_VIEWER As Integer = 1     ' 原稿一覧（ViewListType.GenkoMain）
+    Public Const C_DEF_EXPORTTYPE_HASOEXCEL As Integer = 2  ' 印刷履歴（ViewListType.PrintRireki）
+    Public Const C_DEF_EXPORTTYPE_NENGA As Integer = 30     ' 簡易原稿一覧（ViewListType.GenkoMain_Easy）
+    Public Const C_DEF_EXPORT_JTF As Integer = 31           ' 案件集計一覧（ViewListType.GenkoMain_Associa）
+    Public Const C_DEF_PRINT As Integer = 100               ' 印刷のジョブ名（ViewListType.JobName）
+    ' 印刷面：表面
+    Public Const C_DEF_OMOTE As String = "0"
+
     ' FontRule
     Public Const C_FONTRULE_MAX As Integer = 100
     Public Const C_Gaiji_Input_Max As Integer = 10

@@ -100,7 +100,7 @@ Module mdPattern
             If tblLopatternData.TableValue.Rows.Count = 0 Then
                 lLofPatternID = 0
             Else
-                lLofPatternID = tblLopatternData.TableValue(0).Item("lID")
+                lLofPatternID = tblLopatternData.TableValue.Rows(0).Item("lID")
                 ' Keeps the JTF's pattern row so its QR settings can be copied to the LOF's row
                 ' when that row defines none. If no row matches the LOF ID, dPatternRow keeps the
                 ' JTF row.
@@ -660,6 +660,12 @@ Module mdPattern
 
         Next
         Return lLength
+    End Function
+    ''' <summary>
+    ''' フォントルールファイル名を返す（rule\パターンID_面_パターンファイル名.rle）
+    ''' </summary>
+    Public Function gf_FontRule_GetFileName(ByVal lPatternID As Long, ByVal iPrintSide As Integer, ByVal sLOFFile As String) As String
+        Return gf_FileFolder_Get(C_FOLDER_RULE, False) & lPatternID & "_" & iPrintSide & "_" & Path.GetFileNameWithoutExtension(sLOFFile) & C_EXT_FONTRULE
     End Function
     ''' <summary>
     ''' Maps a layout item name to a data column, then gf_Get_DBCol picks that side's column. Postal

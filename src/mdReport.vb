@@ -668,13 +668,13 @@ Module mdReport
             iRowMax2Page = iRowEnd - iRowStart + 1
 
         Else
-            iRowStart = CInt(gf_Config_Get(ConfigKeys.Report_BelvorioJuryoRowStart1page))
-            iRowEnd = CInt(gf_Config_Get(ConfigKeys.Report_BelvorioJuryoRowEnd1page))
+            iRowStart = CInt(gf_Config_Get(ConfigKeys.Report_MubpJuryoRowStart1page))
+            iRowEnd = CInt(gf_Config_Get(ConfigKeys.Report_MubpJuryoRowEnd1page))
             iRowMax1Page = iRowEnd - iRowStart + 1
             '1ページ目は最大行数が異なったり、合計欄を挿入しないといけないため
             '最大行数+1として処理します
-            iRowStart = CInt(gf_Config_Get(ConfigKeys.Report_BelvorioJuryoRowStartFrom2pageOnward))
-            iRowEnd = CInt(gf_Config_Get(ConfigKeys.Report_BelvorioJuryoRowEndFrom2pageOnward))
+            iRowStart = CInt(gf_Config_Get(ConfigKeys.Report_MubpJuryoRowStartFrom2pageOnward))
+            iRowEnd = CInt(gf_Config_Get(ConfigKeys.Report_MubpJuryoRowEndFrom2pageOnward))
             iRowMax2Page = iRowEnd - iRowStart + 1
         End If
 
@@ -1667,9 +1667,9 @@ Module mdReport
         clsLog.Debug("bQuavelin=" & bQuavelin, Nothing)
         '宇宙の場合
         If bQuavelin Then
-            sColSumTitle = gf_Config_Get(ConfigKeys.Report_QuavelinColumnSumTitle)
-            sColSum = gf_Config_Get(ConfigKeys.Report_QuavelinColumnSum)
-            sColSumRight = gf_Config_Get(ConfigKeys.Report_QuavelinColumnSumRight)
+            sColSumTitle = gf_Config_Get(ConfigKeys.Report_BenrinetColumnSumTitle)
+            sColSum = gf_Config_Get(ConfigKeys.Report_BenrinetColumnSum)
+            sColSumRight = gf_Config_Get(ConfigKeys.Report_BenrinetColumnSumRight)
         End If
 
         clsLog.Debug("sColSumTitle=" & sColSumTitle, Nothing)
@@ -1786,9 +1786,9 @@ Module mdReport
         Dim sColSum As String
         Dim sColSumRight As String
 
-        sColSumTitle = gf_Config_Get(ConfigKeys.Report_BelvorioJuryoColumnSumTitle)
-        sColSum = gf_Config_Get(ConfigKeys.Report_BelvorioJuryoColumnSum)
-        sColSumRight = gf_Config_Get(ConfigKeys.Report_BelvorioJuryoColumnSumRight)
+        sColSumTitle = gf_Config_Get(ConfigKeys.Report_MubpJuryoColumnSumTitle)
+        sColSum = gf_Config_Get(ConfigKeys.Report_MubpJuryoColumnSum)
+        sColSumRight = gf_Config_Get(ConfigKeys.Report_MubpJuryoColumnSumRight)
 
 
         If sColSumTitle = "" = False Then
@@ -1819,16 +1819,16 @@ Module mdReport
         '-----------------------------------------------------------------------
         Dim sColSumTitle As String
         ' Same choice as gf_Report_BelvorioNohinOutputSum, but keyed on
-        ' Report_BelvorioJuryoTitleName and its title cell.
+        ' Report_MubpJuryoTitleName and its title cell.
         Dim sColSum As String
         Dim sColSumRight As String
-        Dim sTitleName As String = gf_Config_Get(ConfigKeys.Report_BelvorioJuryoTitleName)
-        Dim sTitleNameCell As String = gf_Config_Get(ConfigKeys.Report_BelvorioJuryoTitleNameCell)
+        Dim sTitleName As String = gf_Config_Get(ConfigKeys.Report_MubpJuryoTitleName)
+        Dim sTitleNameCell As String = gf_Config_Get(ConfigKeys.Report_MubpJuryoTitleNameCell)
         '宇宙納品書の合計かチェック
         If wSheet.Cell(sTitleNameCell).Value = sTitleName Then
-            sColSumTitle = gf_Config_Get(ConfigKeys.Report_BelvorioJuryoColumnSumTitle)
-            sColSum = gf_Config_Get(ConfigKeys.Report_BelvorioJuryoColumnSum)
-            sColSumRight = gf_Config_Get(ConfigKeys.Report_BelvorioJuryoColumnSumRight)
+            sColSumTitle = gf_Config_Get(ConfigKeys.Report_MubpJuryoColumnSumTitle)
+            sColSum = gf_Config_Get(ConfigKeys.Report_MubpJuryoColumnSum)
+            sColSumRight = gf_Config_Get(ConfigKeys.Report_MubpJuryoColumnSumRight)
         Else
             sColSumTitle = gf_Config_Get(ConfigKeys.Report_ColumnSumTitle)
             sColSum = gf_Config_Get(ConfigKeys.Report_ColumnSum)
@@ -2177,7 +2177,7 @@ Exit_Function:
 
     ''' <summary>
     ''' Receipt slips with the same two-template paging as gf_Report_BelvorioNohinMake, without
-    ''' header writes or barcodes. Both layouts use the Report_BelvorioJuryoColumn map; only the row
+    ''' header writes or barcodes. Both layouts use the Report_MubpJuryoColumn map; only the row
     ''' range, label cell and total row differ. Exceptions return False without logging.
     ''' </summary>
     Public Function gf_Report_BelvorioJuryoMake(sFileName As String, sNewPageFileName As String, cMSD As clsDataTable, ByRef dicHeaderInfo As Dictionary(Of String, String), ByRef lstPageSumInfo As List(Of String)) As Boolean
@@ -2215,7 +2215,7 @@ Exit_Function:
             clsLog.info("帳票テンプレートオープン終了")
 
             '改頁キーとするカラム情報を展開する（‘’区切り)して展開
-            SetColumnRow(dicDataRow, CInt(gf_Config_Get(ConfigKeys.Report_ColumnMax)), ConfigKeys.Report_BelvorioJuryoColumn, ConfigKeys.Report_ColumnDBName)
+            SetColumnRow(dicDataRow, CInt(gf_Config_Get(ConfigKeys.Report_ColumnMax)), ConfigKeys.Report_MubpJuryoColumn, ConfigKeys.Report_ColumnDBName)
             SetRePageColumn(gf_Config_Get(ConfigKeys.Report_RePageColumn), lstRePageCol)
 
             Dim iSouhuNohinRowStart As Integer        'データ行開始
@@ -2231,12 +2231,12 @@ Exit_Function:
             Dim sJuryoColumnPageCount As String
             Dim iSouhuNohinRowMax As Integer
 
-            iSouhuNohinRowStart = CInt(gf_Config_Get(ConfigKeys.Report_BelvorioJuryoRowStart1page))
-            iSouhuNohinRowEnd = CInt(gf_Config_Get(ConfigKeys.Report_BelvorioJuryoRowEnd1page))
-            iRowStart = CInt(gf_Config_Get(ConfigKeys.Report_BelvorioJuryoRowStartFrom2pageOnward))
-            iRowEnd = CInt(gf_Config_Get(ConfigKeys.Report_BelvorioJuryoRowEndFrom2pageOnward))
-            sJuryoColumnPageCount = gf_Config_Get(ConfigKeys.Report_BelvorioJuryoColumnPageCount1Page)
-            JuryoRowPositionVal = gf_Config_Get(ConfigKeys.Report_BelvorioJuryoColumnPageCount2PageOnward)
+            iSouhuNohinRowStart = CInt(gf_Config_Get(ConfigKeys.Report_MubpJuryoRowStart1page))
+            iSouhuNohinRowEnd = CInt(gf_Config_Get(ConfigKeys.Report_MubpJuryoRowEnd1page))
+            iRowStart = CInt(gf_Config_Get(ConfigKeys.Report_MubpJuryoRowStartFrom2pageOnward))
+            iRowEnd = CInt(gf_Config_Get(ConfigKeys.Report_MubpJuryoRowEndFrom2pageOnward))
+            sJuryoColumnPageCount = gf_Config_Get(ConfigKeys.Report_MubpJuryoColumnPageCount1Page)
+            JuryoRowPositionVal = gf_Config_Get(ConfigKeys.Report_MubpJuryoColumnPageCount2PageOnward)
             iSouhuNohinRowMax = iSouhuNohinRowEnd
             iRowMax = iSouhuNohinRowEnd - iSouhuNohinRowStart + 1
             iRecKensu = 0
@@ -2277,7 +2277,7 @@ Exit_Function:
                             JuryoRowPositionValSub = sJuryoColumnPageCount
                             dicDataRow.Clear()
                             '改頁キーとするカラム情報を展開する（‘’区切り)して展開
-                            SetColumnRow(dicDataRow, CInt(gf_Config_Get(ConfigKeys.Report_ColumnMax)), ConfigKeys.Report_BelvorioJuryoColumn, ConfigKeys.Report_ColumnDBName)
+                            SetColumnRow(dicDataRow, CInt(gf_Config_Get(ConfigKeys.Report_ColumnMax)), ConfigKeys.Report_MubpJuryoColumn, ConfigKeys.Report_ColumnDBName)
                             'シートの複製と追加
                             AddNewSheet(wBook, wBaseSheet, wSheet, iSheetNo)
                         Else
@@ -2294,7 +2294,7 @@ Exit_Function:
                             JuryoRowPositionValSub = JuryoRowPositionVal
                             '改頁キーとするカラム情報を展開する（‘’区切り)して展開
                             dicDataRow.Clear()
-                            SetColumnRow(dicDataRow, CInt(gf_Config_Get(ConfigKeys.Report_ColumnMax)), ConfigKeys.Report_BelvorioJuryoColumn, ConfigKeys.Report_ColumnDBName)
+                            SetColumnRow(dicDataRow, CInt(gf_Config_Get(ConfigKeys.Report_ColumnMax)), ConfigKeys.Report_MubpJuryoColumn, ConfigKeys.Report_ColumnDBName)
                             'シートの複製と追加
                             AddSouhuNohinNewSheet(wNewPageBook, wBook, wSheet, iSheetNo)
                         End If
@@ -2314,7 +2314,7 @@ Exit_Function:
             wSheet.Cell(JuryoRowPositionValSub).Value = "'" & lstPageSumInfo(iPageNo)
             clsLog.info("最終ページに合計をセット終了")
             '印刷エリア設定
-            ls_Report_SouhuNohinPrintAfterSetting(wBook, iSheetNo, gf_Config_Get(ConfigKeys.Report_BelvorioJuryoPrintArea), gf_Config_Get(ConfigKeys.Report_BelvorioJuryoPrintAreaFrom2page), gf_Config_Get(ConfigKeys.Report_BaseSheetName))
+            ls_Report_SouhuNohinPrintAfterSetting(wBook, iSheetNo, gf_Config_Get(ConfigKeys.Report_MubpJuryoPrintArea), gf_Config_Get(ConfigKeys.Report_MubpJuryoPrintAreaFrom2page), gf_Config_Get(ConfigKeys.Report_BaseSheetName))
             clsLog.info("シート数分シートの共通設定終了")
             'EXCELに保存する-----------------------------------------------------------------
             '保存先ファイル名取得
@@ -2699,8 +2699,8 @@ Exit_Function:
         clsLog.info("帳票テンプレートオープン終了")
 
         '改頁キーとするカラム情報を展開する（‘’区切り)して展開
-        SetColumnRow(dicDataRow, CInt(gf_Config_Get(ConfigKeys.Report_QuavelinColumnMax)), ConfigKeys.Report_QuavelinColumn, ConfigKeys.Report_QuavelinColumnDBName)
-        SetRePageColumn(gf_Config_Get(ConfigKeys.Report_QuavelinRePageColumn), lstRePageCol)
+        SetColumnRow(dicDataRow, CInt(gf_Config_Get(ConfigKeys.Report_BenrinetColumnMax)), ConfigKeys.Report_BenrinetColumn, ConfigKeys.Report_BenrinetColumnDBName)
+        SetRePageColumn(gf_Config_Get(ConfigKeys.Report_BenrinetRePageColumn), lstRePageCol)
 
         Dim iRowStart As Integer        'データ行開始
         Dim iRowEnd As Integer      'データ行終端
@@ -2711,7 +2711,7 @@ Exit_Function:
 
         iRowStart = CInt(gf_Config_Get(ConfigKeys.Report_RowStart))
         iRowEnd = CInt(gf_Config_Get(ConfigKeys.Report_RowEnd))
-        JuryoRowPositionVal = gf_Config_Get(ConfigKeys.Report_QuavelinNohinJuryoColumnPageCount)
+        JuryoRowPositionVal = gf_Config_Get(ConfigKeys.Report_BenrinetNohinJuryoColumnPageCount)
         iRowMax = iRowEnd - iRowStart + 1
         iRecKensu = 0
         iLineRecordCnt = 0
@@ -2761,7 +2761,7 @@ Exit_Function:
         End If
         clsLog.info("最終ページに合計をセット終了")
         '印刷エリア設定
-        ls_Report_PrintAfterSetting(wBook, iSheetNo, gf_Config_Get(ConfigKeys.Report_QuavelinPrintArea), gf_Config_Get(ConfigKeys.Report_BaseSheetName))
+        ls_Report_PrintAfterSetting(wBook, iSheetNo, gf_Config_Get(ConfigKeys.Report_BenrinetPrintArea), gf_Config_Get(ConfigKeys.Report_BaseSheetName))
         clsLog.info("シート数分シートの共通設定終了")
         'EXCELに保存する-----------------------------------------------------------------
         '保存先ファイル名取得
@@ -2813,7 +2813,7 @@ Exit_Function:
         Dim lstPage As New List(Of String)
         Dim iPageNo As Integer
 
-        SetRePageColumn(gf_Config_Get(ConfigKeys.Report_QuavelinRePageColumn), lstRePageCol)
+        SetRePageColumn(gf_Config_Get(ConfigKeys.Report_BenrinetRePageColumn), lstRePageCol)
         iRowStart = CInt(gf_Config_Get(ConfigKeys.Report_RowStart))
         iRowEnd = CInt(gf_Config_Get(ConfigKeys.Report_RowEnd))
         iRowMax = iRowEnd - iRowStart + 1

@@ -2862,6 +2862,15 @@ Namespace My.Resources
         '''<summary>
         '''  ローカライズされた文字列を検索します。
         '''</summary>
+        Public ReadOnly Property Msg_E_Print_AokiAuto2() As String
+            Get
+                Return ResourceManager.GetString("Msg_E_Print_AokiAuto2", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  ローカライズされた文字列を検索します。
+        '''</summary>
         Public ReadOnly Property Msg_E_Print_QuarinorAuto2() As String
             Get
                 Return ResourceManager.GetString("Msg_E_Print_QuarinorAuto2", resourceCulture)
