@@ -131,9 +131,9 @@ Partial Public Class frmOutput
                     ' no pages"). So an empty text run is written to give the blank page a content
                     ' stream with nothing visible on it.
                     cb.BeginText()
-                    ' The font comes from a fixed Windows fonts path and is not embedded. That
-                    ' file must exist on the machine even though no glyph is drawn.
-                    Dim bf As iTextSharp.text.pdf.BaseFont = iTextSharp.text.pdf.BaseFont.CreateFont("c:\windows\fonts\msgothic.ttc,0", iTextSharp.text.pdf.BaseFont.IDENTITY_H, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED)
+                    ' The font comes from a fixed fonts path (Debian fonts-ipafont-gothic) and is not
+                    ' embedded. That file must exist on the machine even though no glyph is drawn.
+                    Dim bf As iTextSharp.text.pdf.BaseFont = iTextSharp.text.pdf.BaseFont.CreateFont("/usr/share/fonts/opentype/ipafont-gothic/ipag.ttf", iTextSharp.text.pdf.BaseFont.IDENTITY_H, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED)
                     cb.SetFontAndSize(bf, 9)
                     cb.ShowTextAligned(iTextSharp.text.pdf.PdfContentByte.ALIGN_LEFT, "", 100, 200, 0)
                     cb.EndText()
@@ -501,8 +501,9 @@ Partial Public Class frmOutput
 
         clsLog.info("START")
         'Excelインストールチェック
-        Dim typeExcel As Type = Type.GetTypeFromProgID("Excel.Application")
-        ' GetTypeFromProgID returns Nothing when Excel is not registered. In that case every
+        Dim typeExcel As Type = Nothing
+        Try : typeExcel = CreateObject("Excel.Application").GetType() : Catch : End Try
+        ' typeExcel stays Nothing when Excel can't be created. In that case every
         ' report stops here, before any template is opened.
         If typeExcel Is Nothing Then
             clsLog.info("Excelがインストールされていません。")

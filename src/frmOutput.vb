@@ -35,6 +35,7 @@ Partial Public Class frmOutput
     Private _lstButtonLocate As List(Of Integer)
 
 
+#If Not MONO Then
     ''' <summary>
     ''' Declare without Ansi, Unicode or Auto marshals String arguments as ANSI in the system code
     ''' page. This applies to both pairs here, whichever DLL they bind to.
@@ -47,6 +48,7 @@ Partial Public Class frmOutput
     ''' </summary>
     Public Declare Function SetBaseLine Lib "NEpsdll_u.dll" (ByVal AdjStr As String, ByVal pfname As String) As Integer
     Public Declare Function SetEpsOffset Lib "NEpsdll_u.dll" (ByVal x As Double, ByVal Y As Double) As Integer
+#End If
 
     ''' <summary>
     ''' The keys are listed in priority order, and the string must stay in "column ASC|DESC" form

@@ -11,6 +11,7 @@ Module mdDataConvert
     ''' </summary>
     Private sConnectionString As String
 
+#If Not MONO Then
     ''' <summary>
     ''' The Ansi aliases pass strings in the system ANSI code page. lpReturnedString must be a
     ''' preallocated String whose length is given in nSize.
@@ -22,6 +23,7 @@ Module mdDataConvert
     Public Declare Ansi Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" _
         (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String _
         , ByVal lpFileName As String) As Integer
+#End If
 
     ''' <summary>
     ''' テーブル変換処理

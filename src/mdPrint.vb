@@ -8,6 +8,7 @@ Imports ZXing.QrCode
 Imports ZXing.Rendering
 Module mdPrint
 
+#If Not MONO Then
     ''' <summary>
     ''' Each native entry point is declared twice. The _SJIS form binds the Shift-JIS library
     ''' (aoki.dll, dllauto.dll) through Alias, and the plain form binds the _u library. Integer
@@ -136,6 +137,7 @@ Module mdPrint
     'UTF to PDF
 
     Public Declare Function gUtfFileToPdf Lib "UtfToPdf.DLL" Alias "UtfFileToPdf" (ByVal hDC As Integer, ByRef sOutFile As String, ByRef sUtfFile As String, ByRef sFontTbl As String, ByVal nRes As Integer) As Integer
+#End If
 
     ''' <summary>
     ''' Pixel size of the QR images. It is also the width of the CODE 128 and NW-7 images.

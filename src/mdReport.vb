@@ -2620,20 +2620,20 @@ Exit_Function:
             If Not objWorksheets Is Nothing Then
                 Try
                 Finally
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(objWorksheets)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(objWorksheets) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objWorksheets)
                 End Try
             End If
             If Not objWorkbook Is Nothing Then
                 Try
                     objWorkbook.Close()           'ファイルの終了
                 Finally
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(objWorkbook)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(objWorkbook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objWorkbook)
                 End Try
             End If
             If Not objWorkbooks Is Nothing Then
                 Try
                 Finally
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(objWorkbooks)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(objWorkbooks) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objWorkbooks)
                 End Try
             End If
             lf_Report_ExcelToPDF = True
@@ -2652,7 +2652,7 @@ Exit_Function:
                 Try
                     objExcel.Quit() 'ファイルの終了
                 Finally
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
                 End Try
             End If
         End Try

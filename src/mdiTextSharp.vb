@@ -265,4 +265,14 @@ Module mdiTextSharp
         gf_PDFJoin = True
     End Function
 
+    ''' <summary>
+    ''' PdfCopy.AddDocument, which iTextSharp.LGPLv2.Core lacks: copies every page of the reader.
+    ''' </summary>
+    <System.Runtime.CompilerServices.Extension>
+    Public Sub AddDocument(ByVal c As iTextSharp.text.pdf.PdfCopy, ByVal r As iTextSharp.text.pdf.PdfReader)
+        For i As Integer = 1 To r.NumberOfPages
+            c.AddPage(c.GetImportedPage(r, i))
+        Next
+    End Sub
+
 End Module
