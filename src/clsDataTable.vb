@@ -20,6 +20,9 @@ Public Class clsDataTable
     ''' <summary> データ </summary>
     Private _dtTable As DataTable
 
+    ''' <summary> 列名の綴り（小文字→書いたままの綴り）。sys_column_names（stubs/sqlserver）から1度だけ読む </summary>
+    Private Shared _dicColumnNames As Dictionary(Of String, String)
+
     ''' <summary> コンストラクタ：列定義（型・桁数・主キー）をDBから取得する </summary>
     ''' <param name="sTableName">テーブル名（ビュー名）</param>
     ''' <param name="cConnection">共有する接続（Nothing＝自前の接続）</param>
@@ -32,7 +35,13 @@ Public Class clsDataTable
 
         If lf_Open() Then
             _dtTable = _cConnection.getSchema(sTableName)
+            ' PostgreSQL（SQL Serverの代わり）が小文字にした列名を、SQL Serverと同じ書いたままの綴りに戻す
+            For Each col As DataColumn In _dtTable.Columns
+                If col.ColumnName = col.ColumnName.ToLower AndAlso lf_ColumnNames().ContainsKey(col.ColumnName) Then col.ColumnName = lf_ColumnNames()(col.ColumnName)
+            Next
             lf_Close()
+        Else
+            Throw New Exception("DBに接続できないため列定義を取得できない：" & sTableName)
         End If
 
         For Each col As DataColumn In _dtTable.PrimaryKey
@@ -305,6 +314,22 @@ Public Class clsDataTable
         If Not _cConnection.DBConnect() Then Return False
         If bTransaction And Not _bSharedConnection Then Return _cConnection.DBBeginTransaction()
         Return True
+    End Function
+
+    ''' <summary> 列名の綴り（小文字→書いたままの綴り）。表が無い（SQL Server）ときは空 </summary>
+    Private Function lf_ColumnNames() As Dictionary(Of String, String)
+        If _dicColumnNames IsNot Nothing Then Return _dicColumnNames
+        Dim dicNames As New Dictionary(Of String, String)
+        Try
+            Using reader As Odbc.OdbcDataReader = lf_Command("SELECT sname FROM sys_column_names").ExecuteReader()
+                Do While reader.Read()
+                    dicNames(CStr(reader(0)).ToLower) = CStr(reader(0))
+                Loop
+            End Using
+        Catch ex As Exception
+        End Try
+        _dicColumnNames = dicNames
+        Return _dicColumnNames
     End Function
 
     ''' <summary> 自前の接続を閉じる（トランザクション中なら確定か巻き戻し）。共有の接続はそのまま </summary>

@@ -33,3 +33,8 @@ CREATE OR REPLACE VIEW sys.columns AS
   FROM pg_catalog.pg_attribute a
   JOIN pg_catalog.pg_class c ON c.oid = a.attrelid
   WHERE c.relnamespace = 'public'::regnamespace AND c.relkind IN ('r', 'v') AND a.attnum > 0 AND NOT a.attisdropped;
+
+-- SQL Server keeps column names as written (lMoskmID); PostgreSQL folds unquoted names to lower case.
+-- start.sh fills this table with the spellings written in src/db/*.sql (one per column name),
+-- and clsDataTable gives its DataColumns those names again.
+CREATE TABLE sys_column_names (sname varchar(128) PRIMARY KEY);

@@ -78,6 +78,11 @@ files=("$ROOT/stubs/sqlserver/shims.sql")
 for f in "$ROOT"/src/db/*.sql; do [ -e "$f" ] && files+=("$f"); done
 args=()
 for f in "${files[@]}"; do args+=(-f "$f"); done
+# The column names as src/db writes them (PostgreSQL keeps only their lower case): every identifier with
+# a capital letter whose lower case is a column of a table or view, one spelling each (shims.sql, clsDataTable).
+ids=$(cat "$ROOT"/src/db/*.sql | grep -ohE '\b[A-Za-z_][A-Za-z0-9_]*\b' | grep '[A-Z]' | sort -u | tr '\n' ' ' || true)
+args+=(-c "INSERT INTO sys_column_names SELECT DISTINCT ON (lower(s)) s FROM unnest(string_to_array(trim('$ids'), ' ')) s
+  WHERE lower(s) IN (SELECT column_name FROM information_schema.columns WHERE table_schema = 'public') ORDER BY lower(s), s")
 # Loaded as the application role over TCP, so the objects belong to it and its password is checked.
 if ! PGPASSWORD=$PASS PGCLIENTENCODING=UTF8 "$PGBIN/psql" -X -q -v ON_ERROR_STOP=1 --single-transaction \
      -h 127.0.0.1 -p "$PORT" -U "$ROLE" -d "${DB}_load" "${args[@]}" >"$BASE/load.log" 2>&1; then

@@ -1,0 +1,101 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Sets the program up the way ProgramStartInit does past the licence check (which stays in force:
+''' no licence file exists), against the PostgreSQL stand-in that .ci/run starts.
+''' </summary>
+Public Module TestEnv
+
+    Private _bReady As Boolean
+
+    ''' <summary>The output folder (exe, config, templates) with a trailing separator.</summary>
+    Public ReadOnly BinDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
+
+    Public Sub Init()
+        If _bReady Then Return
+        Environment.CurrentDirectory = BinDir
+        ' Under the test runners BaseDirectory has no trailing separator, so the program's
+        ' BaseDirectory & "config\..." names a sibling: point that sibling at the real files.
+        Dim sBase As String = AppDomain.CurrentDomain.BaseDirectory
+        If Not sBase.EndsWith("/") Then
+            For Each sName As String In {"config", "log4net.xml"}
+                If Not IO.File.Exists(sBase & sName) AndAlso Not IO.Directory.Exists(sBase & sName) Then
+                    Process.Start("ln", "-s """ & BinDir & sName & """ """ & sBase & sName & """").WaitForExit()
+                End If
+            Next
+        End If
+        clsLog.init()
+        Assert.True(clsXML.LoadConfig())
+        ' ProgramStartInit past gf_CheckLicense: folders, engine set-up, DB check, repairs, locks, paths.
+        For Each sFolder As String In {"BCPMail\Mail\", "BCPMail\MailImport\", "BCPMail\Attach\", "utf\", "work\", "PrinterDriverSetting\", "PrintInfodat\"}
+            gf_Folder_Create(gf_FileFolder_Get(sFolder, False))
+        Next
+        ls_DllInit()
+        Dim objDB As New clsDataTable("MSD", Nothing)
+        CallPrivate(GetType(mdMain), "BugFix")
+        CallPrivate(GetType(mdMain), "EditConfig")
+        gf_Lock_Release(0)
+        CallPrivate(GetType(mdMain), "lf_PathSet_NameCard")
+        gf_vCard_FormatMake(0)
+        gf_vCard_FormatMake(1)
+        _bReady = True
+    End Sub
+
+    Public Function CallPrivate(t As Type, sName As String, ParamArray args() As Object) As Object
+        Return t.GetMethod(sName, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).Invoke(Nothing, args)
+    End Function
+
+    Public Function GetField(o As Object, sName As String) As Object
+        Return o.GetType().GetField(sName, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(o)
+    End Function
+
+    ''' <summary>Runs a SQL statement on the stand-in through the program's own connection.</summary>
+    Public Sub Sql(sSQL As String)
+        Dim con As New clsDBConnection
+        con.DBConnect()
+        Assert.True(con.QueryExecute(sSQL, False), sSQL)
+        con.DBClose()
+    End Sub
+
+End Module
+
+''' <summary>
+''' Answers the modal windows (message boxes and dialogs) a step opens, as a user would: each is
+''' recorded ("TypeName:text") and handed to the handler, or closed with the given answer.
+''' </summary>
+Public Class DialogWatcher
+    Implements IDisposable
+
+    Private WithEvents _timer As New Timer With {.Interval = 150}
+    Private ReadOnly _handler As Func(Of Form, Boolean)
+    Private ReadOnly _answer As DialogResult
+    Private ReadOnly _seen As New HashSet(Of Form)
+    Public ReadOnly Seen As New List(Of String)
+
+    Public Sub New(Optional handler As Func(Of Form, Boolean) = Nothing, Optional answer As DialogResult = DialogResult.OK)
+        _handler = handler
+        _answer = answer
+        _timer.Start()
+    End Sub
+
+    Public Shared Function Text(f As Form) As String
+        Dim fi = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
+    End Function
+
+    Private Sub _timer_Tick(sender As Object, e As EventArgs) Handles _timer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse _seen.Contains(f) Then Continue For
+            _seen.Add(f)
+            Seen.Add(f.GetType().Name & ":" & Text(f))
+            If _handler Is Nothing OrElse Not _handler(f) Then f.DialogResult = _answer
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _timer.Stop()
+        _timer.Dispose()
+    End Sub
+End Class
