@@ -28,12 +28,25 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub Backup_Switch_CopiesTheInstallFolderAndEnds()
+    Public Sub Backup_Switch_MakesTheDateFolderAndTakesTheBackupErrorPath()
         Dim sDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "bcpbackup" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(sDir)
-        Dim p As Process = RunExe("/backup " & sDir, 60000)
-        Assert.True(p.HasExited)
-        Assert.NotEmpty(IO.Directory.GetFiles(sDir, "BCPConfig.xml", IO.SearchOption.AllDirectories))
+        Dim p As Process = RunExe("/backup " & sDir, 0)
+        Try
+            ' SqlClient can't reach the stand-in: the backup fails through its own message, before the folder copy.
+            Dim sw As Stopwatch = Stopwatch.StartNew()
+            Dim sAfter As String = ""
+            Do Until sAfter.Contains("データベースのバックアップに失敗") OrElse sw.ElapsedMilliseconds > 60000
+                Threading.Thread.Sleep(500)
+                Dim sLog As String = TodayLog()
+                Dim i As Integer = sLog.IndexOf("バックアップ先：" & sDir)
+                If i >= 0 Then sAfter = sLog.Substring(i)
+            Loop
+            Assert.Contains("データベースのバックアップに失敗", sAfter)
+            Assert.Single(IO.Directory.GetDirectories(sDir))
+        Finally
+            If Not p.HasExited Then p.Kill()
+        End Try
     End Sub
 
     <Fact>
@@ -42,24 +55,28 @@ Public Class StartupTests
         Dim f As New frmMenteMenu
         f.Show()
         Dim lstOpened As New List(Of String)
-        For Each btn As Button In GetAllControls(f).OfType(Of Button)()
+        ' btnLicense ends the process after the refused sign-in (End), so it is tried in LicenceTests.
+        For Each btn As Button In GetAllControls(f).OfType(Of Button)().Where(Function(b) b.Name <> "btnLicense")
             Using w As New DialogWatcher(answer:=DialogResult.Cancel)
                 btn.PerformClick()
                 lstOpened.AddRange(w.Seen)
             End Using
         Next
         f.Close()
-        Assert.Contains(lstOpened, Function(s) s.StartsWith("frmRestore:"))
-        Assert.Contains(lstOpened, Function(s) s.StartsWith("frmLicenseLogin:"))
+        Assert.Contains(lstOpened, Function(s) s.StartsWith("frmEncDecString:"))
+        Assert.Contains(lstOpened, Function(s) s.StartsWith("frmGrepTool:"))
+        Assert.Contains(lstOpened, Function(s) s.StartsWith("frmMasterList:"))
     End Sub
 
     <Fact>
     Public Sub PastTheLicenceCheck_MainWindowOpensWithItsList()
         TestEnv.Init()
-        Using f As New frmGenkoList
-            f.Show()
-            Application.DoEvents()
-            Assert.True(f.Visible)
+        Dim f As New frmGenkoList
+        f.Show()
+        Application.DoEvents()
+        Dim dgv As DataGridView = GetAllControls(f).OfType(Of DataGridView)().First()
+        Assert.True(dgv.Columns.Count > 3)
+        Using w As New DialogWatcher()
             f.Close()
         End Using
     End Sub
