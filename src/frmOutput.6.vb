@@ -521,13 +521,15 @@ Partial Public Class frmOutput
             ls_Report_Meisai()
         ElseIf strOutputName = My.Resources.Column_Output_Label Then
             clsLog.info("ls_Label_Print 開始")
-            ' When both label-printer flags are "1", ZenlaFen takes precedence.
+            ' When both label-printer flags are "1", ZenlaFen takes precedence. The position is shown
+            ' in full-width digits, which only a Japanese Windows VB runtime reads as a number, so it
+            ' is narrowed first.
             If gf_Config_Get(ConfigKeys.MYPlus_LabelPrint) = "1" Then
-                ls_Label_Print_MYPlus(lblStartPosition.Text)
+                ls_Label_Print_MYPlus(StrConv(lblStartPosition.Text, VbStrConv.Narrow))
             ElseIf gf_Config_Get(ConfigKeys.Galnofen_LabelPrint) = "1" Then
-                ls_Label_Print_Galnofen(lblStartPosition.Text)
+                ls_Label_Print_Galnofen(StrConv(lblStartPosition.Text, VbStrConv.Narrow))
             Else
-                ls_Label_Print(lblStartPosition.Text)
+                ls_Label_Print(StrConv(lblStartPosition.Text, VbStrConv.Narrow))
             End If
         ElseIf strOutputName = My.Resources.Column_Output_OrderSheet Then
             ls_OrderSheet_Print()

@@ -441,8 +441,8 @@ Partial Public Class frmOutput
 
         ' In both special label modes the label's own Text holds the position number, because
         ' those layouts skip some labels. In the default mode the number comes from the name
-        ' suffix, for example "lblLabelStartPosition07" becomes 7. Either way, non-numeric text
-        ' makes the Integer conversion throw.
+        ' suffix, for example "lblLabelStartPosition07" becomes 7. The full-width Text ("３") is
+        ' narrowed before the conversion; other non-numeric text makes it throw.
         If gf_Config_Get(ConfigKeys.MYPlus_LabelPrint) = "1" Then
             sNumber = CType(sender, AsysExtendControl.AecLabel).Text
         ElseIf gf_Config_Get(ConfigKeys.Galnofen_LabelPrint) = "1" Then
@@ -452,7 +452,7 @@ Partial Public Class frmOutput
             sNumber = sNumber.Replace("lblLabelStartPosition", "")
         End If
 
-        Label_StartPositionSelect(CType(sNumber, Integer))
+        Label_StartPositionSelect(CType(StrConv(sNumber, VbStrConv.Narrow), Integer))
 
     End Sub
 
