@@ -75,7 +75,10 @@ Partial Public Class frmGaijiImgMake
                 gf_Folder_Create(sSaveFolderPath)
             End If
 
-            PictureBox1.Image.Save(sSaveFolderPath & sGaiji & ".jpg", Imaging.ImageFormat.Jpeg)
+            ' Saved through a stream: Image.Save(path) does not map the backslashes under Mono.
+            Using fs As New IO.FileStream(sSaveFolderPath & sGaiji & ".jpg", IO.FileMode.Create)
+                PictureBox1.Image.Save(fs, Imaging.ImageFormat.Jpeg)
+            End Using
         End If
 
     End Sub

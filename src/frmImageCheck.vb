@@ -496,7 +496,10 @@ Public Class frmImageCheck
                         ' The image is re-encoded in the format its extension claims and written
                         ' to the path returned by the rename.
                         Dim bmp As Bitmap = New Bitmap(sImage)
-                        bmp.Save(sBackupFile, format)
+                        ' Saved through a stream: Bitmap.Save(path) does not map the backslash of the renamed path under Mono.
+                        Using fs As New FileStream(sBackupFile, FileMode.Create)
+                            bmp.Save(fs, format)
+                        End Using
                         ' The bitmap is disposed before the delete so the file is no longer held
                         ' open.
                         bmp.Dispose()

@@ -72,7 +72,8 @@ Public Class frmMenteMenu
             If File.Exists(txtPath) Then
                 ' The list opens in the text editor before the modal dialog is shown, because
                 ' ShowDialog blocks until the dialog closes.
-                ProcessStart(gf_Config_Get(ConfigKeys.TextEditor), txtPath, False, False, False)
+                ' The path is quoted so that spaces (and, under Mono, backslashes) reach the editor intact.
+                ProcessStart(gf_Config_Get(ConfigKeys.TextEditor), """" & txtPath & """", False, False, False)
             End If
 
             fr.ShowDialog()

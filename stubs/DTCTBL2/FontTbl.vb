@@ -143,7 +143,8 @@ Namespace DTCTBL2
         Private Function lf_ToArray(ByVal dic As SortedDictionary(Of Long, tFontTbl)) As tFontTbl()
             Dim lst As New List(Of tFontTbl)
 
-            If Not dic.ContainsKey(0) Then lst.Add(New tFontTbl)
+            ' The blank entry has empty strings, as the component's entries always do.
+            If Not dic.ContainsKey(0) Then lst.Add(New tFontTbl With {.sName = "", .sWinFont = "", .sOutFont = "", .sRsv = "", .sPitch = ""})
             lst.AddRange(dic.Values)
             Return lst.ToArray()
         End Function

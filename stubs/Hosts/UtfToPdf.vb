@@ -60,7 +60,8 @@ Public Module UtfToPdf
         Dim sWidth As String = "91"
         Dim sHeight As String = "55"
         Dim doc As New Document()
-        Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(gf_HostPath(sOutFile), FileMode.Create))
+        Dim fsOut As New FileStream(gf_HostPath(sOutFile), FileMode.Create)
+        Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fsOut)
 
         For iPage As Integer = 0 To lstPage.Count - 1
             For Each sLine As String In lstPage(iPage)
@@ -145,6 +146,8 @@ Public Module UtfToPdf
             Next
         Next
         doc.Close()
+        ' iTextSharp leaves the stream open: close it so the same file can be written again.
+        fsOut.Close()
 
         If bImageError Then Return 99
         Return lstPage.Count
