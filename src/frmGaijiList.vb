@@ -114,7 +114,8 @@ Public Class frmGaijiList
         Dim sDefaultImagePath As String
         sDefaultImagePath = gf_FileFolder_Get("NON.jpg", False)
         If System.IO.File.Exists(sDefaultImagePath) Then
-            imgCol.Image = New Bitmap(sDefaultImagePath)
+            ' Mono の Bitmap はパスの "\" 区切りを解釈しないため、実行環境の区切り文字にする
+            imgCol.Image = New Bitmap(sDefaultImagePath.Replace("\"c, IO.Path.DirectorySeparatorChar))
         End If
         dgvGaiji.Columns.Add(imgCol)
 
@@ -128,7 +129,7 @@ Public Class frmGaijiList
             ' With no glyph path the cell keeps the column's default NON.jpg image, if that file
             ' exists.
             If Not sTargetDir = "" Then
-                dgvGaiji.Item(imgCol.Name, i).Value = New Bitmap(sTargetDir)
+                dgvGaiji.Item(imgCol.Name, i).Value = New Bitmap(sTargetDir.Replace("\"c, IO.Path.DirectorySeparatorChar))
             End If
         Next
 

@@ -343,7 +343,8 @@ Partial Public Class frmMasterInputMentsuke
                             ResizePictureBox(picMentsuke, sJpgFile)
                             With picMentsuke
                                 Try
-                                    .ImageLocation = sJpgFile
+                                    ' Mono は ImageLocation のパスの "\" 区切りを解釈しないため、実行環境の区切り文字にする
+                                    .ImageLocation = sJpgFile.Replace("\"c, Path.DirectorySeparatorChar)
                                 Catch ex As Exception
                                 End Try
                             End With

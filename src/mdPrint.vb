@@ -156,6 +156,13 @@ Module mdPrint
         Dim g As System.Drawing.Graphics
         g = System.Drawing.Graphics.FromHwnd(t_hWnd)
         t_hDC = g.GetHdc
+#If MONO Then
+        ' Mono では HDC を解放していない Graphics がファイナライザで破棄されると例外でプロセスが落ちる。
+        ' エンジン（スタンドイン）は DC を使わないため、ここで解放し、Integer に収まらないポインタは返さない
+        g.ReleaseHdc(t_hDC)
+        g.Dispose()
+        t_hDC = IntPtr.Zero
+#End If
         Return t_hDC
     End Function
     ''' <summary>

@@ -478,6 +478,8 @@ CREATE TABLE tblDaicho (
     lTanka integer DEFAULT 0,
     sGenkaCode varchar(50) DEFAULT '',
     sHinmeiCode varchar(50) DEFAULT '',
+    sOmoteCode varchar(50) DEFAULT '',
+    sUraCode varchar(50) DEFAULT '',
     PRIMARY KEY (lGenkoID)
 );
 

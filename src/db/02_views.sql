@@ -47,7 +47,7 @@ SELECT
     DC.dImportDate, DC.sDenpyoNo, DC.nDenpyoRowNo, DC.dMeishiPrint, DC.dNohinListPrint, DC.dNohinPrint,
     DC.dSeikyuPrint, DC.dAtenaPrint, DC.dKenpin, DC.dNoki, DC.sOrder, DC.sOmoteColor, DC.lOmoteColor,
     DC.sOmoteColorCode, DC.sUraColor, DC.lUraColor, DC.sUraColorCode, DC.sNonyu, DC.sSeikyu, DC.lTanka,
-    DC.sGenkaCode, DC.sHinmeiCode, EP.lOrderNo, PT.lNumChgMode, PTU.lNumChgMode AS ura_lNumChgMode
+    DC.sGenkaCode, DC.sHinmeiCode, EP.lOrderNo, PT.lNumChgMode, PTU.lNumChgMode AS ura_lNumChgMode, DC.sOmoteCode, DC.sUraCode
 FROM tblMoskm M
 LEFT JOIN tblGenko G ON G.lGenkoID = M.lGenkoID AND G.lPrintSide = 0
 LEFT JOIN tblAddress A ON A.lGenkoID = M.lGenkoID AND A.lPrintSide = 0
