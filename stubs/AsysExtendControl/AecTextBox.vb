@@ -87,12 +87,12 @@ Namespace AsysExtendControl
             past = 0
             Ignore = 0
             HANKAKU_KANA_KANJI = 0
+            HalfString = 0
             HalfWidth = 1
             AN = 1
             HanEisu = 1
             eAlphabetNumber = 1
             sAlphabetNumeric = 1
-            HalfString = 1
             Abc = 1
             Number = 2
             Numeric = 2
