@@ -334,7 +334,7 @@ Partial Public Class frmSetting
         ' must stay out of the control values.
         dicValue.Add("AutoRecieveTime", sTime)
 
-        Call clsXML.WriteXML("config\BCPConfig.xml", "Config", sSection, dicValue)
+        Call clsXML.WriteXML(AppDomain.CurrentDomain.BaseDirectory & "config\BCPConfig.xml", "Config", sSection, dicValue)
 
     End Sub
 
@@ -471,7 +471,7 @@ Partial Public Class frmSetting
                                       IIf(Val(gf_Config_Get(ConfigKeys.MailAPOP)) = 1, True, False),
                                       IIf(Val(gf_Config_Get(ConfigKeys.MailCRAM)) = 1, True, False),
                                       gf_Config_Get(ConfigKeys.MailTitle),
-                                      gf_Config_Get(ConfigKeys.MailServer))
+                                      gf_Config_Get(ConfigKeys.MailAuthProtocol))
 
         Cursor = Cursors.WaitCursor
 

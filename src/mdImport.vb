@@ -429,7 +429,7 @@ EndProc:
 
                 If bMailRecv Then
 
-                    sFileID = IO.Path.GetFileNameWithoutExtension(sCSVFile)
+                    sFileID = IO.Path.GetFileNameWithoutExtension(sCSVFile.Replace("\"c, IO.Path.DirectorySeparatorChar))
 
                     If bDecFile Then
                         '復号化したファイル名はファイル名の拡張子はbwdとする

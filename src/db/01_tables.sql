@@ -50,6 +50,7 @@ CREATE TABLE tblMoskm (
     sSeikyuName2 varchar(100) DEFAULT '',
     sSeikyuName3 varchar(100) DEFAULT '',
     sSeikyuContact varchar(50) DEFAULT '',
+    sMailID varchar(100) DEFAULT '',
     PRIMARY KEY (lMoskmID)
 );
 
@@ -610,18 +611,18 @@ CREATE TABLE tblZipCode (
     sAdd3 varchar(200) DEFAULT ''
 );
 
--- 出力オフセット (mm) と拡縮 (%)
+-- 出力オフセット (mm) と拡縮 (%)：小数2桁（frmOutput は "12.00" を "12" と表示する）
 CREATE TABLE tblOffset (
     lID integer NOT NULL,
     sName varchar(100) DEFAULT '',
-    dOffset_OmoteX numeric(9,3) DEFAULT 0,
-    dOffset_OmoteY numeric(9,3) DEFAULT 0,
-    dOffset_UraX numeric(9,3) DEFAULT 0,
-    dOffset_UraY numeric(9,3) DEFAULT 0,
-    dZoom_OmoteT numeric(9,3) DEFAULT 100,
-    dZoom_OmoteY numeric(9,3) DEFAULT 100,
-    dZoom_UraT numeric(9,3) DEFAULT 100,
-    dZoom_UraY numeric(9,3) DEFAULT 100,
+    dOffset_OmoteX numeric(9,2) DEFAULT 0,
+    dOffset_OmoteY numeric(9,2) DEFAULT 0,
+    dOffset_UraX numeric(9,2) DEFAULT 0,
+    dOffset_UraY numeric(9,2) DEFAULT 0,
+    dZoom_OmoteT numeric(9,2) DEFAULT 100,
+    dZoom_OmoteY numeric(9,2) DEFAULT 100,
+    dZoom_UraT numeric(9,2) DEFAULT 100,
+    dZoom_UraY numeric(9,2) DEFAULT 100,
     PRIMARY KEY (lID)
 );
 
