@@ -2717,7 +2717,7 @@ Module mdCommon
             ' The custom colours are saved and the config is reloaded so that gf_Config_Get
             ' returns the new list. On cancel nothing is saved and cSelColor is unchanged.
             dicWrite.Add("CustomColor", sColor)
-            clsXML.WriteXML("config\BCPConfig.xml", "Config", "Color", dicWrite)
+            clsXML.WriteXML(AppDomain.CurrentDomain.BaseDirectory & "config\BCPConfig.xml", "Config", "Color", dicWrite)
             clsXML.LoadConfig()
 
         End If
