@@ -1691,7 +1691,8 @@ Module mdPrint
 
         Dim TR As Bitmap = TT.Write(sBarcodeString)
 
-        TR.Save(sFilePath, System.Drawing.Imaging.ImageFormat.Jpeg)
+        ' GDI+ (Bitmap.Save) takes the path as given, so "\" is written as this system's separator.
+        TR.Save(sFilePath.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
 
         gf_CODE39_Make = sFilePath
     End Function

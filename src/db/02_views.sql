@@ -47,7 +47,8 @@ SELECT
     DC.dImportDate, DC.sDenpyoNo, DC.nDenpyoRowNo, DC.dMeishiPrint, DC.dNohinListPrint, DC.dNohinPrint,
     DC.dSeikyuPrint, DC.dAtenaPrint, DC.dKenpin, DC.dNoki, DC.sOrder, DC.sOmoteColor, DC.lOmoteColor,
     DC.sOmoteColorCode, DC.sUraColor, DC.lUraColor, DC.sUraColorCode, DC.sNonyu, DC.sSeikyu, DC.lTanka,
-    DC.sGenkaCode, DC.sHinmeiCode, EP.lOrderNo, PT.lNumChgMode, PTU.lNumChgMode AS ura_lNumChgMode, DC.sOmoteCode, DC.sUraCode
+    DC.sGenkaCode, DC.sHinmeiCode, EP.lOrderNo, PT.lNumChgMode, PTU.lNumChgMode AS ura_lNumChgMode, DC.sOmoteCode, DC.sUraCode,
+    DS.lSort AS lDaishiSort, PT.lDaishiID
 FROM tblMoskm M
 LEFT JOIN tblGenko G ON G.lGenkoID = M.lGenkoID AND G.lPrintSide = 0
 LEFT JOIN tblAddress A ON A.lGenkoID = M.lGenkoID AND A.lPrintSide = 0
@@ -70,9 +71,10 @@ CREATE VIEW MEISAI AS SELECT * FROM MSD;
 CREATE RULE MEISAI_UPD AS ON UPDATE TO MEISAI DO INSTEAD
     UPDATE tblMoskm SET iOrderSheetPrint = NEW.iOrderSheetPrint WHERE lMoskmID = OLD.lMoskmID;
 CREATE VIEW MEISAI_CSV AS SELECT * FROM MSD;
-CREATE VIEW DAICHO_MSD AS SELECT * FROM MSD;
+-- frmSearch_Lordara sorts by sCompany (会社名)
+CREATE VIEW DAICHO_MSD AS SELECT MSD.*, sKaisyaNm AS sCompany FROM MSD;
 -- Lordara 請求CSV reads the name as Daicho_sNameSei/Mei (mdCommon)
-CREATE VIEW DAICHO_CSV AS SELECT MSD.*, sNameSei AS Daicho_sNameSei, sNameMei AS Daicho_sNameMei FROM MSD;
+CREATE VIEW DAICHO_CSV AS SELECT MSD.*, sNameSei AS Daicho_sNameSei, sNameMei AS Daicho_sNameMei, sKaisyaNm AS sCompany FROM MSD;
 
 CREATE VIEW BUNRUI2 AS SELECT BUN2.*, BUN1.sData AS sBunrui1Name FROM tblBunrui2 BUN2 LEFT JOIN tblBunrui1 BUN1 ON BUN2.lBunrui1ID = BUN1.lID;
 CREATE VIEW INYO AS SELECT * FROM tblInyo;

@@ -64,11 +64,13 @@ INSERT INTO tblViewList (lID, sName, lListWidth, sListTitle, sDBColName, lOutput
 (702,'面付け名',300,'面付け名','sMentsukeName',1,2,7,0,0),
 (703,'面付け名',300,'面付け名','sData',1,3,7,0,0),
 (704,'裏面付けID',150,'裏面付けID','sUraMentsukeID',1,4,7,0,0),
--- 8: 一覧項目
+-- 8: 一覧項目 (frmSetting: the check column shows lOutput, and column 2 must be the key, so only the title is shown; lOutput and the key lID are fetched as hidden columns)
 (801,'表示名',200,'表示名','sListTitle',1,1,8,0,0),
-(802,'項目',200,'項目','sDBColName',1,2,8,0,0),
-(803,'幅',70,'幅','lListWidth',1,3,8,2,0),
-(804,'順番',70,'順番','lListNumber',1,4,8,2,0),
+(802,'項目',200,'項目','sDBColName',0,2,8,0,0),
+(803,'幅',70,'幅','lListWidth',0,3,8,2,0),
+(804,'順番',70,'順番','lListNumber',0,4,8,2,0),
+(805,'lOutput',0,'lOutput','lOutput',0,5,8,0,1),
+(806,'lID',0,'lID','lID',0,6,8,0,1),
 -- 12: 印影
 (1201,'ID',70,'ID','lID',1,1,12,2,0),
 (1202,'刷面',70,'刷面','lPrintSide',1,2,12,1,0),
@@ -84,8 +86,10 @@ INSERT INTO tblViewList (lID, sName, lListWidth, sListTitle, sDBColName, lOutput
 (1307,'表示ID',100,'表示ID','sConvFontCode',1,7,13,0,0),
 -- 14: CSV出力項目
 (1401,'出力名',200,'出力名','sHeaderColName',1,1,14,0,0),
-(1402,'項目',200,'項目','sDBColName',1,2,14,0,0),
-(1403,'順番',70,'順番','lSort',1,3,14,2,0),
+(1402,'項目',200,'項目','sDBColName',0,2,14,0,0),
+(1403,'順番',70,'順番','lSort',0,3,14,2,0),
+(1404,'lOutput',0,'lOutput','lOutput',0,4,14,0,1),
+(1405,'lID',0,'lID','lID',0,5,14,0,1),
 -- 16: 代紙
 (1601,'ID',70,'ID','lID',1,1,16,2,0),
 (1602,'代紙',300,'代紙','sName',1,2,16,0,0),

@@ -81,6 +81,8 @@ Friend Module EngineStandIn
         For iLine As Integer = If(bPrint, 1, 0) To lstText.Length - 1
             If lstText(iLine).Trim = "" Then Continue For
             Dim sField() As String = lstText(iLine).Split("|"c)
+            ' 表裏同時出力（RYOMEN、表ヘッダと表の行、PAGEGAE、裏ヘッダと裏の行）：区切りとヘッダの行（項目 4 未満）は頁にしない
+            If bPrint AndAlso sField.Length < 4 Then Continue For
             ' 印刷時：LOF|キー|面|パターンID|…　プレビュー時：キー|面|パターンID|…
             Dim iStart As Integer = 3
             Dim sLOF As String = sLOFFile
