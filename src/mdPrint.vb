@@ -1246,7 +1246,7 @@ Module mdPrint
                 Next
             End If
 
-            TR.Save(sFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            TR.Save(sFileName.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
 
             gf_QR_Make = sFileName
         End If
@@ -1270,7 +1270,7 @@ Module mdPrint
         TT.Options.PureBarcode = True
 
         Dim TR As Bitmap = TT.Write(sBarcodeString)
-        TR.Save(sFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+        TR.Save(sFileName.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
 
         gf_CODE128_Make = sFileName
     End Function
@@ -1306,7 +1306,7 @@ Module mdPrint
         End If
 
         Dim TR As Bitmap = TT.Write(sBarcodeString)
-        TR.Save(sFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+        TR.Save(sFileName.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
 
         gf_SouhuNohin_CODE128_Make = sFileName
     End Function
@@ -1327,7 +1327,7 @@ Module mdPrint
         TT.Options.PureBarcode = True
 
         Dim TR As Bitmap = TT.Write(sBarcodeString)
-        TR.Save(sFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+        TR.Save(sFileName.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
 
         gf_Barcode_NW7_Make = sFileName
     End Function
@@ -1873,7 +1873,7 @@ Module mdPrint
         End If
 
         'jpg保存
-        bitPic.Save(sfilePath, System.Drawing.Imaging.ImageFormat.Jpeg)
+        bitPic.Save(sfilePath.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
         bitPic = Nothing
         gf_YubinBarcode_Make = sfilePath
 
