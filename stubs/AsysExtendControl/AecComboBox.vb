@@ -121,9 +121,9 @@ Namespace AsysExtendControl
             Return ""
         End Function
 
-        ''' <summary>フォーム値（KeyValuePair なら Key、それ以外は表示文字列）</summary>
+        ''' <summary>フォーム値（選択式で KeyValuePair なら Key、入力できるコンボや KeyValuePair 以外は表示文字列）</summary>
         Friend Function gf_GetValue() As String
-            If Me.SelectedItem IsNot Nothing AndAlso gf_IsKVP(Me.SelectedItem) Then
+            If Me.DropDownStyle = ComboBoxStyle.DropDownList AndAlso Me.SelectedItem IsNot Nothing AndAlso gf_IsKVP(Me.SelectedItem) Then
                 Return gf_ItemKey(Me.SelectedItem)
             End If
             Return Me.Text
