@@ -26,6 +26,8 @@ Public Module TestEnv
                 End If
             Next
         End If
+        ' Mono's file dialogs fall back to the desktop folder; without one they stop on a message.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         clsLog.init()
         Assert.True(clsXML.LoadConfig())
         ' ProgramStartInit past gf_CheckLicense: folders, engine set-up, DB check, repairs, locks, paths.
