@@ -16,7 +16,7 @@ Public Class OrderListTests
             TestEnv.Sql("insert into tblGenko (lGenkoID, lPrintSide, lPatternID, sKaisyaNm, sNameSei) values (" & lID & "," & iPS & ",1,'" & sCompany & "','" & sSei & "')")
             TestEnv.Sql("insert into tblAddress (lGenkoID, lPrintSide) values (" & lID & "," & iPS & ")")
             TestEnv.Sql("insert into tblPartsFile (lGenkoID, lPrintSide) values (" & lID & "," & iPS & ")")
-            TestEnv.Sql("insert into tblGenkoGaiji (lGenkoID, lPrintSide, lNo) values (" & lID & "," & iPS & ",1)")
+            TestEnv.Sql("insert into tblGenkoGaiji (lGenkoID, lPrintSide, lNo, sCol, lCharIndex) values (" & lID & "," & iPS & ",1,'sNameSei',9)")
         Next
     End Sub
 
