@@ -453,7 +453,9 @@ Public Class OrderListTests
         Dim sLines As String() = File.ReadAllLines(sFile)
         Assert.StartsWith("伝票No,行No,注文No", sLines(0).TrimStart(ChrW(&HFEFF)))
         Assert.Equal(3, sLines.Length)
-        Assert.StartsWith("""D1"",0,""J12-120001""", sLines(1))
+        ' Both orders share the list's sort keys, so their order is not fixed.
+        Assert.Contains(sLines, Function(l) l.StartsWith("""D1"",0,""J12-120001"""))
+        Assert.Contains(sLines, Function(l) l.StartsWith("""D2"",0,""J12-120002"""))
         CloseList(f)
     End Sub
 
