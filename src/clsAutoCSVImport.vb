@@ -21,17 +21,9 @@ Public Class clsAutoCSVImport
     Public _lstSettingError As New List(Of String)
 
     Private _lstSetting As New List(Of T_AutoImportSetting)
-    Private _bBackGroundEnable As Boolean = False
 
     ''' <summary>バックグラウンドでの自動インポート有効</summary>
     Public Property BackGroundEnable As Boolean
-        Get
-            Return _bBackGroundEnable
-        End Get
-        Set(value As Boolean)
-            _bBackGroundEnable = value
-        End Set
-    End Property
 
     ''' <summary>
     ''' 自動インポート設定の読込
@@ -185,7 +177,7 @@ Public Class clsAutoCSVImport
         Dim dicRelation As New Dictionary(Of Integer, Integer)
         Dim dicRowNoDBColExchange As New Dictionary(Of Integer, Integer)
         Dim lstMSDHeader As New List(Of String)
-        Dim lstNewRow As New List(Of Dictionary(Of Integer, String))
+        Dim lstNewRow As List(Of Dictionary(Of Integer, String))
         Dim dicNewRow As New Dictionary(Of Integer, String)
         Dim lstErrMsg As New List(Of String)
         Dim bHeader As Boolean
@@ -219,9 +211,7 @@ Public Class clsAutoCSVImport
             Return False
         End If
 
-        For Each dic As Dictionary(Of Integer, String) In cCSV.csv
-            lstNewRow.Add(New Dictionary(Of Integer, String)(dic))
-        Next
+        lstNewRow = cCSV.csv
 
         Call MakeCSVHeader(lstNewRow, dicNewRow, dicRelation, lstMSDHeader)
         Call SetCSVHeader(lstNewRow, dicNewRow, bHeader)

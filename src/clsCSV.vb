@@ -6,13 +6,10 @@ Public Class clsCSV
     'CSV内容（0行目はファイルの1行目）
     Private _lstCSV As New List(Of Dictionary(Of Integer, String))
 
-    Public Property csv As List(Of Dictionary(Of Integer, String))
+    Public ReadOnly Property csv As List(Of Dictionary(Of Integer, String))
         Get
             Return _lstCSV
         End Get
-        Set(value As List(Of Dictionary(Of Integer, String)))
-            _lstCSV = value
-        End Set
     End Property
 
     ''' <summary>

@@ -138,13 +138,16 @@ Public Class frmGenkoList_Associa
 #Region "Lordara出力"
     ''' <summary>
     ''' frmSearch_Lordara で条件を指定し、対象データを取得する。キャンセル・該当なしは Nothing。
+    ''' bNohin / bSeikyu には画面で指定した納品書・請求書の作成有無を返す。
     ''' </summary>
-    Private Function lf_Lordara_GetData(ByVal iType As frmSearch_Lordara.emButtonType, ByVal sTable As String) As clsDataTable
+    Private Function lf_Lordara_GetData(ByVal iType As frmSearch_Lordara.emButtonType, ByVal sTable As String, Optional ByRef bNohin As Boolean = False, Optional ByRef bSeikyu As Boolean = False) As clsDataTable
         Dim cData As clsDataTable = Nothing
 
         Using frmSearch As New frmSearch_Lordara(iType)
             frmSearch.ShowDialog()
             If frmSearch._bOK Then
+                bNohin = frmSearch._bNohin
+                bSeikyu = frmSearch._bSeikyu
                 cData = New clsDataTable(sTable, Nothing)
                 cData.DBSelect(SearchData_SetWhere(frmSearch._sMakeSearchStr, True), frmSearch._sMakeSortStr, Nothing, 0, True)
                 If cData.TableValue.Rows.Count = 0 Then
@@ -176,22 +179,11 @@ Public Class frmGenkoList_Associa
     Private Sub btnNohinSeikyu_Click(sender As Object, e As EventArgs) Handles btnNohinSeikyu.Click
         Dim bNohin As Boolean
         Dim bSeikyu As Boolean
-        Dim cData As clsDataTable
         Dim bRet As Boolean = True
         Dim sDate As String = Now.ToLongDateString()
+        Dim cData As clsDataTable = lf_Lordara_GetData(frmSearch_Lordara.emButtonType.eNohinSeikyu, C_VIEW_DAICHO_MSD, bNohin, bSeikyu)
 
-        Using frmSearch As New frmSearch_Lordara(frmSearch_Lordara.emButtonType.eNohinSeikyu)
-            frmSearch.ShowDialog()
-            If Not frmSearch._bOK Then Exit Sub
-            bNohin = frmSearch._bNohin
-            bSeikyu = frmSearch._bSeikyu
-            cData = New clsDataTable(C_VIEW_DAICHO_MSD, Nothing)
-            cData.DBSelect(SearchData_SetWhere(frmSearch._sMakeSearchStr, True), frmSearch._sMakeSortStr, Nothing, 0, True)
-        End Using
-        If cData.TableValue.Rows.Count = 0 Then
-            ShowMessage("I", My.Resources.Msg_I_Search_NonExist, "")
-            Exit Sub
-        End If
+        If cData Is Nothing Then Exit Sub
 
         Me.Cursor = Cursors.WaitCursor
         If bNohin Then

@@ -112,13 +112,9 @@ Namespace AsysExtendControl
 
         ''' <summary>項目が KeyValuePair ならその Key、そうでなければ ""</summary>
         Friend Shared Function gf_ItemKey(oItem As Object) As String
-            If oItem Is Nothing Then Return ""
-            Dim tType As Type = oItem.GetType
-            If tType.IsGenericType AndAlso tType.GetGenericTypeDefinition Is GetType(KeyValuePair(Of ,)) Then
-                Dim oKey As Object = tType.GetProperty("Key").GetValue(oItem, Nothing)
-                Return If(oKey Is Nothing, "", oKey.ToString)
-            End If
-            Return ""
+            If oItem Is Nothing OrElse Not gf_IsKVP(oItem) Then Return ""
+            Dim oKey As Object = oItem.GetType.GetProperty("Key").GetValue(oItem, Nothing)
+            Return If(oKey Is Nothing, "", oKey.ToString)
         End Function
 
         ''' <summary>フォーム値（選択式で KeyValuePair なら Key、入力できるコンボや KeyValuePair 以外は表示文字列）</summary>
