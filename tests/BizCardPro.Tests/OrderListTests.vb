@@ -43,13 +43,7 @@ Public Class OrderListTests
 
     ''' <summary>Answers a save-file dialog with sFile (Mono's FileDialog form).</summary>
     Friend Shared Function SaveAs(d As Form, sFile As String) As Boolean
-        ' Mono's dialog opens in the desktop folder when its remembered folder is gone; without one it stops on a message.
-        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
-        Dim dlg = d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(d)
-        If Not TypeOf dlg Is SaveFileDialog Then Return False
-        CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), ComboBox).Text = sFile
-        CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), Button).PerformClick()
-        Return True
+        Return TypeOf d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(d) Is SaveFileDialog AndAlso TestEnv.AnswerFileDialog(d, sFile)
     End Function
 
     ''' <summary>Detail search through frmSearch_Normal: one text column.</summary>

@@ -57,13 +57,7 @@ Public Class ReportCsvTests
 
     ''' <summary>Clicks a button, answers the save dialog with sFile (if given) and every message with OK; returns what was shown.</summary>
     Private Shared Function Click(f As frmOutput, btn As Button, Optional sFile As String = Nothing) As List(Of String)
-        Using w As New DialogWatcher(Function(d)
-                                         Dim dlg = d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(d)
-                                         If sFile Is Nothing OrElse Not TypeOf dlg Is SaveFileDialog Then Return False
-                                         CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), ComboBox).Text = sFile
-                                         CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), Button).PerformClick()
-                                         Return True
-                                     End Function)
+        Using w As New DialogWatcher(Function(d) sFile IsNot Nothing AndAlso OrderListTests.SaveAs(d, sFile))
             btn.PerformClick()
             f.Close()
             Return w.Seen

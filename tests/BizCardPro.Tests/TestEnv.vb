@@ -53,6 +53,23 @@ Public Module TestEnv
         Return o.GetType().GetField(sName, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(o)
     End Function
 
+    ''' <summary>
+    ''' Answers Mono's file dialog form with sFile once it has settled: pressing its button while it still
+    ''' reads the folder can hang it.
+    ''' </summary>
+    Public Function AnswerFileDialog(d As Form, sFile As String) As Boolean
+        Dim dlg As Object = d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(d)
+        If Not TypeOf dlg Is FileDialog Then Return False
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do While sw.ElapsedMilliseconds < 1000
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), ComboBox).Text = sFile
+        CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), Button).PerformClick()
+        Return True
+    End Function
+
     ''' <summary>Runs a SQL statement on the stand-in through the program's own connection.</summary>
     Public Sub Sql(sSQL As String)
         Dim con As New clsDBConnection
