@@ -45,5 +45,5 @@ echo "bizcardpro:{PLAIN}bizcardpro" > "$D/users"
 for f in "$@"; do cp "$f" "$D/mail/bizcardpro/new/$(date +%s%N).$(basename "$f")"; done
 chown -R nobody:nogroup "$D/mail"
 if ! [ -e "$D/run/master.pid" ] || ! kill -0 "$(cat "$D/run/master.pid")" 2>/dev/null; then
-  dovecot -c "$D/dovecot.conf"
+  dovecot -c "$D/dovecot.conf" </dev/null >>"$D/start.log" 2>&1   # the daemon keeps no caller's output open
 fi
