@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Text
 
 ''' <summary>
@@ -20,14 +19,6 @@ Public Class MaintenanceTests
             Application.DoEvents()
             Return w.Seen
         End Using
-    End Function
-
-    ''' <summary>Sets one in-memory config value and returns the old one.</summary>
-    Private Shared Function SetConfig(sKey As String, sValue As String) As String
-        Dim dic = DirectCast(GetType(clsXML).GetField("_dcConfigXML", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Dictionary(Of String, String))
-        Dim sOld As String = gf_Config_Get(sKey)
-        dic(sKey) = sValue
-        Return sOld
     End Function
 
     Private Shared Function TodayLog() As String
@@ -131,7 +122,7 @@ Public Class MaintenanceTests
         Dim sDir As String = NewDir()
         Dim sConfigFile As String = Path.Combine(TestEnv.BinDir, "config", "BCPConfig.xml")
         Dim sConfigText As String = File.ReadAllText(sConfigFile)
-        Dim sOld As String = SetConfig(ConfigKeys.Backup, "1")
+        Dim sOld As String = TestEnv.SetConfig(ConfigKeys.Backup, "1")
         Try
             Using f As New frmSetting
                 f.Show()
@@ -144,7 +135,7 @@ Public Class MaintenanceTests
             ' The code backs the database up first and stops when that fails: no folder copy.
             Assert.Empty(Directory.GetFileSystemEntries(sDir))
         Finally
-            SetConfig(ConfigKeys.Backup, sOld)
+            TestEnv.SetConfig(ConfigKeys.Backup, sOld)
             File.WriteAllText(sConfigFile, sConfigText)
         End Try
     End Sub
@@ -389,7 +380,7 @@ Public Class MaintenanceTests
             Directory.CreateDirectory(Path.GetDirectoryName(sCsv))
             File.WriteAllText(sCsv, "フォント,代替" & vbCrLf)
         End If
-        Dim sOld As String = SetConfig(ConfigKeys.TextEditor, sEditor)
+        Dim sOld As String = TestEnv.SetConfig(ConfigKeys.TextEditor, sEditor)
         Try
             Using f As New frmMenteMenu
                 f.Show()
@@ -402,7 +393,7 @@ Public Class MaintenanceTests
             Loop
             Assert.Equal(File.ReadAllText(sCsv), File.ReadAllText(Path.Combine(sDir, "seen.csv")))
         Finally
-            SetConfig(ConfigKeys.TextEditor, sOld)
+            TestEnv.SetConfig(ConfigKeys.TextEditor, sOld)
             If bMade Then File.Delete(sCsv)
         End Try
     End Sub

@@ -132,7 +132,7 @@ Public Class OrderEntryTests
 
     ''' <summary>Runs the step with a setting changed as an install would have it, then restores it.</summary>
     Friend Shared Sub WithConfig(sKey As String, sValue As String, stepDo As Action)
-        Dim dic = CType(GetType(clsXML).GetField("_dcConfigXML", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Dictionary(Of String, String))
+        Dim dic As Dictionary(Of String, String) = TestEnv.Config()
         Dim sOld As String = dic(sKey)
         dic(sKey) = sValue
         Try

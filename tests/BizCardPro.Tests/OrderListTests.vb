@@ -4,11 +4,6 @@ Imports System.Reflection
 ''' <summary>Issue 12: the order list (frmGenkoList) and what it reaches: searches, sorts, delete, replace, settings, exit, the Easy and Associa lists.</summary>
 Public Class OrderListTests
 
-    Friend Shared Sub SetConfig(sKey As String, sValue As String)
-        Dim dic As Dictionary(Of String, String) = GetType(clsXML).GetField("_dcConfigXML", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        dic(sKey) = sValue
-    End Sub
-
     ''' <summary>An order (tblMoskm) with its front (and back) rows; lMoskmID = lGenkoID = lID.</summary>
     Friend Shared Sub AddOrder(lID As Integer, sCompany As String, sSei As String, lNum As Integer, Optional iSide As Integer = 0)
         TestEnv.Sql("insert into tblMoskm (lMoskmID, lGenkoID, sMoskmKaisyaNm, sMoskmNameSei, lMoskmNum, lPrintSide, sOrderNo) values (" & lID & "," & lID & ",'" & sCompany & "','" & sSei & "'," & lNum & "," & iSide & ",'J12-" & lID & "')")
@@ -143,8 +138,8 @@ Public Class OrderListTests
             End Function
         Try
             For Each sMode As String In {"", "2", "AV"}
-                SetConfig(ConfigKeys.GenkoSearchMode, If(sMode = "AV", "", sMode))
-                SetConfig(ConfigKeys.AutoVerificationMode, If(sMode = "AV", "1", ""))
+                TestEnv.SetConfig(ConfigKeys.GenkoSearchMode, If(sMode = "AV", "", sMode))
+                TestEnv.SetConfig(ConfigKeys.AutoVerificationMode, If(sMode = "AV", "1", ""))
                 Using w As New DialogWatcher(h)
                     Ctl(Of Button)(f, "btnSearchDetail").PerformClick()
                 End Using
@@ -158,8 +153,8 @@ Public Class OrderListTests
                 End Select
             Next
         Finally
-            SetConfig(ConfigKeys.GenkoSearchMode, "")
-            SetConfig(ConfigKeys.AutoVerificationMode, "")
+            TestEnv.SetConfig(ConfigKeys.GenkoSearchMode, "")
+            TestEnv.SetConfig(ConfigKeys.AutoVerificationMode, "")
         End Try
         CloseList(f)
     End Sub
@@ -168,9 +163,9 @@ Public Class OrderListTests
     <Fact>
     Public Sub ShippingAndSideSorts_StartFromTheInitialConditionAndUseTheirOrder()
         TwoOrders()
-        SetConfig(ConfigKeys.Paspo_SortInitWhere, "sOrderNo like 'J12-%'")
-        SetConfig(ConfigKeys.Paspo_SortHaiso, "lMoskmID desc")
-        SetConfig(ConfigKeys.Paspo_SortSide, "lPrintSide, lMoskmID")
+        TestEnv.SetConfig(ConfigKeys.Paspo_SortInitWhere, "sOrderNo like 'J12-%'")
+        TestEnv.SetConfig(ConfigKeys.Paspo_SortHaiso, "lMoskmID desc")
+        TestEnv.SetConfig(ConfigKeys.Paspo_SortSide, "lPrintSide, lMoskmID")
         Dim f As New frmGenkoList
         Try
             f.Show()
@@ -183,7 +178,7 @@ Public Class OrderListTests
             Assert.Equal("120001,120002", Ids(dgv))
         Finally
             For Each sKey In {ConfigKeys.Paspo_SortInitWhere, ConfigKeys.Paspo_SortHaiso, ConfigKeys.Paspo_SortSide}
-                SetConfig(sKey, "")
+                TestEnv.SetConfig(sKey, "")
             Next
         End Try
         CloseList(f)
@@ -369,9 +364,9 @@ Public Class OrderListTests
         Dim sCounts As String = ""
         Dim ci As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
-        SetConfig(ConfigKeys.EasyMode, "1")
-        SetConfig(ConfigKeys.Lorsara_SeikyuCSV, "1")
-        SetConfig(ConfigKeys.Lorsara_SeikyuCSV_TransactionCode, "T1")
+        TestEnv.SetConfig(ConfigKeys.EasyMode, "1")
+        TestEnv.SetConfig(ConfigKeys.Lorsara_SeikyuCSV, "1")
+        TestEnv.SetConfig(ConfigKeys.Lorsara_SeikyuCSV_TransactionCode, "T1")
         Dim f As New frmGenkoList
         Try
             Using w As New DialogWatcher(Function(d)
@@ -394,7 +389,7 @@ Public Class OrderListTests
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = ci
             For Each sKey In {ConfigKeys.EasyMode, ConfigKeys.Lorsara_SeikyuCSV, ConfigKeys.Lorsara_SeikyuCSV_TransactionCode}
-                SetConfig(sKey, "")
+                TestEnv.SetConfig(sKey, "")
             Next
         End Try
         Assert.Equal("選択行数：2注文数：300", sCounts)
@@ -412,7 +407,7 @@ Public Class OrderListTests
         TestEnv.Sql("insert into tblDaicho (lGenkoID, sDenpyoNo, sNonyu, sSeikyu, dImportDate) values (120001,'D1','J12納入','J12請求','2024-05-01'),(120002,'D2','J12納入','J12納入','2024-05-01')")
         Dim sFile As String = Path.Combine(Path.GetTempPath(), "j12_" & Guid.NewGuid().ToString("N") & ".csv")
         Dim lstRows As New List(Of String)
-        SetConfig(ConfigKeys.Lordara_Mode, "1")
+        TestEnv.SetConfig(ConfigKeys.Lordara_Mode, "1")
         Dim f As New frmGenkoList
         Try
             Using w As New DialogWatcher(Function(d)
@@ -440,7 +435,7 @@ Public Class OrderListTests
                 lstRows.AddRange(w.Seen)
             End Using
         Finally
-            SetConfig(ConfigKeys.Lordara_Mode, "")
+            TestEnv.SetConfig(ConfigKeys.Lordara_Mode, "")
         End Try
         Assert.Equal("注文数：300", lstRows(0))
         Assert.Contains("MessageBoxForm:" & R.Msg_I_Export_Success, lstRows)

@@ -48,13 +48,6 @@ Public Class OutputPrintTests
         Next
     End Sub
 
-    Private Shared Function lf_Config(sKey As String, sValue As String) As String
-        Dim dic = CType(GetType(clsXML).GetField("_dcConfigXML", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Dictionary(Of String, String))
-        Dim sOld As String = gf_Config_Get(sKey)
-        dic(sKey) = sValue
-        Return sOld
-    End Function
-
     Private Shared Function lf_Rows(sTable As String, sWhere As String) As DataRowCollection
         Dim c As New clsDataTable(sTable, Nothing)
         c.DBSelect(sWhere, "", Nothing, 0, False)
@@ -144,7 +137,7 @@ Public Class OutputPrintTests
         lf_Orders(100)
         Dim sOut As String = IO.Path.Combine(IO.Path.GetTempPath(), "j14pdf" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(sOut)
-        Dim sOld As String = lf_Config(ConfigKeys.PDFOutputFolder, sOut)
+        Dim sOld As String = TestEnv.SetConfig(ConfigKeys.PDFOutputFolder, sOut)
         Try
             Dim fList As frmGenkoList = lf_List()
             lf_Button(fList, "btnPreview").PerformClick()
@@ -157,7 +150,7 @@ Public Class OutputPrintTests
             Assert.Empty(lf_Files(sSpool))
             Assert.Single(lf_Rows("tblRirekiMoskm", "lMoskmID=140001"))
         Finally
-            lf_Config(ConfigKeys.PDFOutputFolder, sOld)
+            TestEnv.SetConfig(ConfigKeys.PDFOutputFolder, sOld)
         End Try
     End Sub
 
@@ -181,8 +174,8 @@ Public Class OutputPrintTests
     <Fact>
     Public Sub J44_DefaultPrinter_SavedPerKind_AndAMissingPrinterCancelsTheRun()
         lf_Orders(100)
-        Dim sOld1 As String = lf_Config(ConfigKeys.SetAutoPrinter, "1")
-        Dim sOld2 As String = lf_Config(ConfigKeys.WithNoAcrobatPrintDialog, "1")
+        Dim sOld1 As String = TestEnv.SetConfig(ConfigKeys.SetAutoPrinter, "1")
+        Dim sOld2 As String = TestEnv.SetConfig(ConfigKeys.WithNoAcrobatPrintDialog, "1")
         Try
             ' A printer saved for business cards that this machine doesn't have: the run asks (frmSelectPrinter), and no choice cancels it.
             IO.File.WriteAllText(TestEnv.BinDir & "DefaultPrinter.xml", "<?xml version=""1.0"" encoding=""utf-8""?><DefaultPrinter><Setting><cbPrinterNameCard>j14-none</cbPrinterNameCard></Setting></DefaultPrinter>")
@@ -200,8 +193,8 @@ Public Class OutputPrintTests
             Assert.Contains(lstSet, Function(s) s.StartsWith("frmSetDefaultPrinter:"))
             Assert.Contains("<cbPrinterNameCard", IO.File.ReadAllText(TestEnv.BinDir & "DefaultPrinter.xml"))
         Finally
-            lf_Config(ConfigKeys.SetAutoPrinter, sOld1)
-            lf_Config(ConfigKeys.WithNoAcrobatPrintDialog, sOld2)
+            TestEnv.SetConfig(ConfigKeys.SetAutoPrinter, sOld1)
+            TestEnv.SetConfig(ConfigKeys.WithNoAcrobatPrintDialog, sOld2)
         End Try
     End Sub
 
@@ -243,7 +236,7 @@ Public Class OutputPrintTests
     Public Sub J55_PbsEnvelope_MadeFromTheWebOrder_ForEachHundredCopies()
         lf_Orders(200)
         TestEnv.Sql("insert into tblEPOCH (lMoskmID, lOrderNo, sShohinName, lOrderNum, sNonyuBusho, sNonyuAdd1, sNonyuTanto, sW_BusinessSei, sW_BusinessMei) values (140001, '9140001', '名刺≪両面≫', 2, '総務部', '東京都千代田区', '担当', '名刺', '一郎')")
-        Dim sOld As String = lf_Config(ConfigKeys.PBS, "1")
+        Dim sOld As String = TestEnv.SetConfig(ConfigKeys.PBS, "1")
         Try
             Dim fList As frmGenkoList = lf_List()
             Dim lstSeen As List(Of String) = lf_Output(fList, Sub(f) f.chkPDFPrint.Checked = True, "btnPBSEnvelop")
@@ -254,7 +247,7 @@ Public Class OutputPrintTests
             Assert.Single(lf_Files(sSpool))
             Assert.True(IO.File.Exists(sWork & "PrintInfo_9140001.jpg"))
         Finally
-            lf_Config(ConfigKeys.PBS, sOld)
+            TestEnv.SetConfig(ConfigKeys.PBS, sOld)
         End Try
     End Sub
 

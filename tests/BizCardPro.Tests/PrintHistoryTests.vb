@@ -95,7 +95,7 @@ Public Class PrintHistoryTests
         TwoEntries()
         TestEnv.Sql("delete from tblPriceTable where lMoskmNum between 120000 and 129999")
         TestEnv.Sql("insert into tblPriceTable (lMoskmNum, lPriceKatamen, lPriceRyomen) values (120100, 1500, 2500), (120200, 3000, 4000)")
-        OrderListTests.SetConfig(ConfigKeys.Selralin_RirekiShukei, "1")
+        TestEnv.SetConfig(ConfigKeys.Selralin_RirekiShukei, "1")
         Try
             Dim p As frmPrintHistory = OpenHistory()
             Assert.True(p.btnShukeiCSV.Visible)
@@ -107,7 +107,7 @@ Public Class PrintHistoryTests
             Dim sCost As String() = File.ReadAllLines(gf_File_Rename(sFile, "_cost", True))
             Assert.Equal({"No,枚数,原価", "0001-S120102,120200,4000", "0002-S120101,120100,1500"}, sCost.Select(Function(s) s.TrimStart(ChrW(&HFEFF))))
         Finally
-            OrderListTests.SetConfig(ConfigKeys.Selralin_RirekiShukei, "")
+            TestEnv.SetConfig(ConfigKeys.Selralin_RirekiShukei, "")
         End Try
     End Sub
 

@@ -12,7 +12,7 @@ Public Class ReportCsvTests
 
     ''' <summary>Sets config values in memory; each test puts them back.</summary>
     Private Sub Cfg(ParamArray kv() As String)
-        Dim dic = CType(GetType(clsXML).GetField("_dcConfigXML", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Dictionary(Of String, String))
+        Dim dic As Dictionary(Of String, String) = TestEnv.Config()
         For i As Integer = 0 To kv.Length - 1 Step 2
             If Not _dicOld.ContainsKey(kv(i)) Then _dicOld(kv(i)) = If(dic.ContainsKey(kv(i)), dic(kv(i)), Nothing)
             dic(kv(i)) = kv(i + 1)
@@ -20,7 +20,7 @@ Public Class ReportCsvTests
     End Sub
 
     Private Sub RestoreCfg()
-        Dim dic = CType(GetType(clsXML).GetField("_dcConfigXML", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Dictionary(Of String, String))
+        Dim dic As Dictionary(Of String, String) = TestEnv.Config()
         For Each kv In _dicOld
             If kv.Value Is Nothing Then dic.Remove(kv.Key) Else dic(kv.Key) = kv.Value
         Next

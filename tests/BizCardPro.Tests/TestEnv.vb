@@ -49,6 +49,18 @@ Public Module TestEnv
         Return t.GetMethod(sName, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).Invoke(Nothing, args)
     End Function
 
+    ''' <summary>The program's in-memory settings (clsXML's dictionary).</summary>
+    Public Function Config() As Dictionary(Of String, String)
+        Return GetType(clsXML).GetField("_dcConfigXML", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+    End Function
+
+    ''' <summary>Sets one in-memory setting and returns the old value.</summary>
+    Public Function SetConfig(sKey As String, sValue As String) As String
+        Dim sOld As String = gf_Config_Get(sKey)
+        Config()(sKey) = sValue
+        Return sOld
+    End Function
+
     Public Function GetField(o As Object, sName As String) As Object
         Return o.GetType().GetField(sName, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(o)
     End Function
