@@ -44,6 +44,21 @@ Public Class ImportTests
         Assert.True(clsXML.LoadConfig())
     End Sub
 
+    ''' <summary>Keeps the main window open, its background work running, until the query gives sValue (a minute at most), then stops it.</summary>
+    Friend Shared Sub MainWindowUntil(sSql As String, sValue As String)
+        Dim f As New frmGenkoList
+        f.Show()
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do Until Scalar(sSql) = sValue OrElse sw.ElapsedMilliseconds > 60000
+            Application.DoEvents()
+            Threading.Thread.Sleep(300)
+        Loop
+        f.BackGroundRecieveStartTime("", False)
+        Using w As New DialogWatcher()
+            f.Close()
+        End Using
+    End Sub
+
     ''' <summary>Clicks one of the main window's import controls, answering its dialogs with the handler.</summary>
     Friend Shared Function ImportFromMainWindow(click As Action(Of frmGenkoList), handler As Func(Of Form, Boolean)) As List(Of String)
         Dim f As New frmGenkoList
@@ -233,17 +248,7 @@ Public Class ImportTests
         Dim sDir As String = NewDir("auto")
         Using New ConfigKept()
             SetConfig("AutoCSVImport", AutoImportSetting(sDir, "AutoImport", "1", "ImportTime", Format(Now, "HH:mm") & "|" & Format(Now.AddMinutes(1), "HH:mm")))
-            Dim f As New frmGenkoList
-            f.Show()
-            Dim sw As Stopwatch = Stopwatch.StartNew()
-            Do Until Scalar("select count(*) as v from tblMoskm where sOrderNo like 'J16A%'") = "2" OrElse sw.ElapsedMilliseconds > 60000
-                Application.DoEvents()
-                Threading.Thread.Sleep(300)
-            Loop
-            f.BackGroundRecieveStartTime("", False)
-            Using w As New DialogWatcher()
-                f.Close()
-            End Using
+            MainWindowUntil("select count(*) as v from tblMoskm where sOrderNo like 'J16A%'", "2")
         End Using
         Assert.Equal("カブシキガイシャ見本", Scalar("select g.sKaisyaNm as v from tblMoskm m join tblGenko g on g.lGenkoID=m.lGenkoID where m.sOrderNo='J16A1'"))
         Assert.False(File.Exists(sDir & "auto.csv"))

@@ -145,17 +145,7 @@ Public Class MailTests
         MailServer(MakeMail(NewDir(), "J16M2"))
         Using New ImportTests.ConfigKept()
             PopConfig("AutoRecv", "1", "AutoRecieveType", "1", "AutoRecieveTime", Format(Now, "HH:mm") & "|" & Format(Now.AddMinutes(1), "HH:mm"))
-            Dim f As New frmGenkoList
-            f.Show()
-            Dim sw As Stopwatch = Stopwatch.StartNew()
-            Do Until ImportTests.Scalar("select count(*) as v from tblMoskm where sOrderNo='J16M2'") = "1" OrElse sw.ElapsedMilliseconds > 60000
-                Application.DoEvents()
-                Threading.Thread.Sleep(300)
-            Loop
-            f.BackGroundRecieveStartTime("", False)
-            Using w As New DialogWatcher()
-                f.Close()
-            End Using
+            ImportTests.MainWindowUntil("select count(*) as v from tblMoskm where sOrderNo='J16M2'", "1")
         End Using
         Assert.Equal("メール商事株式会社", ImportTests.Scalar("select g.sKaisyaNm as v from tblMoskm m join tblGenko g on g.lGenkoID=m.lGenkoID where m.sOrderNo='J16M2'"))
     End Sub
