@@ -68,12 +68,13 @@ Public Class OutputPrintTests
         Return DirectCast(GetAllControls(f).First(Function(c) c.Name = sName), Button)
     End Function
 
-    ''' <summary>The main window listing this test's orders (as a search for them would).</summary>
+    ''' <summary>The main window listing this test's orders in ID order (as a search for them would; unsorted, PostgreSQL's row order varies).</summary>
     Private Shared Function lf_List() As frmGenkoList
         Dim fList As New frmGenkoList
         fList.Show()
         Application.DoEvents()
         fList.GetType().GetField("_sWhere", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(fList, "lMoskmID between 140000 and 149999")
+        fList.GetType().GetField("_sSort", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(fList, "lMoskmID")
         fList.ListRefreshProc()
         Return fList
     End Function
