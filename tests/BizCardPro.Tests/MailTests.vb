@@ -86,7 +86,7 @@ Public Class MailTests
         Do Until File.Exists(Path.Combine(sDir, "stubs/TKMP/mailserver.sh"))
             sDir = Path.GetDirectoryName(sDir.TrimEnd("/"c))
         Loop
-        For Each sOld As String In {"new", "cur"}.SelectMany(Function(s) Directory.GetFiles("/var/tmp/bizcardpro-mail/mail/bizcardpro/" & s).AsEnumerable())
+        For Each sOld As String In {"new", "cur"}.Select(Function(s) "/var/tmp/bizcardpro-mail/mail/bizcardpro/" & s).Where(Function(s) Directory.Exists(s)).SelectMany(Function(s) Directory.GetFiles(s))
             File.Delete(sOld)
         Next
         Dim p As Process = Process.Start("bash", """" & Path.Combine(sDir, "stubs/TKMP/mailserver.sh") & """ " & String.Join(" ", sMails))
