@@ -43,7 +43,7 @@ Partial Public Class frmOutput
         _lstButtonLocate.Add(btnOutputCSV.Left)
         If gf_Config_Get(ConfigKeys.PBS) = "1" Then _lstButtonLocate.Add(btnPBSEnvelop.Left)
         If gf_Config_Get(ConfigKeys.SetAutoPrinter) = "1" Then _lstButtonLocate.Add(btnSetDefaultPrinter.Left)
-        If gf_Config_Get(ConfigKeys.Print_BenrinetPrint) = "1" Then _lstButtonLocate.Add(btnQuavelinPrint.Left)
+        If gf_Config_Get(ConfigKeys.Print_BenrinetPrint) = "1" Then _lstButtonLocate.Add(btnBenrinetPrint.Left)
         fDummy = ParentForm
     End Sub
 

@@ -442,7 +442,7 @@ Partial Public Class frmOutput
         btnPBSEnvelop.Visible = False
         '自動設定
         btnSetDefaultPrinter.Visible = False
-        btnQuavelinPrint.Visible = False
+        btnBenrinetPrint.Visible = False
         lblOutputName.Text = strOutputName
         Select Case strOutputName
             Case My.Resources.Column_Output_Print
@@ -466,9 +466,9 @@ Partial Public Class frmOutput
                 btnOutputReport.Visible = True
                 btnOutputReport.Left = _lstButtonLocate(0)
                 If gf_Config_Get(ConfigKeys.Print_BenrinetPrint) = "1" Then
-                    btnQuavelinPrint.Visible = True
-                    btnQuavelinPrint.Left = _lstButtonLocate(1)
-                    btnQuavelinPrint.Text = gf_Config_Get(ConfigKeys.Print_BenrinetPrintTitle)
+                    btnBenrinetPrint.Visible = True
+                    btnBenrinetPrint.Left = _lstButtonLocate(1)
+                    btnBenrinetPrint.Text = gf_Config_Get(ConfigKeys.Print_BenrinetPrintTitle)
                 End If
             Case My.Resources.Column_Output_Meisai
                 pnMeisai.Visible = True

@@ -606,7 +606,7 @@ Partial Public Class frmOutput
 #End Region
 
 #Region "●処理 ボタン処理 ●べんりねっと帳票出力ボタン"
-    Private Sub btnQuavelinPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuavelinPrint.Click
+    Private Sub btnQuavelinPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBenrinetPrint.Click
 
         clsLog.info("START")
         clsLog.info("Me.chkNohin.Checked=" & chkNohin.Checked)

@@ -86,7 +86,7 @@ Partial Class frmOutput
         Me.btnOutputReport = New AsysExtendControl.AecButton()
         Me.pnFooter = New AsysExtendControl.AecPanel()
         Me.pnMenu = New AsysExtendControl.AecPanel()
-        Me.btnQuavelinPrint = New AsysExtendControl.AecButton()
+        Me.btnBenrinetPrint = New AsysExtendControl.AecButton()
         Me.cmdPrinter = New AsysExtendControl.AecComboBox()
         Me.btnSetDefaultPrinter = New AsysExtendControl.AecButton()
         Me.btnPBSEnvelop = New AsysExtendControl.AecButton()
@@ -1437,7 +1437,7 @@ Partial Class frmOutput
         Me.pnMenu.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.pnMenu.BackColor = System.Drawing.Color.FromArgb(CType(CType(52, Byte), Integer), CType(CType(55, Byte), Integer), CType(CType(54, Byte), Integer))
-        Me.pnMenu.Controls.Add(Me.btnQuavelinPrint)
+        Me.pnMenu.Controls.Add(Me.btnBenrinetPrint)
         Me.pnMenu.Controls.Add(Me.cmdPrinter)
         Me.pnMenu.Controls.Add(Me.btnSetDefaultPrinter)
         Me.pnMenu.Controls.Add(Me.btnPBSEnvelop)
@@ -1452,25 +1452,25 @@ Partial Class frmOutput
         Me.pnMenu.TabIndex = 11
         Me.pnMenu.ToolTipText = ""
         '
-        'btnQuavelinPrint
+        'btnBenrinetPrint
         '
-        Me.btnQuavelinPrint.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnQuavelinPrint.BackColor = System.Drawing.Color.Transparent
-        Me.btnQuavelinPrint.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(52, Byte), Integer), CType(CType(55, Byte), Integer), CType(CType(54, Byte), Integer))
-        Me.btnQuavelinPrint.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.btnQuavelinPrint.Font = New System.Drawing.Font("メイリオ", 9.0!)
-        Me.btnQuavelinPrint.ForeColor = System.Drawing.Color.White
-        Me.btnQuavelinPrint.Image = My.Resources.Resources.icon_print
-        Me.btnQuavelinPrint.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.btnQuavelinPrint.Location = New System.Drawing.Point(270, 7)
-        Me.btnQuavelinPrint.Name = "btnQuavelinPrint"
-        Me.btnQuavelinPrint.Size = New System.Drawing.Size(60, 56)
-        Me.btnQuavelinPrint.TabIndex = 52
-        Me.btnQuavelinPrint.Text = "べんり"
-        Me.btnQuavelinPrint.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.btnQuavelinPrint.ToolTipText = ""
-        Me.btnQuavelinPrint.UseVisualStyleBackColor = False
-        Me.btnQuavelinPrint.Visible = False
+        Me.btnBenrinetPrint.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnBenrinetPrint.BackColor = System.Drawing.Color.Transparent
+        Me.btnBenrinetPrint.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(52, Byte), Integer), CType(CType(55, Byte), Integer), CType(CType(54, Byte), Integer))
+        Me.btnBenrinetPrint.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnBenrinetPrint.Font = New System.Drawing.Font("メイリオ", 9.0!)
+        Me.btnBenrinetPrint.ForeColor = System.Drawing.Color.White
+        Me.btnBenrinetPrint.Image = My.Resources.Resources.icon_print
+        Me.btnBenrinetPrint.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btnBenrinetPrint.Location = New System.Drawing.Point(270, 7)
+        Me.btnBenrinetPrint.Name = "btnBenrinetPrint"
+        Me.btnBenrinetPrint.Size = New System.Drawing.Size(60, 56)
+        Me.btnBenrinetPrint.TabIndex = 52
+        Me.btnBenrinetPrint.Text = "べんり"
+        Me.btnBenrinetPrint.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnBenrinetPrint.ToolTipText = ""
+        Me.btnBenrinetPrint.UseVisualStyleBackColor = False
+        Me.btnBenrinetPrint.Visible = False
         '
         'cmdPrinter
         '

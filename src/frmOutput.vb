@@ -19,6 +19,7 @@ Partial Public Class frmOutput
     Friend WithEvents lblLabelPrintComment2 As AecLabel
     Friend WithEvents chkAddJobNo As AecCheckBox
     Friend WithEvents chkStrKPrint As AecCheckBox
+    Friend WithEvents btnBenrinetPrint As AecButton
 
     Private _cOffset As clsDataTable
     Private _GenkoListSort As String

@@ -199,20 +199,22 @@ Public Class ReportCsvTests
         Try
             Cfg("Print.BenrinetPrint", "1")
             Dim f As frmOutput = OpenOutput(R.Column_Output_Nohin)
-            Assert.True(f.btnQuavelinPrint.Visible)
-            Assert.Equal("べんり", f.btnQuavelinPrint.Text)
+            Assert.True(f.btnBenrinetPrint.Visible)
+            Assert.Equal("べんり", f.btnBenrinetPrint.Text)
             f.chkNohin.Checked = True
-            f.chkJyuryo.Checked = False
-            Assert.Contains("MessageBoxForm:" & R.Msg_I_Report_Success, Click(f, f.btnQuavelinPrint))
+            f.chkJyuryo.Checked = True
+            Assert.Contains("MessageBoxForm:" & R.Msg_I_Report_Success, Click(f, f.btnBenrinetPrint))
         Finally
             RestoreCfg()
         End Try
-        Using wb = Book("納品書quavelin.xlsx", dtFrom)
-            Dim ws = wb.Worksheet(1)
-            Assert.Equal("150004,150003,150002,150001", Col(ws, "B"))
-            Assert.Equal(XLDataType.Number, ws.Cell("G10").DataType)
-            Assert.Equal({"1/1", "350"}, {"K1", "G28"}.Select(Function(a) ws.Cell(a).GetString()))
-        End Using
+        For Each sBook As String In {"納品書quavelin.xlsx", "受領書quavelin.xlsx"}
+            Using wb = Book(sBook, dtFrom)
+                Dim ws = wb.Worksheet(1)
+                Assert.Equal("150004,150003,150002,150001", Col(ws, "B"))
+                Assert.Equal(XLDataType.Number, ws.Cell("G10").DataType)
+                Assert.Equal({"1/1", "350"}, {"K1", "G28"}.Select(Function(a) ws.Cell(a).GetString()))
+            End Using
+        Next
     End Sub
 
     <Fact>
