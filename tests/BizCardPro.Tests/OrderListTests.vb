@@ -362,8 +362,6 @@ Public Class OrderListTests
         TestEnv.Sql("insert into tblDaicho (lGenkoID, sHinmeiCode, sGenkaCode) values (120001,'HM','GK'),(120002,'HM','GK')")
         Dim sFile As String = Path.Combine(Path.GetTempPath(), "j12_" & Guid.NewGuid().ToString("N") & ".csv")
         Dim sCounts As String = ""
-        Dim ci As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
         TestEnv.SetConfig(ConfigKeys.EasyMode, "1")
         TestEnv.SetConfig(ConfigKeys.Lorsara_SeikyuCSV, "1")
         TestEnv.SetConfig(ConfigKeys.Lorsara_SeikyuCSV_TransactionCode, "T1")
@@ -387,7 +385,6 @@ Public Class OrderListTests
                 Application.DoEvents()
             End Using
         Finally
-            Threading.Thread.CurrentThread.CurrentCulture = ci
             For Each sKey In {ConfigKeys.EasyMode, ConfigKeys.Lorsara_SeikyuCSV, ConfigKeys.Lorsara_SeikyuCSV_TransactionCode}
                 TestEnv.SetConfig(sKey, "")
             Next
@@ -404,7 +401,8 @@ Public Class OrderListTests
     <Fact>
     Public Sub AssociaList_OpensAtStart_SearchesUnprintedAndWritesTheHeaderCsv()
         TwoOrders()
-        TestEnv.Sql("insert into tblDaicho (lGenkoID, sDenpyoNo, sNonyu, sSeikyu, dImportDate) values (120001,'D1','J12納入','J12請求','2024-05-01'),(120002,'D2','J12納入','J12納入','2024-05-01')")
+        ' D1 is checked (検品日 set); D2 keeps the "not done" date 1980-01-01.
+        TestEnv.Sql("insert into tblDaicho (lGenkoID, sDenpyoNo, sNonyu, sSeikyu, dImportDate, dKenpin) values (120001,'D1','J12納入','J12請求','2024-05-01','2024-05-02'),(120002,'D2','J12納入','J12納入','2024-05-01','1980-01-01')")
         Dim sFile As String = Path.Combine(Path.GetTempPath(), "j12_" & Guid.NewGuid().ToString("N") & ".csv")
         Dim lstRows As New List(Of String)
         TestEnv.SetConfig(ConfigKeys.Lordara_Mode, "1")
@@ -443,8 +441,8 @@ Public Class OrderListTests
         Assert.StartsWith("伝票No,行No,注文No", sLines(0).TrimStart(ChrW(&HFEFF)))
         Assert.Equal(3, sLines.Length)
         ' Both orders share the list's sort keys, so their order is not fixed.
-        Assert.Contains(sLines, Function(l) l.StartsWith("""D1"",0,""J12-120001"""))
-        Assert.Contains(sLines, Function(l) l.StartsWith("""D2"",0,""J12-120002"""))
+        Assert.Contains(sLines, Function(l) l.StartsWith("""D1"",0,""J12-120001"",""○"","""","))
+        Assert.Contains(sLines, Function(l) l.StartsWith("""D2"",0,""J12-120002"","""","""","))
         CloseList(f)
     End Sub
 
