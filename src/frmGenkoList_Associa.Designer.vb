@@ -34,6 +34,9 @@ Partial Class frmGenkoList_Associa
         Me.btnOutput = New AsysExtendControl.AecButton()
         Me.btnCSVHeader = New AsysExtendControl.AecButton()
         Me.btnNohinSeikyu = New AsysExtendControl.AecButton()
+        Me.btnNohinList = New AsysExtendControl.AecButton()
+        Me.btnAtena = New AsysExtendControl.AecButton()
+        Me.btnOutputNohin = New AsysExtendControl.AecButton()
         Me.btnGenkoListNormal = New AsysExtendControl.AecButton()
         Me.btnDelete = New AsysExtendControl.AecButton()
         CType(Me.dgvList, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -129,6 +132,9 @@ Partial Class frmGenkoList_Associa
         Me.pnMenu.Controls.Add(Me.btnOutput)
         Me.pnMenu.Controls.Add(Me.btnCSVHeader)
         Me.pnMenu.Controls.Add(Me.btnNohinSeikyu)
+        Me.pnMenu.Controls.Add(Me.btnNohinList)
+        Me.pnMenu.Controls.Add(Me.btnAtena)
+        Me.pnMenu.Controls.Add(Me.btnOutputNohin)
         Me.pnMenu.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.pnMenu.Location = New System.Drawing.Point(0, 0)
         Me.pnMenu.Name = "pnMenu"
@@ -226,6 +232,60 @@ Partial Class frmGenkoList_Associa
         Me.btnNohinSeikyu.ToolTipText = Nothing
         Me.btnNohinSeikyu.UseVisualStyleBackColor = False
         '
+        'btnNohinList
+        '
+        Me.btnNohinList.BackColor = System.Drawing.Color.Transparent
+        Me.btnNohinList.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(52, Byte), Integer), CType(CType(55, Byte), Integer), CType(CType(56, Byte), Integer))
+        Me.btnNohinList.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnNohinList.Font = New System.Drawing.Font("メイリオ", 9.0!)
+        Me.btnNohinList.ForeColor = System.Drawing.Color.White
+        Me.btnNohinList.Image = My.Resources.Resources.icon_print
+        Me.btnNohinList.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btnNohinList.Location = New System.Drawing.Point(6, 322)
+        Me.btnNohinList.Name = "btnNohinList"
+        Me.btnNohinList.Size = New System.Drawing.Size(86, 56)
+        Me.btnNohinList.TabIndex = 5
+        Me.btnNohinList.Text = "納品一覧"
+        Me.btnNohinList.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnNohinList.ToolTipText = Nothing
+        Me.btnNohinList.UseVisualStyleBackColor = False
+        '
+        'btnAtena
+        '
+        Me.btnAtena.BackColor = System.Drawing.Color.Transparent
+        Me.btnAtena.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(52, Byte), Integer), CType(CType(55, Byte), Integer), CType(CType(56, Byte), Integer))
+        Me.btnAtena.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnAtena.Font = New System.Drawing.Font("メイリオ", 9.0!)
+        Me.btnAtena.ForeColor = System.Drawing.Color.White
+        Me.btnAtena.Image = My.Resources.Resources.icon_print
+        Me.btnAtena.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btnAtena.Location = New System.Drawing.Point(6, 384)
+        Me.btnAtena.Name = "btnAtena"
+        Me.btnAtena.Size = New System.Drawing.Size(86, 56)
+        Me.btnAtena.TabIndex = 6
+        Me.btnAtena.Text = "宛名印刷"
+        Me.btnAtena.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnAtena.ToolTipText = Nothing
+        Me.btnAtena.UseVisualStyleBackColor = False
+        '
+        'btnOutputNohin
+        '
+        Me.btnOutputNohin.BackColor = System.Drawing.Color.Transparent
+        Me.btnOutputNohin.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(52, Byte), Integer), CType(CType(55, Byte), Integer), CType(CType(56, Byte), Integer))
+        Me.btnOutputNohin.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnOutputNohin.Font = New System.Drawing.Font("メイリオ", 9.0!)
+        Me.btnOutputNohin.ForeColor = System.Drawing.Color.White
+        Me.btnOutputNohin.Image = My.Resources.Resources.icon_print
+        Me.btnOutputNohin.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btnOutputNohin.Location = New System.Drawing.Point(6, 446)
+        Me.btnOutputNohin.Name = "btnOutputNohin"
+        Me.btnOutputNohin.Size = New System.Drawing.Size(86, 56)
+        Me.btnOutputNohin.TabIndex = 7
+        Me.btnOutputNohin.Text = "納品明細"
+        Me.btnOutputNohin.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnOutputNohin.ToolTipText = Nothing
+        Me.btnOutputNohin.UseVisualStyleBackColor = False
+        '
         'btnGenkoListNormal
         '
         Me.btnGenkoListNormal.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -285,6 +345,9 @@ Partial Class frmGenkoList_Associa
     Friend WithEvents btnOutput As AsysExtendControl.AecButton
     Friend WithEvents btnCSVHeader As AsysExtendControl.AecButton
     Friend WithEvents btnNohinSeikyu As AsysExtendControl.AecButton
+    Friend WithEvents btnNohinList As AsysExtendControl.AecButton
+    Friend WithEvents btnAtena As AsysExtendControl.AecButton
+    Friend WithEvents btnOutputNohin As AsysExtendControl.AecButton
     Friend WithEvents btnGenkoListNormal As AsysExtendControl.AecButton
     Friend WithEvents btnDelete As AsysExtendControl.AecButton
 End Class

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' 案件集計一覧（Lordara）。台帳付きの名刺一覧（DAICHO_MSD、ViewListType.GenkoMain_Associa）を表示し、
-''' frmSearch_Lordara の種別ごとに検索・ヘッダCSV出力・納品書請求書作成を行う。
+''' frmSearch_Lordara の種別ごとに検索・ヘッダCSV出力・納品書請求書作成・納品書一覧リスト・宛名印刷・納品明細出力を行う。
 ''' 編集と出力は _fOwner.fDummy を使うので、frmGenkoList を Owner にして表示すること。
 ''' </summary>
 Public Class frmGenkoList_Associa
@@ -138,9 +138,9 @@ Public Class frmGenkoList_Associa
 #Region "Lordara出力"
     ''' <summary>
     ''' frmSearch_Lordara で条件を指定し、対象データを取得する。キャンセル・該当なしは Nothing。
-    ''' bNohin / bSeikyu には画面で指定した納品書・請求書の作成有無を返す。
+    ''' bNohin / bSeikyu には画面で指定した納品書・請求書の作成有無、sDateFrom / sDateTo には処理日を返す。
     ''' </summary>
-    Private Function lf_Lordara_GetData(ByVal iType As frmSearch_Lordara.emButtonType, ByVal sTable As String, Optional ByRef bNohin As Boolean = False, Optional ByRef bSeikyu As Boolean = False) As clsDataTable
+    Private Function lf_Lordara_GetData(ByVal iType As frmSearch_Lordara.emButtonType, ByVal sTable As String, Optional ByRef bNohin As Boolean = False, Optional ByRef bSeikyu As Boolean = False, Optional ByRef sDateFrom As String = "", Optional ByRef sDateTo As String = "") As clsDataTable
         Dim cData As clsDataTable = Nothing
 
         Using frmSearch As New frmSearch_Lordara(iType)
@@ -148,6 +148,8 @@ Public Class frmGenkoList_Associa
             If frmSearch._bOK Then
                 bNohin = frmSearch._bNohin
                 bSeikyu = frmSearch._bSeikyu
+                sDateFrom = frmSearch._sDateFrom
+                sDateTo = frmSearch._sDateTo
                 cData = New clsDataTable(sTable, Nothing)
                 cData.DBSelect(SearchData_SetWhere(frmSearch._sMakeSearchStr, True), frmSearch._sMakeSortStr, Nothing, 0, True)
                 If cData.TableValue.Rows.Count = 0 Then
@@ -202,6 +204,43 @@ Public Class frmGenkoList_Associa
         End If
         Me.Cursor = Cursors.Default
 
+        If bRet Then
+            ShowMessage("I", My.Resources.Msg_I_Report_Success, "")
+        Else
+            ShowMessage("E", My.Resources.Msg_E_Report_Fail, "")
+        End If
+    End Sub
+
+    '納品書一覧リスト・宛名印刷・納品明細出力（種別ごとのテンプレートと ReportLordara_* セクションで作成）
+    Private Sub btnLordaraReport_Click(sender As Object, e As EventArgs) Handles btnNohinList.Click, btnAtena.Click, btnOutputNohin.Click
+        Dim iType As frmSearch_Lordara.emButtonType = frmSearch_Lordara.emButtonType.eNohinList
+        Dim sFileName As String = C_FILE_Lordara_NohinList
+        Dim sSection As String = "ReportLordara_NohinList."
+        Dim sDateFrom As String = ""
+        Dim sDateTo As String = ""
+        If sender Is btnAtena Then
+            iType = frmSearch_Lordara.emButtonType.eAtena
+            sFileName = C_FILE_Lordara_Atena
+            sSection = "ReportLordara_Atena."
+        ElseIf sender Is btnOutputNohin Then
+            iType = frmSearch_Lordara.emButtonType.eOutputNohinList
+            sFileName = C_FILE_Lordara_OutputNohin
+            sSection = "ReportLordara_OutputNohin."
+        End If
+        Dim cData As clsDataTable = lf_Lordara_GetData(iType, C_VIEW_DAICHO_MSD, , , sDateFrom, sDateTo)
+        If cData Is Nothing Then Exit Sub
+
+        ' ヘッダのセル。処理日は OutputNohin だけにあり、セルの無いキー（""）は SetHeaderRow が書かない
+        Dim dicHead As New Dictionary(Of String, String)
+        dicHead(gf_Config_Get(sSection & "Date")) = Now.ToLongDateString()
+        dicHead(gf_Config_Get(sSection & "ShoriDateFrom")) = sDateFrom
+        dicHead(gf_Config_Get(sSection & "ShoriDateTo")) = sDateTo
+
+        clsLog.info(sFileName & "　START")
+        Me.Cursor = Cursors.WaitCursor
+        Dim bRet As Boolean = gf_Report_LordaraMake(gf_FileFolder_Get(sFileName, False), sSection, cData, dicHead)
+        Me.Cursor = Cursors.Default
+        clsLog.info(sFileName & "　E N D 　結果：" & bRet)
         If bRet Then
             ShowMessage("I", My.Resources.Msg_I_Report_Success, "")
         Else

@@ -1900,6 +1900,61 @@ Module mdReport
 
     End Function
     ''' <summary>
+    ''' Lordara の納品書一覧リスト・宛名印刷・納品明細出力。sSection（"ReportLordara_NohinList." など）の
+    ''' キーでテンプレートに書き込む。RowEnd を越えるか RePageColumn の値が変わると次のシートに移る。
+    ''' </summary>
+    Public Function gf_Report_LordaraMake(sFileName As String, sSection As String, cMSD As clsDataTable, ByRef dicHeaderInfo As Dictionary(Of String, String)) As Boolean
+        Dim wBook As XLWorkbook = Nothing
+        Dim wBaseSheet As IXLWorksheet = Nothing
+        Dim wSheet As IXLWorksheet = Nothing
+        Dim dicDataRow As New Dictionary(Of String, String)
+        Dim lstRePageCol As New List(Of String)
+        Dim dicRePage As New Dictionary(Of String, String)
+        Dim dRow As DataRow
+        Dim iSheetNo As Integer = 1
+        Dim bRet As Boolean = True
+
+        clsLog.info("START")
+        clsLog.info("sFileName                 =" & sFileName)
+        clsLog.info("cMSD.TableValue.Rows.Count=" & cMSD.TableValue.Rows.Count)
+        '帳票テンプレートオープン
+        If Not OpenReportTemplate(sFileName, gf_Config_Get(sSection & "BaseSheetName"), wBook, wBaseSheet) Then
+            Return False
+        End If
+
+        SetColumnRow(dicDataRow, CInt(gf_Config_Get(sSection & "ColumnMax")), sSection & "Column", sSection & "ColumnDBName")
+        SetRePageColumn(gf_Config_Get(sSection & "RePageColumn"), lstRePageCol)
+
+        Dim iRowStart As Integer = CInt(gf_Config_Get(sSection & "RowStart"))
+        Dim iRowEnd As Integer = CInt(gf_Config_Get(sSection & "RowEnd"))
+        Dim iRow As Integer = iRowEnd + 1   '1行目でシートを追加する
+        'データ書込みループ
+        For Each dRow In cMSD.GetAllRows()
+            ' 改ページ（CheckRePage は前行の値を更新するので毎行呼ぶ）
+            If CheckRePage(dRow, dicRePage, lstRePageCol) Or iRow > iRowEnd Then
+                AddNewSheet(wBook, wBaseSheet, wSheet, iSheetNo)
+                SetHeaderRow(wSheet, dicHeaderInfo)
+                iRow = iRowStart
+            End If
+            SetDataRow(wSheet, dRow, dicDataRow, iRow)
+            iRow += 1
+        Next
+        '印刷エリア設定
+        ls_Report_PrintAfterSetting(wBook, iSheetNo, gf_Config_Get(sSection & "PrintArea"), gf_Config_Get(sSection & "BaseSheetName"))
+
+        '保存先ファイル名取得
+        Dim sSaveExcelFileName = gf_FileFolder_Get("work\", False) & System.DateTime.Now.ToString("yyyyMMddHHmmss") & System.IO.Path.GetFileName(sFileName)
+        clsLog.info("レポートファイル名：" & sSaveExcelFileName)
+        wBook.SaveAs(sSaveExcelFileName) 'EXCELオブジェクトをセーブ
+
+        If Not PDFExport(sSaveExcelFileName, gf_Config_Get(sSection & "PDFExport")) Then
+            bRet = False
+        End If
+
+        clsLog.info("E N D")
+        Return bRet
+    End Function
+    ''' <summary>
     ''' 宇宙納品書のバーコードをセット
     ''' </summary>
     ''' <param name="wSheet"></param>

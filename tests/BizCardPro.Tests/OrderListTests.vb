@@ -448,6 +448,54 @@ Public Class OrderListTests
         CloseList(f)
     End Sub
 
+    ' J33: 納品一覧 (type 3, by delivery date), 宛名印刷 (4) and 納品明細 (5, with the processing dates), each from its button
+    <Fact>
+    Public Sub AssociaList_DeliveryListAddressAndDeliveryDetails_WriteTheirWorkbooks_NoDataIsSaid()
+        TwoOrders()
+        TestEnv.Sql("insert into tblDaicho (lGenkoID, sDenpyoNo, sNonyu, dImportDate, dNoki, dMeishiPrint) values (120001,'D1','J12納入','2012-12-01','2012-12-12','2012-12-02'),(120002,'D2','J12納入','2012-12-01','2012-12-12','2012-12-02')")
+        Dim sDate As String = ""
+        Dim h As Func(Of Form, Boolean) = Function(d)
+                                              If Not TypeOf d Is frmSearch_Lordara Then Return False
+                                              Dim n = CType(d, frmSearch_Lordara)
+                                              n.txtComName.Text = "J12納入"
+                                              n.rbPrinted.Checked = True
+                                              n.txtDateFrom1.Text = If(sDate <> "", sDate, If(n._iType = 3, "2012/12/12", "2012/12/01"))
+                                              n.txtDateTo1.Text = If(n._iType = 3, "", "2012/12/02")
+                                              n.btnSearch.PerformClick()
+                                              Return True
+                                          End Function
+        Dim f As New frmGenkoList_Associa
+        f.Show()
+        Dim dtFrom As DateTime = Now
+        For Each btn As Button In {f.btnNohinList, f.btnAtena, f.btnOutputNohin}
+            Using w As New DialogWatcher(h)
+                btn.PerformClick()
+                Assert.Contains("MessageBoxForm:" & R.Msg_I_Report_Success, w.Seen)
+            End Using
+        Next
+        ' ClosedXML reads the date texts in as dates
+        Dim sToday As String = Now.Date.ToString()
+        Dim sCells As String() = {"B8", "C8", "D8", "G8", "B9", "C9", "D9", "G9"}
+        Dim sValues As String() = {"120001", "J12商事", "佐藤", "100", "120002", "J12商事", "鈴木", "200"}
+        Using wb = ReportCsvTests.Book("納品一覧表.xlsx", dtFrom)
+            Assert.Equal({"Sheet1"}, wb.Worksheets.Select(Function(ws) ws.Name))
+            Assert.Equal({sToday}.Concat(sValues), {"G2"}.Concat(sCells).Select(Function(a) wb.Worksheet(1).Cell(a).GetString()))
+        End Using
+        Using wb = ReportCsvTests.Book("出力納品リスト.xlsx", dtFrom)
+            Assert.Equal({sToday, #12/1/2012#.ToString(), #12/2/2012#.ToString()}.Concat(sValues), {"G2", "B3", "D3"}.Concat(sCells).Select(Function(a) wb.Worksheet(1).Cell(a).GetString()))
+        End Using
+        Using wb = ReportCsvTests.Book("宛名印刷.xlsx", dtFrom)
+            Assert.Equal({"J12納入", "佐藤", "J12納入", "鈴木", ""}, {"B1", "C1", "B2", "C2", "B3"}.Select(Function(a) wb.Worksheet(1).Cell(a).GetString()))
+        End Using
+        ' a search that finds nothing says so and writes nothing
+        sDate = "2011/01/01"
+        Using w As New DialogWatcher(h)
+            f.btnNohinList.PerformClick()
+            Assert.Equal("MessageBoxForm:" & R.Msg_I_Search_NonExist, w.Seen.Last())
+        End Using
+        f.btnGenkoListNormal.PerformClick()
+    End Sub
+
     ' rules the searches rest on (mdSearchString, SearchData_SetWhere)
     <Fact>
     Public Sub SearchConditions_AreBuiltQuotedAndKeepThePreviewRecordOut()

@@ -71,7 +71,7 @@ Public Class ReportCsvTests
     End Function
 
     ''' <summary>The workbook the last run saved in work\ (yyyyMMddHHmmss + template name).</summary>
-    Private Shared Function Book(sName As String, dtFrom As DateTime) As XLWorkbook
+    Friend Shared Function Book(sName As String, dtFrom As DateTime) As XLWorkbook
         Dim sFile As String = Directory.GetFiles(Path.Combine(TestEnv.BinDir, "work"), "*" & sName).
             Where(Function(x) File.GetLastWriteTime(x) >= dtFrom.AddSeconds(-1)).OrderBy(Function(x) File.GetLastWriteTime(x)).LastOrDefault()
         Assert.NotNull(sFile)
