@@ -4,7 +4,7 @@
 -- 原稿一覧: 1行/注文。表面は素の列名、裏面 (lPrintSide 1) は ura_ 付き。台帳 (Lordara) と Unicorn 発注番号も付く。
 CREATE VIEW MSD AS
 SELECT
-    M.*, G.lPatternID, G.sPatternName, G.sKaisyaNm, G.sSosikiNm, G.sBusyoNm1, G.sBusyoNm2, G.sBusyoNm3,
+    M.*, G.lPatternID, PT.sData AS sPatternName, G.sKaisyaNm, G.sSosikiNm, G.sBusyoNm1, G.sBusyoNm2, G.sBusyoNm3,
     G.sYakuNm1, G.sYakuNm2, G.sSikakuNm1, G.sSikakuNm2, G.sRubiSei, G.sRubiMei, G.sNameSei, G.sNameMei,
     G.lNameOut, G.sKeitai, G.sKeitai2, G.sKeitai3, G.sPasoID, G.sEmail, G.sEmail2, G.sEmail3, G.sVmail,
     G.sURL, G.sFree1, G.sFree2, G.sFree3, G.sFree4, G.sFree5, G.sFree6, G.sFree7, G.sFree8, G.sFree9,
@@ -15,7 +15,7 @@ SELECT
     A.sTelFaxE3, A.sTelFaxF3, P.sParts1, P.sParts2, P.sParts3, P.sParts4, P.sParts5, P.sParts6, P.sParts7,
     P.sParts8, P.sParts9, P.sParts10, P.sPartsKoyu, P.sPartsSentaku1, P.sPartsSentaku2, P.sPartsSentaku3,
     P.sPartsSentaku4, PT.lBunrui1ID, PT.lBunrui2ID, B1.sData AS sBunrui1Name, B2.sData AS sBunrui2Name,
-    DS.sName AS sDaishiName, GU.lPatternID AS ura_lPatternID, GU.sPatternName AS ura_sPatternName,
+    DS.sName AS sDaishiName, GU.lPatternID AS ura_lPatternID, PTU.sData AS ura_sPatternName,
     GU.sKaisyaNm AS ura_sKaisyaNm, GU.sSosikiNm AS ura_sSosikiNm, GU.sBusyoNm1 AS ura_sBusyoNm1,
     GU.sBusyoNm2 AS ura_sBusyoNm2, GU.sBusyoNm3 AS ura_sBusyoNm3, GU.sYakuNm1 AS ura_sYakuNm1,
     GU.sYakuNm2 AS ura_sYakuNm2, GU.sSikakuNm1 AS ura_sSikakuNm1, GU.sSikakuNm2 AS ura_sSikakuNm2,

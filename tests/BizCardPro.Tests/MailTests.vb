@@ -108,6 +108,7 @@ Public Class MailTests
         TestEnv.Init()
         MailServer()
         Using New ImportTests.ConfigKept()
+            Dim sShipped As String = File.ReadAllText(TestEnv.BinDir & "config/BCPConfig.xml")
             Dim lstSeen As List(Of String) = MailSetting("11110", Sub(fs)
                                                                       fs.btnMailConnect.PerformClick()
                                                                       fs.btnSave.PerformClick()
@@ -118,6 +119,10 @@ Public Class MailTests
             Assert.Contains("<PortNo>11110</PortNo>", sXml)
             Assert.DoesNotContain("<Password>bizcardpro</Password>", sXml)
             Assert.Contains("<Cipher>", sXml)
+            ' the other pages' settings are saved back as they were
+            For Each sTag As String In {"GenkoSearchMode", "GenkoSearchMode_Easy", "AutoRecvInterval"}
+                Assert.Contains(Text.RegularExpressions.Regex.Match(sShipped, "<" & sTag & ">[^<]*</" & sTag & ">").Value, sXml)
+            Next
             Assert.True(clsXML.LoadConfig())
             Assert.Equal("bizcardpro", gf_Config_Get(ConfigKeys.MailPassword))
         End Using

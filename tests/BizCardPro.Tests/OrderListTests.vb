@@ -136,6 +136,7 @@ Public Class OrderListTests
                 End If
                 Return False
             End Function
+        Dim sShipped As String = gf_Config_Get(ConfigKeys.GenkoSearchMode)
         Try
             For Each sMode As String In {"", "2", "AV"}
                 TestEnv.SetConfig(ConfigKeys.GenkoSearchMode, If(sMode = "AV", "", sMode))
@@ -153,7 +154,7 @@ Public Class OrderListTests
                 End Select
             Next
         Finally
-            TestEnv.SetConfig(ConfigKeys.GenkoSearchMode, "")
+            TestEnv.SetConfig(ConfigKeys.GenkoSearchMode, sShipped)
             TestEnv.SetConfig(ConfigKeys.AutoVerificationMode, "")
         End Try
         CloseList(f)

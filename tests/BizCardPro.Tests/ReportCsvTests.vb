@@ -32,23 +32,25 @@ Public Class ReportCsvTests
         TestEnv.Init()
         TestEnv.Sql("delete from tblMoskm where lMoskmID between 150000 and 159999")
         TestEnv.Sql("delete from tblGenko where lGenkoID between 150000 and 159999")
+        TestEnv.Sql("delete from tblPattern where lID between 150000 and 159999")
+        TestEnv.Sql("insert into tblPattern (lID, lPrintSide, sData) values (150001, 0, '標準'), (150002, 0, '特注')")
         Dim rows = {"'山田商事','山田',100,0,'H1','本社','東京都','J15S1','標準'", "'山田商事','佐藤',200,1,'H1','本社','東京都','J15S1','標準'",
                     "'川口工業','鈴木',50,0,'H2','工場','大阪府','J15S2','特注'", "'川口工業','田中',0,1,'','','','J15S2','特注'"}
         For i As Integer = 1 To rows.Length
             Dim v() As String = rows(i - 1).Split(","c)
             TestEnv.Sql(String.Format("insert into tblMoskm (lMoskmID, dMoskmDate, lGenkoID, sMoskmKaisyaNm, sMoskmNameSei, lMoskmNum, lPrintSide, sHaisoID, sHaisoName, sHaisoAdd1, sSeikyuID) values ({0}, '2024-05-01', {0}, {1})",
                                       150000 + i, String.Join(",", v.Take(8))))
-            TestEnv.Sql(String.Format("insert into tblGenko (lGenkoID, lPrintSide, sPatternName, sKaisyaNm) values ({0}, 0, {1}, {2})", 150000 + i, v(8), v(0)))
+            TestEnv.Sql(String.Format("insert into tblGenko (lGenkoID, lPrintSide, lPatternID, sKaisyaNm) values ({0}, 0, {1}, {2})", 150000 + i, If(v(8) = "'標準'", 150001, 150002), v(0)))
         Next
     End Sub
 
-    ''' <summary>frmOutput on the checked orders, extracted by the list's own code, with no saved screen values.</summary>
-    Private Shared Function OpenOutput(sItem As String) As frmOutput
+    ''' <summary>frmOutput on the checked orders, extracted by the list's own code (in the list's sort, if given), with no saved screen values.</summary>
+    Private Shared Function OpenOutput(sItem As String, Optional sSort As String = "") As frmOutput
         File.Delete(Path.Combine(TestEnv.BinDir, "Output.xml"))
         Dim cData As New clsDataTable("MSD", Nothing)
         Dim lstID As New List(Of String)(Enumerable.Range(150001, 4).Select(Function(i) "lMoskmID=" & i))
-        Assert.True(gf_Table_DataExtractCheckData_Improved(lstID, cData, 1000, "lMoskmID between 150000 and 159999", ""))
-        Dim f As New frmOutput(Nothing, cData, "", True, "")
+        Assert.True(gf_Table_DataExtractCheckData_Improved(lstID, cData, 1000, "lMoskmID between 150000 and 159999", sSort))
+        Dim f As New frmOutput(Nothing, cData, sSort, True, "")
         f.Show()
         Application.DoEvents()
         f.lstOutput.SelectedItem = sItem
@@ -100,13 +102,13 @@ Public Class ReportCsvTests
             f.rbCSVWeb.Checked = True
             lines = Csv(f)
             Assert.Equal("ID,パターンID,面,会社名,姓,名,外字,枚数,lPAPR_MODE", lines(0))
-            Assert.Equal({"150002,0,0,""山田商事"","""","""","""",200,1", "150002,0,1,"""","""","""","""",200,1"}, lines.Where(Function(s) s.StartsWith("150002,")))
+            Assert.Equal({"150002,150001,0,""山田商事"","""","""","""",200,1", "150002,0,1,"""","""","""","""",200,1"}, lines.Where(Function(s) s.StartsWith("150002,")))
             Cfg("CSV.Web1Row", "1", "Paspo.CSV", "1")
             f = OpenOutput(R.Column_Output_CSV)
             f.rbCSVWeb.Checked = True
             lines = Csv(f)
             Assert.Equal(5, lines.Length)
-            Assert.Contains("150002,0,""山田商事"","""","""","""",0,0,200", lines)
+            Assert.Contains("150002,150001,""山田商事"","""","""","""",0,0,200", lines)
             ' PASPO, tab-separated
             f = OpenOutput(R.Column_Output_CSV)
             Assert.True(f.rbCSVPASPO.Visible)
@@ -130,6 +132,7 @@ Public Class ReportCsvTests
             f.chkJyuryo.Checked = True
             f.txtNohinTitle.Text = "五月分"
             f.txtNohinTanto.Text = "高橋"
+            Assert.Equal(Format(Now, "yyyy/MM/dd"), f.txtNohinDate.Text)
             Assert.Contains("MessageBoxForm:" & R.Msg_I_Report_Success, Click(f, f.btnOutputReport))
         Finally
             RestoreCfg()
@@ -139,6 +142,7 @@ Public Class ReportCsvTests
                 Dim ws = wb.Worksheet(1)
                 Assert.Equal(1, wb.Worksheets.Count)
                 Assert.Equal({sName, "五月分", "高橋", "1/1", "合計", "350"}, {"A1", "B4", "G3", "K1", "B28", "G28"}.Select(Function(a) ws.Cell(a).GetString()))
+                Assert.Equal(Today, CDate(ws.Cell("G2").Value))
                 Assert.Equal("150004,150003,150002,150001", Col(ws, "B"))
                 Assert.Equal("川口工業,川口工業,山田商事,山田商事", Col(ws, "C"))
             End Using
@@ -153,8 +157,8 @@ Public Class ReportCsvTests
         TestEnv.Sql("update tblMoskm set lPrice = 777 where lMoskmID = 150004")
         Dim dtFrom As DateTime = Now
         Try
-            Cfg("Print.SeikyuPrint", "1", "ReportSeikyu.Tanka", "10", "ReportSeikyu.RePageColumn", "sSeikyuID", "ReportSeikyu.ListSortColumn", "sSeikyuID,lMoskmID")
-            Dim f As frmOutput = OpenOutput(R.Column_Output_Nohin)
+            Cfg("Print.SeikyuPrint", "1", "ReportSeikyu.Tanka", "10", "ReportSeikyu.RePageColumn", "sSeikyuID")
+            Dim f As frmOutput = OpenOutput(R.Column_Output_Nohin, "lMoskmID desc")
             f.chkNohin.Checked = False
             f.chkJyuryo.Checked = False
             f.chkSeikyu.Checked = True
@@ -177,7 +181,7 @@ Public Class ReportCsvTests
         Dim dtFrom As DateTime = Now
         Try
             Cfg("Print.DaichoPrint", "1")
-            Dim f As frmOutput = OpenOutput(R.Column_Output_Nohin)
+            Dim f As frmOutput = OpenOutput(R.Column_Output_Nohin, "lMoskmID desc")
             f.chkNohin.Checked = False
             f.chkJyuryo.Checked = False
             f.chkDaicho.Checked = True
@@ -197,7 +201,7 @@ Public Class ReportCsvTests
         MakeOrders()
         Dim dtFrom As DateTime = Now
         Try
-            Cfg("Print.BenrinetPrint", "1")
+            Cfg("Print.BenrinetPrint", "1", "Report.BenrinetPrintArea", "A1:K30")
             Dim f As frmOutput = OpenOutput(R.Column_Output_Nohin)
             Assert.True(f.btnBenrinetPrint.Visible)
             Assert.Equal("べんり", f.btnBenrinetPrint.Text)
