@@ -69,9 +69,7 @@ Public Class frmMasterList
         _sWhere = IIf(iMaster = emMaster.Bunrui2, "lID <> 0", "")
         _sSort = String.Join(",", GetTableKey(lf_GetListTable(iMaster, iViewType)))
 
-        ' フォントルールの編集画面（パターン単位）は無い。フォントには削除処理が無い。
-        btnNew.Enabled = (iMaster <> emMaster.FontRule)
-        btnUpdate.Enabled = (iMaster <> emMaster.FontRule)
+        ' フォントには削除処理が無い。
         btnDelete.Enabled = (iMaster < emMaster.FontWabun Or iMaster > emMaster.FontCombi)
         btnSearch.Visible = (iMaster = emMaster.Pattern Or iMaster = emMaster.Gaiji)
 
@@ -238,6 +236,9 @@ Public Class frmMasterList
                 Call ls_MasterInput(CStr(ft2.GetFontMaxNo(-1) + 1), False)
             Case emMaster.Gaiji
                 Call ls_Gaiji_Regist()
+            Case emMaster.FontRule
+                ' フォントルールは選択したパターンのルール設定画面で追加する
+                Call btnUpdate_Click(sender, e)
             Case Else
                 Call ls_MasterInput("", False)
         End Select
@@ -282,6 +283,14 @@ Public Class frmMasterList
                 frm = New frmMasterInputFont(sID, My.Resources.Column_Font_Number, bUpdate, _lstFontID)
             Case emMaster.FontCombi
                 frm = New frmMasterInputFontCombi(sID, bUpdate)
+            Case emMaster.FontRule
+                Dim cPattern As New clsDataTable(C_TABLE_PATTERN, Nothing)
+                cPattern.DBSelect(GetIDToWhere(sID), "", Nothing, 0, False)
+                If IO.Path.GetExtension(cPattern.GetValue("sFileName", 0)).ToLower = ".jtf" Then
+                    ShowMessage("E", My.Resources.Msg_E_FontRule_JTF, "")
+                    Exit Sub
+                End If
+                frm = New frmMasterInputFontRule(cPattern.GetRow(0))
             Case emMaster.Jidori
                 frm = New frmMasterInputJidori_New(sID, bUpdate)
             Case emMaster.Mentsuke

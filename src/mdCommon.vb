@@ -2850,6 +2850,9 @@ Module mdCommon
                 If Val(sValue) > 0 Then
                     sRtn = My.Resources.Column_FontRule_Exist
                 End If
+            Case "lRuleNo"
+                ' フォントルールのルール番号 0～9 は一覧（FONTRULE）の ルール１～ルール１０
+                sRtn = "ルール" & StrConv(CStr(Val(sValue) + 1), VbStrConv.Wide)
 
 
             Case "sColumn", "sHenkei"

@@ -544,7 +544,17 @@ CREATE TABLE tblFontRule (
     lPrintSide integer DEFAULT 0,
     sFileName varchar(255) DEFAULT '',
     lRuleNo integer DEFAULT 0,
+    sColumn varchar(50) DEFAULT '',
+    lByte integer DEFAULT 0,
     sHenkei varchar(50) DEFAULT '',
+    lHenkeiRate integer DEFAULT 0,
+    sCharSpace varchar(20) DEFAULT '',
+    sWabunSize varchar(20) DEFAULT '',
+    sWabunBaseLine varchar(20) DEFAULT '',
+    sObunSize varchar(20) DEFAULT '',
+    sObunBaseLine varchar(20) DEFAULT '',
+    sNumSize varchar(20) DEFAULT '',
+    sNumBaseLine varchar(20) DEFAULT '',
     PRIMARY KEY (lRowNo)
 );
 

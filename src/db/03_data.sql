@@ -142,7 +142,21 @@ INSERT INTO tblViewList (lID, sName, lListWidth, sListTitle, sDBColName, lOutput
 (1915,'ルール８',100,'ルール８','RULE8CNT',1,15,10,0,0),
 (1916,'ルール９',100,'ルール９','RULE9CNT',1,16,10,0,0),
 (1917,'ルール１０',100,'ルール１０','RULE10CNT',1,17,10,0,0),
-(1918,'分類１ID',100,'分類１ID','lBunrui1ID',0,18,10,0,1);
+(1918,'分類１ID',100,'分類１ID','lBunrui1ID',0,18,10,0,1),
+-- 11: フォントルール（パターン・刷面のルール行, tblFontRule; lRowNo is the hidden key）
+(1101,'ルール',80,'ルール','lRuleNo',1,1,11,0,0),
+(1102,'項目',150,'項目','sColumn',1,2,11,0,0),
+(1103,'バイト数',70,'バイト数','lByte',1,3,11,2,0),
+(1104,'変形',80,'変形','sHenkei',1,4,11,0,0),
+(1105,'変形率',60,'変形率','lHenkeiRate',1,5,11,2,0),
+(1106,'文字間隔',70,'文字間隔','sCharSpace',1,6,11,2,0),
+(1107,'和文サイズ',80,'和文サイズ','sWabunSize',1,7,11,2,0),
+(1108,'和文ベースライン',100,'和文ベースライン','sWabunBaseLine',1,8,11,2,0),
+(1109,'欧文サイズ',80,'欧文サイズ','sObunSize',1,9,11,2,0),
+(1110,'欧文ベースライン',100,'欧文ベースライン','sObunBaseLine',1,10,11,2,0),
+(1111,'数字サイズ',80,'数字サイズ','sNumSize',1,11,11,2,0),
+(1112,'数字ベースライン',100,'数字ベースライン','sNumBaseLine',1,12,11,2,0),
+(1113,'lRowNo',0,'lRowNo','lRowNo',0,13,11,0,1);
 
 INSERT INTO tblSearch (lID, lSort, sColumn, lType, sDBName, sComboList, sTableName, lSearchType) VALUES
 (1,1,'ID',11,'lMoskmID','','',0),

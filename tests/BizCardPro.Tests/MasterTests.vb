@@ -234,13 +234,114 @@ Public Class MasterTests
         File.WriteAllText(sRule, "1")
         Dim f As frmMasterList = OpenList(11)
         Try
-            Assert.False(C(Of Button)(f, "btnNew").Enabled)
             Assert.Contains(Rows(f), Function(s) s.Contains("j17pattern"))
             Check(f, "j17pattern")
             Assert.Contains(Click(f, "btnDelete", Nothing), Function(s) s.Contains("削除しました"))
             Assert.False(File.Exists(sRule))
             Dim cRule As New clsDataTable("tblFontRule", Nothing)
             Assert.Equal(0, cRule.DBSelectCount("lPatternID=170000"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Presses sButton on the master list and runs stepDo in the rule editor it opens, then closes it. Each row
+    ''' dialog the step opens gets fillRow, then its Save button; message boxes are answered OK.
+    ''' </summary>
+    Private Shared Function RuleEditor(f As Form, sButton As String, stepDo As Action(Of Form), Optional fillRow As Action(Of Form) = Nothing) As List(Of String)
+        Dim lstSeen As New List(Of String)
+        Using w As New DialogWatcher(Function(d)
+                                         If TypeOf d Is frmMasterInputFontRuleInput Then Return True
+                                         If Not TypeOf d Is frmMasterInputFontRule Then Return False
+                                         Using w2 As New DialogWatcher(Function(x)
+                                                                           If Not TypeOf x Is frmMasterInputFontRuleInput Then Return x Is d
+                                                                           fillRow(x)
+                                                                           C(Of Button)(x, "btnSave").PerformClick()
+                                                                           Return True
+                                                                       End Function)
+                                             stepDo(d)
+                                             lstSeen.AddRange(w2.Seen)
+                                         End Using
+                                         d.Close()
+                                         Return True
+                                     End Function)
+            C(Of Button)(f, sButton).PerformClick()
+            lstSeen.InsertRange(0, w.Seen)
+        End Using
+        Return lstSeen
+    End Function
+
+    ''' <summary>
+    ''' Issue 26: a rule made, edited and deleted through the list's rule editor; the list counts it, and a
+    ''' previewed card whose company name reaches the rule's byte count gets the rule's size in its work LOF.
+    ''' </summary>
+    <Fact>
+    Public Sub FontRule_MadeEditedDeletedThroughTheList_TheTypesetCardTakesIt()
+        OrderEntryTests.Seed()
+        TestEnv.Sql("delete from tblFontRule where lPatternID = 130001")
+        Dim sRule As String = gf_FontRule_GetFileName(130001, 0, "j13.lof")
+        File.Delete(sRule)
+        ' 会社名の項目（和文 9mm）を持つレイアウト（項目の行はタブで字下げ）。受注 130002 の会社名 j13商事 は 7 バイト
+        File.AppendAllText(TestEnv.BinDir & "pattern/j13.lof", "<ITEMDEF" & vbCrLf & vbTab & "NAME=d_kaisha" & vbCrLf & vbTab & "TYPE=TEXT" & vbCrLf & vbTab & vbTab & "CSIZE  = 9.00" & vbCrLf & vbTab & "MAXLNO=1" & vbCrLf & ">" & vbCrLf)
+        Dim sWork As String = TestEnv.BinDir & "work/j13@FR" & OrderEntryTests.C_ID2 & "_0.LOF"
+        Dim preview = Function() As String
+                          File.Delete(sWork)
+                          Dim gl As frmGenkoList = OrderEntryTests.OpenList()
+                          Using w As New DialogWatcher()
+                              PreviewTests.OpenPreview(gl, OrderEntryTests.C_ID2).Close()
+                          End Using
+                          OrderEntryTests.CloseList(gl)
+                          Return If(File.Exists(sWork), File.ReadAllText(sWork), "")
+                      End Function
+        Dim lstRule As New List(Of String)
+        Dim f As frmMasterList = OpenList(11)
+        Try
+            ' JTF のパターンは断られる
+            Check(f, "j13自動")
+            Assert.Equal({"MessageBoxForm:" & BizCardPro.My.Resources.Resources.Msg_E_FontRule_JTF}, RuleEditor(f, "btnUpdate", Nothing))
+            Grid(f).Rows.Cast(Of DataGridViewRow).ToList().ForEach(Sub(r) r.Cells(0).Value = False)
+            ' ルール１・会社名：6 バイト以上なら和文 7.5mm
+            Check(f, "j13おもて")
+            Dim lst As List(Of String) = RuleEditor(f, "btnNew", Sub(d)
+                                                                    Dim cb As ComboBox = C(Of ComboBox)(d, "cbColumn")
+                                                                    cb.SelectedIndex = cb.Items.Cast(Of KeyValuePair(Of String, String)).ToList().FindIndex(Function(k) k.Key = "d_kaisha")
+                                                                    C(Of Button)(d, "btnNew").PerformClick()
+                                                                    lstRule.AddRange(Rows(d))
+                                                                End Sub,
+                                                    Sub(x)
+                                                        C(Of TextBox)(x, "txtRuleByte").Text = "6"
+                                                        For Each sName As String In {"txtWabunSize", "txtObunSize", "txtNumSize"}
+                                                            C(Of TextBox)(x, sName).Text = "7.5"
+                                                        Next
+                                                        For Each sName As String In {"txtWabunBaseLine", "txtObunBaseLine", "txtNumBaseLine", "txtCharSpace"}
+                                                            C(Of TextBox)(x, sName).Text = "0"
+                                                        Next
+                                                    End Sub)
+            Assert.Contains(lst, Function(s) s.Contains("保存"))
+            Assert.Equal({"ルール１|" & BizCardPro.My.Resources.Resources.Column_Name_KaisyaNm & "|6|変形なし|0|0|7.5|0|7.5|0|7.5|0"}, lstRule)
+            Assert.Contains(Rows(f), Function(s) s.Contains("j13おもて") AndAlso s.Contains("|あり|"))
+            Assert.Equal({"0,d_kaisha,6,0,0,0,7.5,0,7.5,0,7.5,0"}, File.ReadAllLines(sRule))
+            Assert.Contains(vbTab & vbTab & "CSIZE  = 7.50", preview())
+            ' 12 バイトに変えると 7 バイトの会社名は元のまま
+            Check(f, "j13おもて")
+            RuleEditor(f, "btnUpdate", Sub(d)
+                                           Grid(d).Rows(0).Cells(0).Value = True
+                                           C(Of Button)(d, "btnUpdate").PerformClick()
+                                       End Sub, Sub(x) C(Of TextBox)(x, "txtRuleByte").Text = "12")
+            Assert.StartsWith("0,d_kaisha,12,", File.ReadAllText(sRule))
+            Assert.Equal("", preview())
+            ' 行を削除するとルールファイルも無くなり、一覧の件数も消える
+            Check(f, "j13おもて")
+            lst = RuleEditor(f, "btnUpdate", Sub(d)
+                                                 Grid(d).Rows(0).Cells(0).Value = True
+                                                 C(Of Button)(d, "btnDelete").PerformClick()
+                                                 lstRule = Rows(d)
+                                             End Sub)
+            Assert.Contains(lst, Function(s) s.Contains("削除しました"))
+            Assert.Empty(lstRule)
+            Assert.False(File.Exists(sRule))
+            Assert.DoesNotContain(Rows(f), Function(s) s.Contains("j13おもて") AndAlso s.Contains("あり"))
         Finally
             f.Close()
         End Try

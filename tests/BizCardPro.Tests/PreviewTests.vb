@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class PreviewTests
 
-    Private Shared Function OpenPreview(gl As frmGenkoList, lID As Long) As frmPreviewJPG
+    Friend Shared Function OpenPreview(gl As frmGenkoList, lID As Long) As frmPreviewJPG
         Dim dgv As DataGridView = OrderEntryTests.Ctl(Of AecDataGridView)(gl, "dgvList")
         dgv.ClearSelection()
         OrderEntryTests.ListRow(gl, lID).Selected = True
