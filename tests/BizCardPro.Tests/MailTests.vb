@@ -80,18 +80,12 @@ Public Class MailTests
         End Using
     End Sub
 
-    ''' <summary>Starts the loopback mail server (stubs/TKMP/mailserver.sh, found above the test bin) with an empty inbox, then posts the mails.</summary>
+    ''' <summary>Starts the loopback mail server (stubs/TKMP/mailserver.sh) with an empty inbox, then posts the mails.</summary>
     Friend Shared Sub MailServer(ParamArray sMails() As String)
-        Dim sDir As String = TestEnv.BinDir
-        Do Until File.Exists(Path.Combine(sDir, "stubs/TKMP/mailserver.sh"))
-            sDir = Path.GetDirectoryName(sDir.TrimEnd("/"c))
-        Loop
         For Each sOld As String In {"new", "cur"}.Select(Function(s) "/var/tmp/bizcardpro-mail/mail/bizcardpro/" & s).Where(Function(s) Directory.Exists(s)).SelectMany(Function(s) Directory.GetFiles(s))
             File.Delete(sOld)
         Next
-        Dim p As Process = Process.Start("bash", """" & Path.Combine(sDir, "stubs/TKMP/mailserver.sh") & """ " & String.Join(" ", sMails))
-        p.WaitForExit()
-        Assert.Equal(0, p.ExitCode)
+        TestEnv.StartStandIn("stubs/TKMP/mailserver.sh", String.Join(" ", sMails))
         For Each sOld As String In Directory.GetFiles(TestEnv.BinDir & "BCPMail/Attach")
             File.Delete(sOld)
         Next

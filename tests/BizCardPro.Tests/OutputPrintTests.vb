@@ -4,17 +4,21 @@ Imports iTextSharp.text.pdf
 ''' <summary>
 ''' Issue 14 (J41–J45, J55): printing and PDF output from frmOutput as the list, the editor's preview
 ''' and the preview open it; and the issue-9 engine chain (ls_DllInit, JPG preview, merged PDF).
-''' The engine, Acrobat and the printer are the stand-ins of stubs/Hosts (a print lands in spool\).
+''' The engine and Acrobat are the stand-ins of stubs/Hosts; a print goes to the default printer of stubs/cups.
 ''' </summary>
 Public Class OutputPrintTests
 
     Private Const C_PTN As Integer = 140000
     Private Shared ReadOnly sWork As String = TestEnv.BinDir & "work/"
-    Private Shared ReadOnly sSpool As String = TestEnv.BinDir & "spool/"
+    Private Const C_PRINTED As String = "/var/tmp/bizcardpro-print/"
 
-    ''' <summary>Orders 140001.. (front only, copies as given) on a 91x55 layout of this test's own; work, spool and saved screen values emptied.</summary>
+    ''' <summary>Orders 140001.. (front only, copies as given) on a 91x55 layout of this test's own; work and saved screen values emptied; the printers started, PDF-Envelope the default, nothing printed yet.</summary>
     Private Shared Sub lf_Orders(ParamArray lNum() As Integer)
         TestEnv.Init()
+        TestEnv.StartStandIn("stubs/cups/start.sh")
+        For Each sFile As String In lf_Printed()
+            IO.File.Delete(sFile)
+        Next
         For Each sTable As String In {"tblRirekiGenko", "tblRirekiAddress", "tblRirekiPartsFile"}
             TestEnv.Sql("delete from " & sTable & " where lID in (select lID from tblRirekiMoskm where lMoskmID between 140000 and 149999)")
         Next
@@ -39,7 +43,7 @@ Public Class OutputPrintTests
             TestEnv.Sql("insert into tblAddress (lGenkoID, lPrintSide) values (" & l & ", 0)")
             TestEnv.Sql("insert into tblPartsFile (lGenkoID, lPrintSide) values (" & l & ", 0)")
         Next
-        For Each sDir As String In {sWork, sSpool, TestEnv.BinDir & "utf/"}
+        For Each sDir As String In {sWork, TestEnv.BinDir & "utf/"}
             If IO.Directory.Exists(sDir) Then IO.Directory.Delete(sDir, True)
         Next
         IO.Directory.CreateDirectory(sWork)
@@ -62,6 +66,21 @@ Public Class OutputPrintTests
 
     Private Shared Function lf_Files(sDir As String) As String()
         Return If(IO.Directory.Exists(sDir), IO.Directory.GetFiles(sDir, "*.pdf"), New String() {})
+    End Function
+
+    ''' <summary>The PDFs the printers wrote (sPrinter's only, if given), once CUPS has no job left.</summary>
+    Private Shared Function lf_Printed(Optional sPrinter As String = "") As String()
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do While lf_Lpstat("-o") <> "" AndAlso sw.ElapsedMilliseconds < 60000
+            Threading.Thread.Sleep(200)
+        Loop
+        Return IO.Directory.GetFiles(C_PRINTED & sPrinter, "*.pdf", IO.SearchOption.AllDirectories)
+    End Function
+
+    Private Shared Function lf_Lpstat(sArgs As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("lpstat", sArgs) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        lf_Lpstat = p.StandardOutput.ReadToEnd().Trim()
+        p.WaitForExit()
     End Function
 
     Private Shared Function lf_Button(f As Control, sName As String) As Button
@@ -126,7 +145,7 @@ Public Class OutputPrintTests
         ' Two 1-up sheets, merged into one PDF (issue 9) that went to the printer once.
         Assert.Equal(2, lf_Files(sWork).Length)
         Assert.Equal(2, lf_Pages(lf_Files(sWork & "combine").Single()))
-        Assert.Single(lf_Files(sSpool))
+        Assert.Single(lf_Printed())
         Assert.Equal(2, lf_Rows("tblRirekiMoskm", "lMoskmID between 140001 and 140002").Count)
         For Each row As DataRow In lf_Rows("tblMoskm", "lMoskmID between 140001 and 140002")
             Assert.Equal(Today, CDate(row("dLastPrintDate")).Date)
@@ -148,7 +167,7 @@ Public Class OutputPrintTests
             lf_Close(fList)
             Assert.Contains("MessageBoxForm:" & BizCardPro.My.Resources.Msg_I_Print_Success, lstSeen)
             Assert.Equal(1, lf_Pages(IO.Directory.GetFiles(sOut, "*.pdf").Single()))
-            Assert.Empty(lf_Files(sSpool))
+            Assert.Empty(lf_Printed())
             Assert.Single(lf_Rows("tblRirekiMoskm", "lMoskmID=140001"))
         Finally
             TestEnv.SetConfig(ConfigKeys.PDFOutputFolder, sOld)
@@ -169,11 +188,50 @@ Public Class OutputPrintTests
         ' Without LE the job-name setting and the delivery note stay offered and no per-sheet prompt (frmPrintMsg) comes.
         Assert.True(bJobSetting)
         Assert.DoesNotContain(lstSeen, Function(s) s.StartsWith("frmPrintMsg"))
-        Assert.Single(lf_Files(sSpool))
+        Assert.Single(lf_Printed())
     End Sub
 
     <Fact>
-    Public Sub J44_DefaultPrinter_SavedPerKind_AndAMissingPrinterCancelsTheRun()
+    Public Sub J44_DefaultPrinter_SavedPerKind_TheRunPrintsOnTheCardPrinterAndRestoresTheDefault()
+        lf_Orders(100)
+        Dim sOld1 As String = TestEnv.SetConfig(ConfigKeys.SetAutoPrinter, "1")
+        Dim sOld2 As String = TestEnv.SetConfig(ConfigKeys.WithNoAcrobatPrintDialog, "1")
+        Dim sOld3 As String = TestEnv.SetConfig(ConfigKeys.PBS, "1")
+        Try
+            Dim fList As frmGenkoList = lf_List()
+            ' プリンタ設定, opened twice: what it shows is read, the card and envelope printers are chosen, then OK (saved) or Cancel.
+            Dim sShown As String = ""
+            For Each sButton As String In {"btnOK", "btnCancel"}
+                lf_Output(fList, Sub(f) Assert.True(f.btnSetDefaultPrinter.Visible), "btnSetDefaultPrinter",
+                          Function(f)
+                              If Not TypeOf f Is frmSetDefaultPrinter Then Return False
+                              Dim fSet As frmSetDefaultPrinter = DirectCast(f, frmSetDefaultPrinter)
+                              fSet.BeginInvoke(New Action(Sub()
+                                                              sShown = fSet.cbPrinterNameCard.Text & "," & fSet.cbPrinterEnvelop.Text
+                                                              fSet.cbPrinterNameCard.SelectedItem = "PDF-Card"
+                                                              fSet.cbPrinterEnvelop.SelectedItem = "PDF-Envelope"
+                                                              lf_Button(fSet, sButton).PerformClick()
+                                                          End Sub))
+                              Return True
+                          End Function)
+            Next
+            Dim lstSeen As List(Of String) = lf_Output(fList, Sub(f) f.chkPDFPrint.Checked = True)
+            lf_Close(fList)
+            Assert.Equal("PDF-Card,PDF-Envelope", sShown)
+            Assert.Contains("MessageBoxForm:" & BizCardPro.My.Resources.Msg_I_Print_Success, lstSeen)
+            ' The run made the card printer the default, so the sheet went there; then the default before it came back.
+            Assert.Single(lf_Printed("PDF-Card"))
+            Assert.Empty(lf_Printed("PDF-Envelope"))
+            Assert.EndsWith(" PDF-Envelope", lf_Lpstat("-d"))
+        Finally
+            TestEnv.SetConfig(ConfigKeys.SetAutoPrinter, sOld1)
+            TestEnv.SetConfig(ConfigKeys.WithNoAcrobatPrintDialog, sOld2)
+            TestEnv.SetConfig(ConfigKeys.PBS, sOld3)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavedPrinterGone_TheRunAsks_AndNoChoiceCancels()
         lf_Orders(100)
         Dim sOld1 As String = TestEnv.SetConfig(ConfigKeys.SetAutoPrinter, "1")
         Dim sOld2 As String = TestEnv.SetConfig(ConfigKeys.WithNoAcrobatPrintDialog, "1")
@@ -182,17 +240,11 @@ Public Class OutputPrintTests
             IO.File.WriteAllText(TestEnv.BinDir & "DefaultPrinter.xml", "<?xml version=""1.0"" encoding=""utf-8""?><DefaultPrinter><Setting><cbPrinterNameCard>j14-none</cbPrinterNameCard></Setting></DefaultPrinter>")
             Dim fList As frmGenkoList = lf_List()
             Dim lstSeen As List(Of String) = lf_Output(fList, Sub(f) f.chkPDFPrint.Checked = True)
-            Dim lstSet As List(Of String) = lf_Output(fList, Sub(f) Assert.True(f.btnSetDefaultPrinter.Visible), "btnSetDefaultPrinter",
-                                                      Function(f)
-                                                          If TypeOf f Is frmSetDefaultPrinter Then f.BeginInvoke(New Action(Sub() lf_Button(f, "btnOK").PerformClick()))
-                                                          Return TypeOf f Is frmSetDefaultPrinter
-                                                      End Function)
             lf_Close(fList)
             Assert.Contains(lstSeen, Function(s) s.StartsWith("frmSelectPrinter:"))
             Assert.Contains("MessageBoxForm:" & BizCardPro.My.Resources.Msg_I_Print_Cancel, lstSeen)
             Assert.Empty(lf_Rows("tblRirekiMoskm", "lMoskmID=140001"))
-            Assert.Contains(lstSet, Function(s) s.StartsWith("frmSetDefaultPrinter:"))
-            Assert.Contains("<cbPrinterNameCard", IO.File.ReadAllText(TestEnv.BinDir & "DefaultPrinter.xml"))
+            Assert.Empty(lf_Printed())
         Finally
             TestEnv.SetConfig(ConfigKeys.SetAutoPrinter, sOld1)
             TestEnv.SetConfig(ConfigKeys.WithNoAcrobatPrintDialog, sOld2)
@@ -245,7 +297,7 @@ Public Class OutputPrintTests
             Assert.Contains("MessageBoxForm:" & BizCardPro.My.Resources.Msg_I_Print_Success, lstSeen)
             ' 200 copies: envelopes 1/2 and 2/2, merged and printed once; the order number as CODE39.
             Assert.Equal(2, lf_Pages(lf_Files(sWork & "combine").Single()))
-            Assert.Single(lf_Files(sSpool))
+            Assert.Single(lf_Printed())
             Assert.True(IO.File.Exists(sWork & "PrintInfo_9140001.jpg"))
         Finally
             TestEnv.SetConfig(ConfigKeys.PBS, sOld)
@@ -325,7 +377,7 @@ Public Class OutputPrintTests
         Assert.Equal(2, lstPaper.Count)
         Assert.Contains("j14紙A", lstPaper(0))
         Assert.Contains("j14紙B", lstPaper(1))
-        Assert.Equal(2, lf_Files(sSpool).Length)
+        Assert.Equal(2, lf_Printed().Length)
     End Sub
 
     <Fact>

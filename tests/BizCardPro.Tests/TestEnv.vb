@@ -82,6 +82,17 @@ Public Module TestEnv
         Return True
     End Function
 
+    ''' <summary>Runs a stand-in's start script (sScript, a path in the clone, found above the test bin) and checks it ended well.</summary>
+    Public Sub StartStandIn(sScript As String, Optional sArgs As String = "")
+        Dim sDir As String = BinDir
+        Do Until IO.File.Exists(IO.Path.Combine(sDir, sScript))
+            sDir = IO.Path.GetDirectoryName(sDir.TrimEnd("/"c))
+        Loop
+        Dim p As Process = Process.Start("bash", """" & IO.Path.Combine(sDir, sScript) & """ " & sArgs)
+        p.WaitForExit()
+        Assert.Equal(0, p.ExitCode)
+    End Sub
+
     ''' <summary>Runs a SQL statement on the stand-in through the program's own connection.</summary>
     Public Sub Sql(sSQL As String)
         Dim con As New clsDBConnection
