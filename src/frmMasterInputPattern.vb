@@ -408,7 +408,7 @@ Public Class frmMasterInputPattern
             Exit Sub
         End If
         sTrim = ""
-        sPath = txtPatternFileName.Text
+        sPath = txtPatternFileName.Text.Replace(IO.Path.DirectorySeparatorChar, "\"c)
         If sPath <> "" Then
             'パターンのパスを取得
             sFolder = gf_FileFolder_Get("pattern\", False)

@@ -139,9 +139,12 @@ Public Class frmSearch_Easy
         Else
             ' 印刷済み
             If rbPrintDone.Checked = True Then
+                ' The not-printed condition negated on its own, then added: SearchString_DateTime
+                ' negates all of the string it is given.
+                Dim sPrinted As String = ""
+                Call SearchString_DateTime(sPrinted, "", "", "1980-01-01", "00:00:00.000", sCol, True, False)
                 Call SearchString_CombineAnd(sSearchStr)
-                ' This call matches the not-printed one except for the sixth argument.
-                Call SearchString_DateTime(sSearchStr, "", "", "1980-01-01", "00:00:00.000", sCol, True, False)
+                sSearchStr = sSearchStr & sPrinted
             Else
                 ' 全て
             End If

@@ -1,6 +1,6 @@
 ' Stand-in for the AsysExtendControl control library: AefBase, the base form of the input and list forms.
 ' It binds the Aec controls to DB columns by their DBColumn: fills them from a Dictionary or DataRow,
-' reads them back as DBColumn -> value, resets them to InitValue, and checks required input and
+' reads them back as DBColumn -> value (a Date box and a Time box of one column give one value), resets them to InitValue, and checks required input and
 ' input class, naming each control by its ColumnName.
 Namespace AsysExtendControl
 
@@ -47,7 +47,12 @@ Namespace AsysExtendControl
                 Dim sColumn As String = lf_DBColumn(ctl)
                 If sColumn = "" Then Continue For
                 If TypeOf ctl Is AecTextBox Then
-                    dicValue(sColumn) = ctl.Text
+                    ' 日付（Date）と時刻（Time）の2つのボックスが同じ列なら、日付部と時刻部で1つの値にする
+                    Dim sText As String = ctl.Text
+                    Dim iType As AecTextBox.emDateTimeType = CType(ctl, AecTextBox).DateTimeType
+                    If dicValue.ContainsKey(sColumn) AndAlso iType = AecTextBox.emDateTimeType.Time Then sText = (dicValue(sColumn) & " " & sText).Trim
+                    If dicValue.ContainsKey(sColumn) AndAlso iType = AecTextBox.emDateTimeType.Date Then sText = (sText & " " & dicValue(sColumn)).Trim
+                    dicValue(sColumn) = sText
                 ElseIf TypeOf ctl Is AecComboBox Then
                     dicValue(sColumn) = CType(ctl, AecComboBox).gf_GetValue()
                 ElseIf TypeOf ctl Is AecCheckBox Then
@@ -141,7 +146,13 @@ Namespace AsysExtendControl
         Private Shared Sub ls_SetValue(ctl As Control, sValue As String)
             If sValue Is Nothing Then sValue = ""
             If TypeOf ctl Is AecTextBox Then
-                ctl.Text = sValue
+                Dim txt As AecTextBox = CType(ctl, AecTextBox)
+                ' 日付の値は DateTimeType の部分（日付のボックスは日付、時刻のボックスは時刻）
+                If txt.DateTimeType <> AecTextBox.emDateTimeType.None AndAlso IsDate(sValue) Then
+                    txt.Text = txt.gf_FormatValue(CDate(sValue))
+                Else
+                    txt.Text = sValue
+                End If
             ElseIf TypeOf ctl Is AecComboBox Then
                 CType(ctl, AecComboBox).gs_SetValue(sValue)
             ElseIf TypeOf ctl Is AecCheckBox Then

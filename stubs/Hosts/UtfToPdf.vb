@@ -30,7 +30,7 @@ Public Module UtfToPdf
     ''' <summary>
     ''' UTF ファイルを PDF に変換する。nRes 1: Shift-JIS, 2: UTF-8.
     ''' Returns the page count, 1 when the UTF file can't be read or is empty, 99 when an image
-    ''' could not be placed (the page is written without it).
+    ''' could not be placed (the PDF is then left empty).
     ''' </summary>
     Public Function gUtfFileToPdf(ByVal hDC As Integer, ByRef sOutFile As String, ByRef sUtfFile As String, ByRef sFontTbl As String, ByVal nRes As Integer) As Integer
         Dim lstLine As String()
@@ -149,7 +149,10 @@ Public Module UtfToPdf
         ' iTextSharp leaves the stream open: close it so the same file can be written again.
         fsOut.Close()
 
-        If bImageError Then Return 99
+        If bImageError Then
+            File.WriteAllBytes(gf_HostPath(sOutFile), New Byte() {})
+            Return 99
+        End If
         Return lstPage.Count
     End Function
 

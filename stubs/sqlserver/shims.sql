@@ -20,6 +20,14 @@ CREATE OR REPLACE FUNCTION getdate() RETURNS timestamp LANGUAGE sql STABLE
 -- 'a' + 'b': string concatenation (NULL if either side is NULL, as in T-SQL).
 CREATE OPERATOR + (LEFTARG = text, RIGHTARG = text, FUNCTION = textcat);
 
+-- number LIKE '%12%': T-SQL compares the number's text.
+CREATE OR REPLACE FUNCTION int_like(integer, text) RETURNS boolean LANGUAGE sql IMMUTABLE
+  AS $$ SELECT $1::text LIKE $2 $$;
+CREATE OPERATOR ~~ (LEFTARG = integer, RIGHTARG = text, FUNCTION = int_like);
+CREATE OR REPLACE FUNCTION numeric_like(numeric, text) RETURNS boolean LANGUAGE sql IMMUTABLE
+  AS $$ SELECT $1::text LIKE $2 $$;
+CREATE OPERATOR ~~ (LEFTARG = numeric, RIGHTARG = text, FUNCTION = numeric_like);
+
 -- OBJECT_ID('table') and sys.columns (object_id, name, column_id): the schema probes of mdBugFix.
 -- Names compare case-insensitively, as under SQL Server's usual collation.
 CREATE EXTENSION IF NOT EXISTS citext;

@@ -317,6 +317,12 @@ Public Class MaintenanceTests
             f.txtFolder.Text = sDir
             Dim lstSeen As List(Of String) = Click(f.btnCheck)
             Assert.Contains(lstSeen, Function(s) s.Contains("エラー画像はありませんでした"))
+            ' a broken image is listed, the good ones are not
+            File.WriteAllText(Path.Combine(sDir, "bad.jpg"), "not an image")
+            lstSeen = Click(f.btnCheck)
+            Assert.Contains(lstSeen, Function(s) s.Contains("エラー画像一覧"))
+            Assert.EndsWith("bad.jpg", Assert.Single(File.ReadAllLines(Path.Combine(TestEnv.BinDir, "ErrorImageList.txt"))))
+            File.Delete(Path.Combine(sDir, "bad.jpg"))
 
             ' Merge: one A4 sheet with both images.
             f.txtImagePath.Text = sJpg & vbCrLf & sBmp

@@ -39,7 +39,8 @@ Public Class MasterTests
     Private Shared Function Click(f As Form, sButton As String, fill As Action(Of Form), Optional answer As DialogResult = DialogResult.OK) As List(Of String)
         Dim lstSeen As New List(Of String)
         Using w As New DialogWatcher(Function(d)
-                                         If d.GetType().Name = "MessageBoxForm" OrElse fill Is Nothing Then Return False
+                                         ' Mono's own dialogs (message box, file dialog) are not input forms
+                                         If d.GetType().Namespace = "System.Windows.Forms" OrElse fill Is Nothing Then Return False
                                          fill(d)
                                          Using w2 As New DialogWatcher(Function(x) x Is d, answer)
                                              C(Of Button)(d, "btnSave").PerformClick()
@@ -447,10 +448,16 @@ Public Class MasterTests
     Public Sub Pattern_SavedListedEditedDeleted_DuplicateRefused()
         TestEnv.Init()
         TestEnv.Sql("delete from tblPattern where lID between 170000 and 179999")
+        Dim sLof As String = Path.Combine(TestEnv.BinDir, "pattern", "j17.lof")
+        File.Copy(Path.Combine(TestEnv.BinDir, "pattern", "sample.lof"), sLof, True)
         Dim fill = Function(sName As String) New Action(Of Form)(Sub(d)
                                                                       C(Of TextBox)(d, "txtPatternID").Text = "170001"
                                                                       C(Of ComboBox)(d, "cbPatternBunrui1").SelectedIndex = 1
-                                                                      C(Of TextBox)(d, "txtPatternFileName").Text = "j17.LOF"
+                                                                      ' 参照: Mono's file dialog gives the path with "/"
+                                                                      Using w As New DialogWatcher(Function(x) TestEnv.AnswerFileDialog(x, sLof))
+                                                                          C(Of Button)(d, "btnRefPattern").PerformClick()
+                                                                      End Using
+                                                                      Assert.Equal("j17.lof", C(Of TextBox)(d, "txtPatternFileName").Text)
                                                                       C(Of TextBox)(d, "txtPatternName").Text = sName
                                                                   End Sub)
         Dim f As frmMasterList = OpenList(14)
@@ -476,6 +483,16 @@ Public Class MasterTests
                 C(Of Button)(f, "btnSearch").PerformClick()
             End Using
             Assert.Single(Rows(f))
+            ' パターンIDの一部で検索した一覧（数値の列に like）
+            Using w As New DialogWatcher(Function(d)
+                                             C(Of Button)(d, "btnAllClear").PerformClick()
+                                             C(Of TextBox)(d, "txtPatternID").Text = "70001"
+                                             C(Of Button)(d, "btnSearch").PerformClick()
+                                             Return True
+                                         End Function)
+                C(Of Button)(f, "btnSearch").PerformClick()
+            End Using
+            Assert.Contains("j17パターン", Assert.Single(Rows(f)))
             Dim lst As List(Of String) = Click(f, "btnNew", fill("j17重複"))
             Assert.Contains(lst, Function(s) s.Contains("既に") OrElse s.Contains("登録済"))
             Check(f, "j17パターン")

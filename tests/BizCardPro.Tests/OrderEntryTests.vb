@@ -162,6 +162,8 @@ Public Class OrderEntryTests
                     gi.txtNameMei.Text = "太郎"
                     gi.txtRubiSei.Text = "やまだ"
                     gi.cbFree1.Text = "自由欄１"
+                    gi.txtOrderDate.Text = "2026/12/01"
+                    gi.txtOrderTime.Text = "10:30"
                     gi.rbUra.Checked = True
                     PickPattern(gi)
                     gi.txtNameSei.Text = "Yamada"
@@ -178,7 +180,9 @@ Public Class OrderEntryTests
         Assert.Equal(1, CInt(row("lPrintSide")))
         Assert.Equal({"山田", "太郎", "やまだ", "自由欄１"}, {row("sNameSei"), row("sNameMei"), row("sRubiSei"), row("sFree1")})
         Assert.Equal({"Yamada", "130001"}, {CStr(row("ura_sNameSei")), CStr(row("ura_lPatternID"))})
-        Assert.NotNull(ListRow(gl, Val(sNo)))
+        ' 注文日 and its time box make one value
+        Assert.Equal(#12/1/2026 10:30:00 AM#, CDate(row("dMoskmDate")))
+        Assert.Contains(ListRow(gl, Val(sNo)).Cells.Cast(Of DataGridViewCell), Function(c) CStr(If(c.FormattedValue, "")).StartsWith("2026/12/01 10:30"))
         CloseList(gl)
     End Sub
 

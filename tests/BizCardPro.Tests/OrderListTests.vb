@@ -398,6 +398,51 @@ Public Class OrderListTests
         CloseList(f)
     End Sub
 
+    ' J31: the simple search negates only its printed condition
+    <Fact>
+    Public Sub EasyList_SimpleSearch_DateRangeAndPrinted_ListsOnlyThePrintedOrdersInTheRange()
+        TestEnv.Init()
+        ClearOrders()
+        For Each v In {({120001, "2001-02-03", "2001-02-04"}), ({120002, "2001-02-03", "1980-01-01"}), ({120003, "2001-02-10", "2001-02-11"})}
+            AddOrder(v(0), "J12商事", "佐藤", 100)
+            TestEnv.Sql("update tblMoskm set dMoskmDate = '" & v(1) & "', dLastPrintDate = '" & v(2) & "' where lMoskmID = " & v(0))
+        Next
+        Dim sIds As String = ""
+        Dim sShipped As String = TestEnv.SetConfig(ConfigKeys.GenkoSearchMode_Easy, "2")
+        TestEnv.SetConfig(ConfigKeys.EasyMode, "1")
+        Dim f As New frmGenkoList
+        Try
+            Using w As New DialogWatcher(Function(d)
+                                             If TypeOf d Is frmGenkoList_Easy Then
+                                                 Dim n = CType(d, frmGenkoList_Easy)
+                                                 n.BeginInvoke(Sub()
+                                                                   Ctl(Of Button)(n, "btnSearch").PerformClick()
+                                                                   sIds = Ids(Ctl(Of DataGridView)(n, "dgvList"))
+                                                                   n.btnGenkoListNormal.PerformClick()
+                                                               End Sub)
+                                                 Return True
+                                             ElseIf TypeOf d Is frmSearch_Easy Then
+                                                 Dim n = CType(d, frmSearch_Easy)
+                                                 n.rbOrderDateBetween.Checked = True
+                                                 n.txtDateS.Text = "2001/02/01"
+                                                 n.txtDateE.Text = "2001/02/05"
+                                                 n.rbPrintDone.Checked = True
+                                                 n.btnSearch.PerformClick()
+                                                 Return True
+                                             End If
+                                             Return False
+                                         End Function)
+                f.Show()
+                Application.DoEvents()
+            End Using
+        Finally
+            TestEnv.SetConfig(ConfigKeys.EasyMode, "")
+            TestEnv.SetConfig(ConfigKeys.GenkoSearchMode_Easy, sShipped)
+        End Try
+        Assert.Equal("120001", sIds)
+        CloseList(f)
+    End Sub
+
     ' J33
     <Fact>
     Public Sub AssociaList_OpensAtStart_SearchesUnprintedAndWritesTheHeaderCsv()
