@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
 # Stands in for the SQL Server the program was written for: starts PostgreSQL 15 in a cluster of its
 # own (127.0.0.1:15432 only), makes role and database bizcardpro, and loads stubs/sqlserver/shims.sql
-# and then src/db/*.sql (name order) into a new database.
+# and then src/db/*.sql (name order) into a new database. It also starts the SQL Server endpoint (TDS on
+# 127.0.0.1:1433) that does the program's SqlClient backup and restore on this database.
 #
 #   bash stubs/sqlserver/start.sh          the database is made anew from src/db (CI: same state every run)
 #   bash stubs/sqlserver/start.sh --keep   an existing database bizcardpro is kept as it is
@@ -55,6 +56,18 @@ if ! as_pg "$PGBIN/pg_ctl" -D "$DATA" status >/dev/null 2>&1; then
   if ! pg_start; then
     rm -f "$DATA/postmaster.pid"
     pg_start || { echo "start.sh: PostgreSQL did not start (is port $PORT taken?)" >&2; tail -20 "$BASE/server.log" >&2; exit 1; }
+  fi
+fi
+
+# The SQL Server endpoint for the program's SqlClient backup and restore (SqlServerEndpoint.vb, built with stubs/):
+# started once, in the background, keeping no caller's output open; it reaches PostgreSQL through PGHOST/PGPORT.
+EXE=$ROOT/stubs/sqlserver/bin/Release/net48/SqlServerEndpoint.exe
+if ! (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; then
+  if [ -f "$EXE" ]; then
+    PGHOST=127.0.0.1 PGPORT=$PORT PATH=$PGBIN:$PATH setsid mono "$EXE" </dev/null >>"$BASE/endpoint.log" 2>&1 &
+    for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sleep 0.2; done
+  else
+    echo "start.sh: $EXE is not built: backup and restore have no SQL Server endpoint" >&2
   fi
 fi
 

@@ -102,42 +102,56 @@ Public Class MaintenanceTests
 #End Region
 
 #Region "J03, J28 restore and backup"
-    <Fact>
-    Public Sub Restore_TakesTheDatabaseErrorPath()
-        TestEnv.Init()
-        Dim sBak As String = Path.Combine(NewDir(), "SQLServer.bak")
-        File.WriteAllText(sBak, "")
-        Using f As New frmRestore
-            f.Show()
-            f.txtRestore.Text = sBak
-            Dim lstSeen As List(Of String) = Click(f.btnOK)
-            Assert.Contains(lstSeen, Function(s) s.Contains(BizCardPro.My.Resources.Msg_E_Restore_Fail))
-        End Using
-        Assert.Contains("データベースのリストアに失敗", TodayLog())
-    End Sub
+    Private Shared Function SeisakuTantoRows() As List(Of String)
+        Dim dt As DataTable = New clsDataTable("tblSeisakuTanto", Nothing).DBSelect("", "lID")
+        Return dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("lID") & ":" & r("sData"))).ToList()
+    End Function
 
     <Fact>
-    Public Sub ManualBackup_DatabaseStepFails_SoTheFolderIsNotCopied()
+    Public Sub ManualBackup_ThenRestoreOfThatFile_BringsBackTheBackedUpRows()
         TestEnv.Init()
         Dim sDir As String = NewDir()
         Dim sConfigFile As String = Path.Combine(TestEnv.BinDir, "config", "BCPConfig.xml")
         Dim sConfigText As String = File.ReadAllText(sConfigFile)
         Dim sOld As String = TestEnv.SetConfig(ConfigKeys.Backup, "1")
+        Dim lstBackedUp As List(Of String) = SeisakuTantoRows()
         Try
             Using f As New frmSetting
                 f.Show()
                 f.lstSetting.SelectedItem = BizCardPro.My.Resources.Column_Setting_Backup
                 f.txtBackup.Text = sDir
-                f.chkBackUpFolder.Checked = True
-                Dim lstSeen As List(Of String) = Click(f.btnExecute)
-                Assert.Contains(lstSeen, Function(s) s.Contains(BizCardPro.My.Resources.Msg_E_Backup_Fail))
+                f.chkBackUpFolder.Checked = False
+                Assert.Contains(Click(f.btnExecute), Function(s) s.Contains(BizCardPro.My.Resources.Msg_I_Process_Success))
             End Using
-            ' The code backs the database up first and stops when that fails: no folder copy.
-            Assert.Empty(Directory.GetFileSystemEntries(sDir))
+            ' Without the folder copy only the database backup is copied to the chosen folder.
+            Dim sBak As String = Path.Combine(sDir, "SQLServer.bak")
+            Assert.Equal({sBak}, Directory.GetFileSystemEntries(sDir))
+
+            TestEnv.Sql("insert into tblSeisakuTanto (lID, sData) values (180001, 'j18 after the backup')")
+            Using f As New frmRestore
+                f.Show()
+                f.txtRestore.Text = sBak
+                Assert.Contains(Click(f.btnOK), Function(s) s.Contains(BizCardPro.My.Resources.Msg_I_Process_Success))
+            End Using
+            Assert.Equal(lstBackedUp, SeisakuTantoRows())
         Finally
             TestEnv.SetConfig(ConfigKeys.Backup, sOld)
             File.WriteAllText(sConfigFile, sConfigText)
+            TestEnv.Sql("delete from tblSeisakuTanto where lID = 180001")
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Restore_OfAFileThatIsNoBackup_TakesTheErrorPath()
+        TestEnv.Init()
+        Dim sBak As String = Path.Combine(NewDir(), "SQLServer.bak")
+        File.WriteAllText(sBak, "not a backup")
+        Using f As New frmRestore
+            f.Show()
+            f.txtRestore.Text = sBak
+            Assert.Contains(Click(f.btnOK), Function(s) s.Contains(BizCardPro.My.Resources.Msg_E_Restore_Fail))
+        End Using
+        Assert.Contains("データベースのリストアに失敗", TodayLog())
     End Sub
 #End Region
 

@@ -28,24 +28,19 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub Backup_Switch_MakesTheDateFolderAndTakesTheBackupErrorPath()
+    Public Sub Backup_Switch_LeavesTheDatabaseAndTheInstallFolderInTheDateFolder()
         Dim sDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "bcpbackup" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(sDir)
-        Dim p As Process = RunExe("/backup " & sDir, 0)
+        Dim p As Process = RunExe("/backup " & sDir, 120000)
         Try
-            ' SqlClient can't reach the stand-in: the backup fails through its own message, before the folder copy.
-            Dim sw As Stopwatch = Stopwatch.StartNew()
-            Dim sAfter As String = ""
-            Do Until sAfter.Contains("データベースのバックアップに失敗") OrElse sw.ElapsedMilliseconds > 60000
-                Threading.Thread.Sleep(500)
-                Dim sLog As String = TodayLog()
-                Dim i As Integer = sLog.IndexOf("バックアップ先：" & sDir)
-                If i >= 0 Then sAfter = sLog.Substring(i)
-            Loop
-            Assert.Contains("データベースのバックアップに失敗", sAfter)
-            Assert.Single(IO.Directory.GetDirectories(sDir))
+            Assert.True(p.HasExited, "the backup should end by itself")
+            Dim sDated As String = Assert.Single(IO.Directory.GetDirectories(sDir))
+            Assert.Matches("^\d{8}_\d{4}$", IO.Path.GetFileName(sDated))
+            Assert.True(IO.File.Exists(IO.Path.Combine(sDated, "SQLServer.bak")))
+            Assert.True(IO.File.Exists(IO.Path.Combine(sDated, "BizCardV5", "BizCardPro.exe")))
         Finally
             If Not p.HasExited Then p.Kill()
+            IO.Directory.Delete(sDir, True)
         End Try
     End Sub
 
