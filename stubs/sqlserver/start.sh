@@ -1,7 +1,9 @@
 #!/usr/bin/env bash
 # Stands in for the SQL Server the program was written for: starts PostgreSQL 15 in a cluster of its
 # own (127.0.0.1:15432 only), makes role and database bizcardpro, and loads stubs/sqlserver/shims.sql
-# and then src/db/*.sql (name order) into a new database.
+# and then src/db/*.sql (name order) into a new database. Debian's psqlODBC is registered under the driver
+# name "SQL Server" as well, for the old-version database of the data conversion (DRIVER={SQL Server}, no
+# port: libpq takes it from PGPORT, as the README's start command sets it).
 #
 #   bash stubs/sqlserver/start.sh          the database is made anew from src/db (CI: same state every run)
 #   bash stubs/sqlserver/start.sh --keep   an existing database bizcardpro is kept as it is
@@ -58,12 +60,17 @@ if ! as_pg "$PGBIN/pg_ctl" -D "$DATA" status >/dev/null 2>&1; then
   fi
 fi
 
+if [ "$(id -u)" = 0 ] && ! odbcinst -q -d -n "SQL Server" >/dev/null 2>&1; then
+  printf '[SQL Server]\nDescription=PostgreSQL standing in for SQL Server\nDriver=psqlodbcw.so\n' | odbcinst -i -d -r >/dev/null
+fi
+
 psql_su() { PGOPTIONS="-c client_min_messages=warning" as_pg "$PGBIN/psql" -X -q -v ON_ERROR_STOP=1 -h "$SOCK" -p "$PORT" -U postgres -d postgres "$@"; }
 
 # The role is made if missing, and its password is set again in case an old cluster had another one.
+# It may create databases: the tests make an old version's database beside it for the data conversion.
 psql_su -c "DO \$\$ BEGIN
   IF NOT EXISTS (SELECT FROM pg_roles WHERE rolname = '$ROLE') THEN CREATE ROLE $ROLE LOGIN; END IF;
-  ALTER ROLE $ROLE LOGIN PASSWORD '$PASS';
+  ALTER ROLE $ROLE LOGIN CREATEDB PASSWORD '$PASS';
 END \$\$;"
 
 if [ "$KEEP" = 1 ] && [ "$(psql_su -tAc "SELECT 1 FROM pg_database WHERE datname = '$DB'")" = 1 ]; then
