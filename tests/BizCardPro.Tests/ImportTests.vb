@@ -284,12 +284,17 @@ Public Class ImportTests
         Assert.Equal("2", Scalar("select count(*) as v from tblMoskm where sOrderNo like 'J16A%'"))
     End Sub
 
-    <Fact>
-    Public Sub DataConvert_OldFolder_FontRulesAreRewrittenIntoTheNewLayout()
-        TestEnv.Init()
-        Dim sOld As String = NewDir("old")
-        Directory.CreateDirectory(sOld & "rule")
-        File.WriteAllLines(sOld & "rule/j16.rle", {"Mincho,1,2,""10:20"",5", ""})
+    ''' <summary>Issue 24: makes the old version's database j24old on the stand-in anew, with the given SQL.</summary>
+    Friend Shared Sub OldDatabase(ParamArray sSQL() As String)
+        TestEnv.Sql("drop database if exists j24old with (force)")
+        TestEnv.Sql("create database j24old")
+        For Each s As String In sSQL
+            TestEnv.Sql(s, gf_Config_Get(ConfigKeys.DSN).Replace("DATABASE=bizcardpro;", "DATABASE=j24old;"))
+        Next
+    End Sub
+
+    ''' <summary>frmSetting's データコンバート, opened from the main window, with only the box sBox ticked after fill: the result text and the windows seen.</summary>
+    Private Shared Function DataConvert(sBox As String, fill As Action(Of frmSetting)) As (sResult As String, lstSeen As List(Of String))
         Dim sResult As String = ""
         Dim lstSeen As List(Of String)
         Using New ConfigKept()
@@ -298,25 +303,57 @@ Public Class ImportTests
                 Function(frm)
                     Dim fs As frmSetting = TryCast(frm, frmSetting)
                     If fs Is Nothing Then Return False
+                    ' Closed even when the conversion throws, so a failure ends the test instead of hanging it.
                     fs.BeginInvoke(Sub()
-                                       fs.lstSetting.SelectedItem = BizCardPro.My.Resources.Resources.Column_Setting_DataConvert
-                                       For Each chk As CheckBox In GetAllControls(fs).OfType(Of CheckBox)().Where(Function(c) c.Name.StartsWith("chkDB") OrElse c.Name.StartsWith("chkFile"))
-                                           chk.Checked = (chk.Name = "chkFileFontRule")
-                                       Next
-                                       fs.txtOldBizCardPath.Text = sOld
-                                       fs.btnExecute.PerformClick()
-                                       sResult = fs.txtResult.Text
-                                       fs.Close()
+                                       Try
+                                           fs.lstSetting.SelectedItem = BizCardPro.My.Resources.Resources.Column_Setting_DataConvert
+                                           For Each chk As CheckBox In GetAllControls(fs).OfType(Of CheckBox)().Where(Function(c) c.Name.StartsWith("chkDB") OrElse c.Name.StartsWith("chkFile"))
+                                               chk.Checked = (chk.Name = sBox)
+                                           Next
+                                           fill(fs)
+                                           fs.btnExecute.PerformClick()
+                                           sResult = fs.txtResult.Text
+                                       Finally
+                                           fs.Close()
+                                       End Try
                                    End Sub)
                     Return True
                 End Function)
         End Using
+        Return (sResult, lstSeen)
+    End Function
+
+    <Fact>
+    Public Sub DataConvert_OldFolder_FontRulesAreRewrittenIntoTheNewLayout()
+        TestEnv.Init()
+        Dim sOld As String = NewDir("old")
+        Directory.CreateDirectory(sOld & "rule")
+        File.WriteAllLines(sOld & "rule/j16.rle", {"Mincho,1,2,""10:20"",5", ""})
+        Dim r = DataConvert("chkFileFontRule", Sub(fs) fs.txtOldBizCardPath.Text = sOld)
         Dim sNew As String = TestEnv.BinDir & "rule/j16.rle"
         Dim sLine As String = File.ReadAllLines(sNew, Text.Encoding.UTF8)(0)
         File.Delete(sNew)
-        Assert.Contains(lstSeen, Function(s) s.Contains(BizCardPro.My.Resources.Resources.Msg_I_BCPConvert_success))
-        Assert.Contains("フォントルール　コピー終了", sResult)
+        Assert.Contains(r.lstSeen, Function(s) s.Contains(BizCardPro.My.Resources.Resources.Msg_I_BCPConvert_success))
+        Assert.Contains("フォントルール　コピー終了", r.sResult)
         Assert.Equal("Mincho,1,2,20,10,5,0,0,0,0,0,0", sLine)
+    End Sub
+
+    <Fact>
+    Public Sub DataConvert_OldDatabase_CSVSetupBecomesTheImportDefinitions()
+        TestEnv.Init()
+        OldDatabase("create table tblCSVSetup (lID integer, lSubNo integer, sName varchar(100), lCSVCol integer, lDBCol integer)",
+                    "insert into tblCSVSetup values (1, 1, 'J24旧', 0, 5), (1, 2, 'J24旧', -1, 6), (1, 3, 'J24旧', 2, 7), (2, 1, 'J24別', 1, 3)")
+        Dim r = DataConvert("chkDBCSVImport", Sub(fs)
+                                                   fs.txtDBServer.Text = "127.0.0.1"
+                                                   fs.txtDatabase.Text = "j24old"
+                                                   fs.txtID.Text = "bizcardpro"
+                                                   fs.txtPass.Text = "bizcardpro"
+                                               End Sub)
+        Assert.Contains(r.lstSeen, Function(s) s.Contains(BizCardPro.My.Resources.Resources.Msg_I_BCPConvert_success))
+        Assert.Contains("tblCSVImportDef　変換終了", r.sResult)
+        ' The row without a CSV column (-1) is left out and the next takes its number.
+        Assert.Equal("1,1,J24旧,0,5|1,2,J24旧,2,7|2,1,J24別,1,3",
+                     Scalar("select string_agg(concat_ws(',', lID, lSubNo, sName, lCSVCol, lDBCol), '|' order by lID, lSubNo) as v from tblCSVImportDef"))
     End Sub
 
     ''' <summary>The per-column conversions (codes and orders as frmCSVImportConvertSetting stores them; kana per CSVImport.*Kana).</summary>

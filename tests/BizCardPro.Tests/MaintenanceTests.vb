@@ -217,6 +217,26 @@ Public Class MaintenanceTests
             File.Delete(sNew)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Mente_DBConvertGaiji_GivesEachCodeOfTheOldDatabaseItsRow()
+        TestEnv.Init()
+        ImportTests.OldDatabase("create table tblGaiji (sFontCode varchar(50), sFontCodeA varchar(50), sFontCodeB varchar(50), sFontCodeC varchar(50), sFontCodeD varchar(50), sFontCodeE varchar(50))",
+                                "insert into tblGaiji values ('889F', '88A0', '', '', '', '88A1'), ('', '', '', '', '', '')")
+        Using f As New frmMente
+            f.Show()
+            f.txtServer.Text = "127.0.0.1"
+            f.txtDatabase.Text = "j24old"
+            f.txtID.Text = "bizcardpro"
+            f.txtPassword.Text = "bizcardpro"
+            f.cbTable.SelectedItem = "tblGaiji"
+            Click(f.btnDBConvert)
+            Assert.Contains("tblGaiji　変換終了", f.txtResult.Text)
+        End Using
+        ' Codes A–E become types 1–5, in Unicode (CharCode UTF8); a row without codes gives none.
+        Assert.Equal("1,1,4E9C,5516|2,5,4E9C,5A03",
+                     ImportTests.Scalar("select string_agg(concat_ws(',', lID, lGaijiType, sFontCode, sConvFontCode), '|' order by lID) as v from tblGaiji"))
+    End Sub
 #End Region
 
 #Region "J73 batch typesetting check"

@@ -29,6 +29,9 @@ Public Module TestEnv
         ' Mono's file dialogs fall back to the desktop folder; without one they stop on a message.
         IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         clsLog.init()
+        ' The port as the README's start command sets it: the data conversion's old-version database
+        ' (DRIVER={SQL Server}, no port in the string) reaches the stand-in through it.
+        Environment.SetEnvironmentVariable("PGPORT", "15432")
         Assert.True(clsXML.LoadConfig())
         ' ProgramStartInit past gf_CheckLicense: folders, engine set-up, DB check, repairs, locks, paths.
         For Each sFolder As String In {"BCPMail\Mail\", "BCPMail\MailImport\", "BCPMail\Attach\", "utf\", "work\", "PrinterDriverSetting\", "PrintInfodat\"}
@@ -82,9 +85,10 @@ Public Module TestEnv
         Return True
     End Function
 
-    ''' <summary>Runs a SQL statement on the stand-in through the program's own connection.</summary>
-    Public Sub Sql(sSQL As String)
+    ''' <summary>Runs a SQL statement on the stand-in through the program's own connection (to sDSN's database when given).</summary>
+    Public Sub Sql(sSQL As String, Optional sDSN As String = "")
         Dim con As New clsDBConnection
+        If sDSN <> "" Then con.DB_Init(sDSN)
         con.DBConnect()
         Assert.True(con.QueryExecute(sSQL, False), sSQL)
         con.DBClose()
