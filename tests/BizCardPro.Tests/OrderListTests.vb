@@ -356,6 +356,33 @@ Public Class OrderListTests
         Assert.Equal(-1, gf_Lock_Check(120001))
     End Sub
 
+    ''' <summary>
+    ''' The main window with EasyMode on: the Easy list opens at start, is searched, runs the steps and goes back to
+    ''' the normal list. The other dialogs go to the handler.
+    ''' </summary>
+    Private Shared Function EasyList(steps As Action(Of frmGenkoList_Easy), handler As Func(Of Form, Boolean)) As frmGenkoList
+        TestEnv.SetConfig(ConfigKeys.EasyMode, "1")
+        Dim f As New frmGenkoList
+        Try
+            Using w As New DialogWatcher(Function(d)
+                                             If Not TypeOf d Is frmGenkoList_Easy Then Return handler(d)
+                                             Dim n = CType(d, frmGenkoList_Easy)
+                                             n.BeginInvoke(Sub()
+                                                               Ctl(Of Button)(n, "btnSearch").PerformClick()
+                                                               steps(n)
+                                                               n.btnGenkoListNormal.PerformClick()
+                                                           End Sub)
+                                             Return True
+                                         End Function)
+                f.Show()
+                Application.DoEvents()
+            End Using
+        Finally
+            TestEnv.SetConfig(ConfigKeys.EasyMode, "")
+        End Try
+        Return f
+    End Function
+
     ' J31, J32
     <Fact>
     Public Sub EasyList_OpensAtStart_SearchesCountsAndWritesTheBillingCsv()
@@ -363,30 +390,17 @@ Public Class OrderListTests
         TestEnv.Sql("insert into tblDaicho (lGenkoID, sHinmeiCode, sGenkaCode) values (120001,'HM','GK'),(120002,'HM','GK')")
         Dim sFile As String = Path.Combine(Path.GetTempPath(), "j12_" & Guid.NewGuid().ToString("N") & ".csv")
         Dim sCounts As String = ""
-        TestEnv.SetConfig(ConfigKeys.EasyMode, "1")
         TestEnv.SetConfig(ConfigKeys.Lorsara_SeikyuCSV, "1")
         TestEnv.SetConfig(ConfigKeys.Lorsara_SeikyuCSV_TransactionCode, "T1")
-        Dim f As New frmGenkoList
+        Dim f As frmGenkoList
         Try
-            Using w As New DialogWatcher(Function(d)
-                                             If TypeOf d Is frmGenkoList_Easy Then
-                                                 Dim n = CType(d, frmGenkoList_Easy)
-                                                 n.BeginInvoke(Sub()
-                                                                   Ctl(Of Button)(n, "btnSearch").PerformClick()
-                                                                   n.btnAllSelect.PerformClick()
-                                                                   sCounts = n.lblSelectRowSum.Text & n.lblOrderSum.Text
-                                                                   n.btnSeikyuCSV.PerformClick()
-                                                                   n.btnGenkoListNormal.PerformClick()
-                                                               End Sub)
-                                                 Return True
-                                             End If
-                                             Return NormalSearch(d, "sOrderNo", "J12-") OrElse SaveAs(d, sFile)
-                                         End Function)
-                f.Show()
-                Application.DoEvents()
-            End Using
+            f = EasyList(Sub(n)
+                             n.btnAllSelect.PerformClick()
+                             sCounts = n.lblSelectRowSum.Text & n.lblOrderSum.Text
+                             n.btnSeikyuCSV.PerformClick()
+                         End Sub, Function(d) NormalSearch(d, "sOrderNo", "J12-") OrElse SaveAs(d, sFile))
         Finally
-            For Each sKey In {ConfigKeys.EasyMode, ConfigKeys.Lorsara_SeikyuCSV, ConfigKeys.Lorsara_SeikyuCSV_TransactionCode}
+            For Each sKey In {ConfigKeys.Lorsara_SeikyuCSV, ConfigKeys.Lorsara_SeikyuCSV_TransactionCode}
                 TestEnv.SetConfig(sKey, "")
             Next
         End Try
@@ -409,34 +423,20 @@ Public Class OrderListTests
         Next
         Dim sIds As String = ""
         Dim sShipped As String = TestEnv.SetConfig(ConfigKeys.GenkoSearchMode_Easy, "2")
-        TestEnv.SetConfig(ConfigKeys.EasyMode, "1")
-        Dim f As New frmGenkoList
+        Dim f As frmGenkoList
         Try
-            Using w As New DialogWatcher(Function(d)
-                                             If TypeOf d Is frmGenkoList_Easy Then
-                                                 Dim n = CType(d, frmGenkoList_Easy)
-                                                 n.BeginInvoke(Sub()
-                                                                   Ctl(Of Button)(n, "btnSearch").PerformClick()
-                                                                   sIds = Ids(Ctl(Of DataGridView)(n, "dgvList"))
-                                                                   n.btnGenkoListNormal.PerformClick()
-                                                               End Sub)
-                                                 Return True
-                                             ElseIf TypeOf d Is frmSearch_Easy Then
-                                                 Dim n = CType(d, frmSearch_Easy)
-                                                 n.rbOrderDateBetween.Checked = True
-                                                 n.txtDateS.Text = "2001/02/01"
-                                                 n.txtDateE.Text = "2001/02/05"
-                                                 n.rbPrintDone.Checked = True
-                                                 n.btnSearch.PerformClick()
-                                                 Return True
-                                             End If
-                                             Return False
-                                         End Function)
-                f.Show()
-                Application.DoEvents()
-            End Using
+            f = EasyList(Sub(n) sIds = Ids(Ctl(Of DataGridView)(n, "dgvList")),
+                         Function(d)
+                             If Not TypeOf d Is frmSearch_Easy Then Return False
+                             Dim n = CType(d, frmSearch_Easy)
+                             n.rbOrderDateBetween.Checked = True
+                             n.txtDateS.Text = "2001/02/01"
+                             n.txtDateE.Text = "2001/02/05"
+                             n.rbPrintDone.Checked = True
+                             n.btnSearch.PerformClick()
+                             Return True
+                         End Function)
         Finally
-            TestEnv.SetConfig(ConfigKeys.EasyMode, "")
             TestEnv.SetConfig(ConfigKeys.GenkoSearchMode_Easy, sShipped)
         End Try
         Assert.Equal("120001", sIds)
