@@ -876,7 +876,7 @@ Module mdPattern
                 End If
             End If
             If bSame = True Then
-                If InStr(1, sChangeData(CharCount), "NAME=" & sPartsName) And InStr(1, sChangeData(CharCount - 1), "ITEMDEF") Then
+                If InStr(1, sChangeData(CharCount), "NAME=" & sPartsName) > 0 AndAlso InStr(1, sChangeData(CharCount - 1), "ITEMDEF") > 0 Then
 
                     ' Property lines are rewritten from here until the MAXLNO line.
                     Dim iProc As Integer = CharCount + 1

@@ -283,8 +283,8 @@ Public Class MasterTests
         TestEnv.Sql("delete from tblFontRule where lPatternID = 130001")
         Dim sRule As String = gf_FontRule_GetFileName(130001, 0, "j13.lof")
         File.Delete(sRule)
-        ' 会社名の項目（和文 9mm）を持つレイアウト（項目の行はタブで字下げ）。受注 130002 の会社名 j13商事 は 7 バイト
-        File.AppendAllText(TestEnv.BinDir & "pattern/j13.lof", "<ITEMDEF" & vbCrLf & vbTab & "NAME=d_kaisha" & vbCrLf & vbTab & "TYPE=TEXT" & vbCrLf & vbTab & vbTab & "CSIZE  = 9.00" & vbCrLf & vbTab & "MAXLNO=1" & vbCrLf & ">" & vbCrLf)
+        ' 会社名の項目（和文 9mm）を持つレイアウト（NAME の行は sample.lof と同じく 1 桁目から）。受注 130002 の会社名 j13商事 は 7 バイト
+        File.AppendAllText(TestEnv.BinDir & "pattern/j13.lof", "<ITEMDEF" & vbCrLf & "NAME=d_kaisha" & vbCrLf & vbTab & "TYPE=TEXT" & vbCrLf & vbTab & vbTab & "CSIZE  = 9.00" & vbCrLf & vbTab & "MAXLNO=1" & vbCrLf & ">" & vbCrLf)
         Dim sWork As String = TestEnv.BinDir & "work/j13@FR" & OrderEntryTests.C_ID2 & "_0.LOF"
         Dim preview = Function() As String
                           File.Delete(sWork)
