@@ -128,6 +128,54 @@ Namespace AsysExtendControl
             End If
         End Sub
 
+        'コンボセル（Items がオブジェクトで ValueMember・DisplayMember 指定）は .NET と同じく、
+        '選んだ項目の ValueMember を値にし（編集の確定時）、値を項目の DisplayMember で表示し、編集はその項目から始める
+        Protected Overrides Sub OnCellValueChanged(e As DataGridViewCellEventArgs)
+            If Me.IsCurrentCellInEditMode AndAlso e.RowIndex >= 0 AndAlso Me.CurrentCell Is Me(e.ColumnIndex, e.RowIndex) Then
+                Dim oItem As Object = lf_ComboItem(Me.CurrentCell, Me.CurrentCell.Value, True)
+                If oItem IsNot Nothing Then
+                    '値を入れ替えると、このイベントが改めて起きる
+                    Me.CurrentCell.Value = lf_Member(oItem, CType(Me.CurrentCell, DataGridViewComboBoxCell).ValueMember)
+                    Return
+                End If
+            End If
+            MyBase.OnCellValueChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnEditingControlShowing(e As DataGridViewEditingControlShowingEventArgs)
+            Dim oItem As Object = lf_ComboItem(Me.CurrentCell, Me.CurrentCell.Value, False)
+            If oItem IsNot Nothing Then CType(e.Control, ComboBox).SelectedItem = oItem
+            MyBase.OnEditingControlShowing(e)
+        End Sub
+
+        Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
+                Dim cell As DataGridViewCell = Me(e.ColumnIndex, e.RowIndex)
+                Dim oItem As Object = lf_ComboItem(cell, e.Value, False)
+                If oItem IsNot Nothing Then
+                    e.Value = lf_Member(oItem, CType(cell, DataGridViewComboBoxCell).DisplayMember)
+                    e.FormattingApplied = True
+                End If
+            End If
+            MyBase.OnCellFormatting(e)
+        End Sub
+
+        '値（bByDisplay なら表示文字）が oValue の項目。対象外のセルや該当なしは Nothing
+        Private Function lf_ComboItem(cell As DataGridViewCell, oValue As Object, bByDisplay As Boolean) As Object
+            Dim cmb As DataGridViewComboBoxCell = TryCast(cell, DataGridViewComboBoxCell)
+            If cmb Is Nothing OrElse oValue Is Nothing OrElse cmb.DataSource IsNot Nothing OrElse
+                String.IsNullOrEmpty(cmb.ValueMember) OrElse String.IsNullOrEmpty(cmb.DisplayMember) Then Return Nothing
+            For Each oItem As Object In cmb.Items
+                If CStr(lf_Member(oItem, If(bByDisplay, cmb.DisplayMember, cmb.ValueMember))) = oValue.ToString Then Return oItem
+            Next
+            Return Nothing
+        End Function
+
+        Private Function lf_Member(oItem As Object, sMember As String) As Object
+            Dim prop As System.ComponentModel.PropertyDescriptor = System.ComponentModel.TypeDescriptor.GetProperties(oItem)(sMember)
+            Return If(prop Is Nothing, Nothing, prop.GetValue(oItem))
+        End Function
+
         Private Sub ls_MoveSelectedRows(iStep As Integer)
             Dim lstRow As New List(Of DataGridViewRow)
             For Each row As DataGridViewRow In Me.SelectedRows

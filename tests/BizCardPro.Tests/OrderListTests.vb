@@ -112,20 +112,32 @@ Public Class OrderListTests
     <Fact>
     Public Sub DetailSearch_NormalFormListFormAndVerificationForm_EachFilterTheList()
         TwoOrders()
+        ' 二件とも「J12」で始まる名前のパターン（一覧の既定の並びは lMoskmID desc）
+        TestEnv.Sql("delete from tblPattern where lID in (120001, 120002)")
+        TestEnv.Sql("insert into tblPattern (lID, lPrintSide, sData, sFileName, lBunrui1ID, lBunrui2ID, lDaishiID) values (120001, 0, 'J12縦', 'sample.lof', 1, 0, 1), (120002, 0, 'J12横', 'sample.lof', 1, 0, 1)")
+        TestEnv.Sql("update tblGenko set lPatternID = lGenkoID where lGenkoID in (120001, 120002) and lPrintSide = 0")
         Dim f As frmGenkoList = OpenList()
         Dim dgv As DataGridView = Ctl(Of DataGridView)(f, "dgvList")
+        Dim sShown As String = ""
         Dim h As Func(Of Form, Boolean) =
             Function(d)
                 If NormalSearch(d, "sOrderNo", "J12-120001") Then Return True
                 If TypeOf d Is frmSearch Then
                     Dim n = CType(d, frmSearch)
-                    n.dgvSearch(1, 0).Value = "sOrderNo"
-                    n.dgvSearch(2, 0).Value = "J12-120002"
-                    n.cbSearchPreset.Text = "J12詳細"
+                    ' 利用者と同じく、項目はセルのプルダウンで選ぶ（条件は開く入力画面で）
                     n.BeginInvoke(Sub()
+                                      PickInCell(n.dgvSearch, 1, "パターン")
+                                      PickInCell(n.dgvSort, 2, "注文No")
+                                      PickInCell(n.dgvSort, 3, R.Column_Sort_Ascending)
+                                      sShown = CStr(n.dgvSearch(1, 0).FormattedValue)
+                                      n.cbSearchPreset.Text = "J12詳細"
                                       n.btnSave.PerformClick()
                                       n.btnSearch.PerformClick()
                                   End Sub)
+                    Return True
+                ElseIf TypeOf d Is frmSearchText Then
+                    CType(d, frmSearchText).txtString.Text = "J12"
+                    CType(d, frmSearchText).btnOK.PerformClick()
                     Return True
                 ElseIf TypeOf d Is frmSearch_AutoVerification Then
                     Dim n = CType(d, frmSearch_AutoVerification)
@@ -147,7 +159,8 @@ Public Class OrderListTests
                 Select Case sMode
                     Case "" : Assert.Equal("120001", Ids(dgv))
                     Case "2"
-                        Assert.Equal("120002", Ids(dgv))
+                        Assert.Equal("パターン", sShown)
+                        Assert.Equal("120001,120002", Ids(dgv))
                         ' the preset saved in frmSearch is read back into the quick-search list
                         Assert.Contains("J12詳細", Ctl(Of ComboBox)(f, "cbSearchPreset").Items.Cast(Of String))
                     Case "AV" : Assert.Contains("sNameSei = '佐藤'", CStr(TestEnv.GetField(f, "_sWhereAutoVerification")))
@@ -156,8 +169,18 @@ Public Class OrderListTests
         Finally
             TestEnv.SetConfig(ConfigKeys.GenkoSearchMode, sShipped)
             TestEnv.SetConfig(ConfigKeys.AutoVerificationMode, "")
+            TestEnv.Sql("delete from tblPattern where lID in (120001, 120002)")
         End Try
         CloseList(f)
+    End Sub
+
+    ''' <summary>Picks sText in the first row's combo cell of column iCol through its drop-down (the cell's editing control).</summary>
+    Private Shared Sub PickInCell(g As DataGridView, iCol As Integer, sText As String)
+        g.CurrentCell = g(iCol, 0)
+        g.BeginEdit(True)
+        Dim cb As ComboBox = CType(g.EditingControl, ComboBox)
+        cb.SelectedIndex = cb.FindStringExact(sText)
+        g.EndEdit()
     End Sub
 
     ' J09
