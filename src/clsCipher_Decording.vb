@@ -94,7 +94,14 @@ Public Class clsCipher_Decording
         '復号化するためのオブジェクトを関連付ける
         Dim crypto As CryptoStream = New CryptoStream(inFs, decrypt, CryptoStreamMode.Read)
         '書き込むファイルを開く
-        Dim outFs As New FileStream(destFile, FileMode.Create, FileAccess.Write)
+        Dim outFs As FileStream = Nothing
+        Try
+            outFs = New FileStream(destFile, FileMode.Create, FileAccess.Write)
+        Catch
+            decrypt.Dispose()
+            inFs.Close()
+            Throw
+        End Try
         '復号データを一時保存するバッファの作成
         Dim buffer As Byte() = New Byte(1023) {}
         '最後まで読み込んで書き込む
@@ -143,23 +150,32 @@ Public Class clsCipher_Decording
         '暗号化するためのオブジェクトを関連付ける
         Dim crypto As CryptoStream = New CryptoStream(outFs, encrypt, CryptoStreamMode.Write)
         '暗号化するファイルを開く
-        Dim inFs As New FileStream(sourceFile, FileMode.Open, FileAccess.Read)
+        Dim inFs As FileStream = Nothing
+        Try
+            inFs = New FileStream(sourceFile, FileMode.Open, FileAccess.Read)
 
-        '暗号化し書き込むバッファを作成
-        Dim buffer As Byte() = New Byte(1023) {}
-        '最後まで読み込んで書き込む
-        While True
-            Dim readSize As Integer = inFs.Read(buffer, 0, buffer.Length)
-            If readSize = 0 Then
-                Exit While
-            End If
-            crypto.Write(buffer, 0, readSize)
-        End While
-        '閉じる
-        inFs.Close()
-        crypto.Close()
-        encrypt.Dispose()
-        outFs.Close()
+            '暗号化し書き込むバッファを作成
+            Dim buffer As Byte() = New Byte(1023) {}
+            '最後まで読み込んで書き込む
+            While True
+                Dim readSize As Integer = inFs.Read(buffer, 0, buffer.Length)
+                If readSize = 0 Then
+                    Exit While
+                End If
+                crypto.Write(buffer, 0, readSize)
+            End While
+            '閉じる
+            inFs.Close()
+            crypto.Close()
+            encrypt.Dispose()
+            outFs.Close()
+        Catch
+            If inFs IsNot Nothing Then inFs.Close()
+            encrypt.Dispose()
+            outFs.Close()
+            File.Delete(destFile)
+            Throw
+        End Try
     End Sub
 
     ''' <summary>
