@@ -134,6 +134,7 @@ Public Class clsDBConnection
         Try
             oTran.Commit()
             oTran.Dispose()
+            isTransact = False
 
             Return True
         Catch ex As Exception
@@ -157,6 +158,7 @@ Public Class clsDBConnection
         Try
             oTran.Rollback()
             oTran.Dispose()
+            isTransact = False
 
             clsLog.info("ロールバック完了")
             Return True
@@ -216,7 +218,7 @@ Public Class clsDBConnection
         oCmd.CommandText = sSQL
         If isTransact Then oCmd.Transaction = oTran
 
-        Dim myDataReader As Odbc.OdbcDataReader
+        Dim myDataReader As Odbc.OdbcDataReader = Nothing
         Try
             myDataReader = oCmd.ExecuteReader
             Dim row As DataRow
@@ -242,6 +244,7 @@ Public Class clsDBConnection
             ' Unlike the other methods, read errors are also shown to the user.
             ShowMessage("E", My.Resources.Msg_E_Message, ex.ToString())
         Finally
+            If myDataReader IsNot Nothing AndAlso Not myDataReader.IsClosed Then myDataReader.Close()
         End Try
 
         Return bRet
