@@ -168,13 +168,13 @@ Public Class clsMailRecieve
                     If bShowMessage Then
                         '取り込み成功メッセージ
                         ShowMessage("I", My.Resources.Msg_I_Mail_Success, "")
+                    End If
 
-                        If bCheckAccountEnable = False Then
-                            'メールファイルと添付ファイルを削除し、取り込んでいる分レコードしか取り込まれない
-                            Call gf_Folder_AllFileDelete("BCPMail\Mail\")
+                    If bCheckAccountEnable = False Then
+                        'メールファイルと添付ファイルを削除し、取り込んでいる分レコードしか取り込まれない
+                        Call gf_Folder_AllFileDelete("BCPMail\Mail\")
 
-                            Call gf_Folder_AllFileDelete("BCPMail\Attach\")
-                        End If
+                        Call gf_Folder_AllFileDelete("BCPMail\Attach\")
                     End If
                     Dim sFilePath As String
 
@@ -266,23 +266,25 @@ Public Class clsMailRecieve
                     Exit Function
                 End If
 
-                'なし
-                If pop.MailDatas.Length = 0 Then
-                    iResult = C_ERROR_NotExistNewMessage
-                    clsLog.info("受信メールなし")
-                    Exit Function
-                End If
-
-                bHasNewMail = False
-
-                'データの読み込み
-                For Each mail As MailData In pop.MailDatas
-                    If ReadMail(mail) = True Then
-                        bHasNewMail = True
+                Try
+                    'なし
+                    If pop.MailDatas.Length = 0 Then
+                        iResult = C_ERROR_NotExistNewMessage
+                        clsLog.info("受信メールなし")
+                        Exit Function
                     End If
-                Next
 
-                pop.Close()
+                    bHasNewMail = False
+
+                    'データの読み込み
+                    For Each mail As MailData In pop.MailDatas
+                        If ReadMail(mail) = True Then
+                            bHasNewMail = True
+                        End If
+                    Next
+                Finally
+                    pop.Close()
+                End Try
 
             ElseIf ttCmd.iRMode = MAIL_RECV_IMAP Then
                 Dim logon As IImapLogon
@@ -324,23 +326,25 @@ Public Class clsMailRecieve
                 End If
 
 
-                'なし
-                If imapclient.GetMailList().Length = 0 Then
-                    iResult = C_ERROR_NotExistNewMessage
-                    clsLog.info("受信メールなし")
-                    Exit Function
-                End If
-
-                'メール一覧
-                bHasNewMail = False
-
-                For Each imapMail As MailData_Imap In imapclient.GetMailList()
-                    If ReadMail(imapMail) = True Then
-                        bHasNewMail = True
+                Try
+                    'なし
+                    If imapclient.GetMailList().Length = 0 Then
+                        iResult = C_ERROR_NotExistNewMessage
+                        clsLog.info("受信メールなし")
+                        Exit Function
                     End If
-                Next
 
-                imapclient.Close()
+                    'メール一覧
+                    bHasNewMail = False
+
+                    For Each imapMail As MailData_Imap In imapclient.GetMailList()
+                        If ReadMail(imapMail) = True Then
+                            bHasNewMail = True
+                        End If
+                    Next
+                Finally
+                    imapclient.Close()
+                End Try
 
             End If
 
@@ -354,6 +358,7 @@ Public Class clsMailRecieve
             End If
 
         Catch ex As Exception
+            iResult = C_ERROR_MailConnect
             clsLog.Err("メールサーバーの接続に失敗", Nothing)
             clsLog.Err(ex.Message, Nothing)
             clsLog.Err("Err.Number：" & Err.Number, Nothing)
@@ -445,7 +450,7 @@ Public Class clsMailRecieve
 
                             clsLog.info("メールID：" & mail.UID & "添付ファイル = " & sAttachName)
 
-                            dicSaveFileAndMailID.Add(Path.GetFileNameWithoutExtension(sAttachName), mail.UID)
+                            dicSaveFileAndMailID(Path.GetFileNameWithoutExtension(sAttachName)) = mail.UID
                         End If
 
                         ReadMail = True
