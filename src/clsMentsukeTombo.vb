@@ -262,11 +262,10 @@ Public Class clsMentsukeTombo
         Dim X_Dobu As Double
         Dim Y_Dobu As Double
 
-        ' This sums every gap between columns (indices 0 to count - 2). With one column the index
-        ' is -1, which mGetDobuSum reads as the whole array, so any gaps still stored from SetDobu
-        ' push the far corner marks outward.
-        X_Dobu = mGetDobuSum(dDobuArrX, _iX_Count - 2)
-        Y_Dobu = mGetDobuSum(dDobuArrY, _iY_Count - 2)
+        ' This sums every gap between columns (indices 0 to count - 2). With one column (or row)
+        ' there is no gap, so the sum is 0.
+        X_Dobu = IIf(_iX_Count > 1, mGetDobuSum(dDobuArrX, _iX_Count - 2), 0)
+        Y_Dobu = IIf(_iY_Count > 1, mGetDobuSum(dDobuArrY, _iY_Count - 2), 0)
 
         ' A new list is made on every call, so repeated saves do not repeat the marks.
         lstTombo = New List(Of T_2POINT)
