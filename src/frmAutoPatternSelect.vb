@@ -503,6 +503,7 @@ Public Class frmAutoPatternSelect
                 DisplayConditionColumn(_cAutoPS.Condition2, _cAutoPS.Group2)
             End If
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
