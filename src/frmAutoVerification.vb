@@ -85,19 +85,21 @@ Public Class frmAutoVerification
         ' second run mid-loop.
         Me.Enabled = False
 
-        For Each ADataRow As DataRow In cMSData.TableValue.Rows
+        Try
+            For Each ADataRow As DataRow In cMSData.TableValue.Rows
 
-            Call Preview_Proc(ADataRow.Item("lMoskmID"), sCharCode, cPatternData, sBCPPath, sFTF, False)
+                Call Preview_Proc(ADataRow.Item("lMoskmID"), sCharCode, cPatternData, sBCPPath, sFTF, False)
 
-            iValue += 1
-            progBar.Value = iValue
+                iValue += 1
+                progBar.Value = iValue
 
-            lblProgress.Text = iValue & " / " & iMax
+                lblProgress.Text = iValue & " / " & iMax
 
-            Application.DoEvents()
-        Next
-
-        Me.Enabled = True
+                Application.DoEvents()
+            Next
+        Finally
+            Me.Enabled = True
+        End Try
         MessageBox.Show("完了しました。")
     End Sub
     ''' <summary>
@@ -302,9 +304,11 @@ Public Class frmAutoVerification
 
                             '戻り値チェック
                             If lRet <= 0 Then
-                                ' Only values above zero count as success. A failure is only
-                                ' logged at debug level.
-                                clsLog.Debug("Error", Nothing)
+                                ' Only values above zero count as success. A failure is logged
+                                ' and shown with the card ID.
+                                clsLog.Err("PDF作成に失敗　lMoskmID:" + sMoskmID + " Error:" & lRet, Nothing)
+
+                                ShowMessage("E", My.Resources.Msg_E_Preview, "lMoskmID:" & sMoskmID & " Error:" & lRet)
                             End If
 
                         End If
