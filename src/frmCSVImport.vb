@@ -652,7 +652,8 @@ Public Class frmCSVImport
             dgvRelation(emRelation.eSetting, eDBCol).Value = "有"
         Next
 
-        dgvCSVList.FirstDisplayedScrollingRowIndex = iTopShow
+        If iTopShow > dgvCSVList.RowCount - 1 Then iTopShow = dgvCSVList.RowCount - 1
+        If iTopShow >= 0 Then dgvCSVList.FirstDisplayedScrollingRowIndex = iTopShow
 
     End Sub
 
