@@ -15,11 +15,14 @@ Public Class frmCalender
             Else
                 If IsDate(_sDate) Then
                     ' ToString gives date and time in the current culture. With two
-                    ' space-separated parts the first is the date. Otherwise, such as when an
-                    ' AM/PM marker adds a part, at most 10 characters are kept.
+                    ' space-separated parts the first is the date. With more parts, such as
+                    ' when an AM/PM marker adds a part, the short date form is returned.
+                    ' Otherwise at most 10 characters are kept.
                     Dim varD As String() = _sDate.Split(CChar(" "))
                     If varD.Count = 2 Then
                         Return varD(0)
+                    ElseIf varD.Count > 2 Then
+                        Return CDate(_sDate).ToShortDateString()
                     Else
                         Return _sDate.Substring(0, Math.Min(10, _sDate.Length))
                     End If
