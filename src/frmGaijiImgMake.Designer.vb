@@ -143,7 +143,7 @@ Partial Class frmGaijiImgMake
         Me.txtY.NotInitialize = False
         Me.txtY.Required_Input = AsysExtendControl.AecTextBox.emRequiredInput.eNormal
         Me.txtY.Size = New System.Drawing.Size(50, 25)
-        Me.txtY.String_Type = AsysExtendControl.AecTextBox.emStringType.sString
+        Me.txtY.String_Type = AsysExtendControl.AecTextBox.emStringType.sNumeric
         Me.txtY.TabIndex = 31
         Me.txtY.Text = "0"
         Me.txtY.ToolTipText = Nothing
