@@ -59,6 +59,7 @@ Partial Public Class frmGaijiImgMake
         gCanbas.Dispose()
 
         ''作成した外字をPictureBoxへセット
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = bmpCanvas
 
         If bSave Then
