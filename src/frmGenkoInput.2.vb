@@ -257,11 +257,11 @@ Partial Public Class frmGenkoInput : Inherits AsysExtendControl.AefBase
 
             For i As Integer = 0 To ss.Count - 1
                 Select Case ss(i)
-                    Case 0
+                    Case "0"
                         dicBox.Add("0", strHaisoType0)
-                    Case 1
+                    Case "1"
                         dicBox.Add("1", strHaisoType1)
-                    Case 2
+                    Case "2"
                         dicBox.Add("2", strHaisoType2)
                 End Select
             Next
