@@ -223,7 +223,6 @@ Partial Public Class frmGenkoInput
 
     Me.Cursor = Cursors.WaitCursor
     If SaveProc(False) = False Then
-      Call mdMessage.ShowMessage("E", My.Resources.Msg_E_Save_Fail, "")
       clsLog.info("保存失敗")
       Me.Cursor = Cursors.Default
       Exit Sub
