@@ -342,6 +342,7 @@ Public Class frmGenkoList
         frm.Owner = Me
         frm.ShowDialog()
         Me.Show()
+        frm.Dispose()
         frm = Nothing
 
     End Sub
@@ -589,8 +590,8 @@ Public Class frmGenkoList
                 lstUraID.Clear()
 
                 ' With bLofExist set, only patterns whose file exists under the pattern folder are
-                ' kept. If none exist, both ID lists stay empty and no branch below sets a
-                ' condition.
+                ' kept. If none exist, both ID lists stay empty and the condition below
+                ' becomes "0=1".
                 If bLofExist Then
 
                     For Each drPattern As DataRow In dt.TableValue.Rows
@@ -671,7 +672,7 @@ Public Class frmGenkoList
                     ' pattern ID.
                     _sWhereAutoVerification &= "lPrintSide=1 and " & sWhereStringOmotePattern & " and " & sWhereStringUranPattern
                     _sWhereAutoVerification &= ")"
-                ElseIf sWhereStringOmotePattern = "" And sWhereStringUranPattern <> "" Then
+                ElseIf sWhereStringOmotePattern = "" Then
                     '2024.04.25　現在該当なし　に判定されるため発生しないはず
                     '該当なしの場合、どのレコードでもヒットさせないため(0=1)のwhere文を入れる
                     '(2021.07.13)
