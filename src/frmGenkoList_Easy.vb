@@ -183,6 +183,7 @@ Public Class frmGenkoList_Easy
                     lstRet = _cCSVImport.AutoImport()
                     If lstRet.Count = 0 Then
                         Call ShowMessage("I", My.Resources.Msg_I_Import_Success)
+                        Call ListRefresh()
                     Else
                         Call ShowMessage("E", lstRet)
                     End If
