@@ -381,6 +381,8 @@ Public Class frmImageCheck
                     iWidth = (img.Width * 52) / img.Height
                 End If
 
+                img.Dispose()
+
                 ' Sizes are stored as strings because they are pasted straight into the template
                 ' text. The three lists must stay the same length and in the same order.
                 listWidth.Add(iWidth)
@@ -397,8 +399,10 @@ Public Class frmImageCheck
     Private Sub PDFCombine(ByVal sOutputPDF As String, ByRef lstPDF As List(Of String), ByRef lstPDFPrintNum As List(Of Integer))
         Dim reader As PdfReader
         Dim doc As New Document
-        Dim writer As New PdfCopy(doc, New FileStream(sOutputPDF, FileMode.Create))
+        Dim fs As New FileStream(sOutputPDF, FileMode.Create)
+        Dim writer As New PdfCopy(doc, fs)
         Dim PDFPath As String
+        Dim bHasPage As Boolean = False
 
 
         ' The document must be open before PdfCopy can add pages. It is closed before the writer.
@@ -411,12 +415,19 @@ Public Class frmImageCheck
             If fi.Length <> 0 Then
                 reader = New PdfReader(PDFPath)
                 PDFAdd(reader, writer, lstPDFPrintNum(ii), False, False)
+                If reader.NumberOfPages > 0 AndAlso lstPDFPrintNum(ii) > 0 Then
+                    bHasPage = True
+                End If
                 reader.Close()
             End If
         Next
-        doc.Close()
+        If bHasPage Then
+            doc.Close()
 
-        writer.Close()
+            writer.Close()
+        Else
+            fs.Close()
+        End If
     End Sub
 
     Private Sub PDFAdd(ByRef reader As PdfReader, ByRef writer As PdfCopy, ByVal iPrintNum As Integer,
