@@ -58,14 +58,15 @@ Public Class frmJobSetting
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         _lstSelData.Clear()
+        Dim dicWork As New Dictionary(Of Integer, String)(_dicData)
         For i As Integer = 0 To clstBox.CheckedItems.Count - 1
             Dim strID As String = ""
-            For Each key As Integer In _dicData.Keys
-                If clstBox.CheckedItems(i).ToString = _dicData(key) Then
+            For Each key As Integer In dicWork.Keys
+                If clstBox.CheckedItems(i).ToString = dicWork(key) Then
                     ' Removing the match lets a second ticked item with the same title take the
                     ' next ID with that title; Exit For follows at once because the dictionary has
                     ' changed.
-                    _dicData.Remove(key)
+                    dicWork.Remove(key)
                     strID = key
                     Exit For
                 End If
