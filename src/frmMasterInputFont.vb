@@ -157,9 +157,9 @@ Public Class frmMasterInputFont
         End If
 
         If _bUpdate = False Then
-            ' The duplicate check compares text, and only for new entries, since the ID is
+            ' The duplicate check compares text and number, and only for new entries, since the ID is
             ' read-only in update mode.
-            If _lstID.Contains(txtFontID.Text) Then
+            If _lstID.Contains(txtFontID.Text) OrElse _lstID.Exists(Function(s) IsNumeric(s) AndAlso CDbl(s) = iFontID) Then
                 ShowMessage("E", My.Resources.Msg_E_FontID_AlreadyExistOrUnabled, "")
                 Exit Sub
             End If
