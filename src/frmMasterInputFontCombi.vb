@@ -156,7 +156,6 @@ Public Class frmMasterInputFontCombi
         ' Only 0 counts as failure. Any other return counts as success.
         If iRet = 0 Then
 
-            ShowMessage("E", My.Resources.Msg_E_Save_Fail, "")
             Exit Function
         End If
 
