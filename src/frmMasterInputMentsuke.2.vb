@@ -302,7 +302,7 @@ Partial Public Class frmMasterInputMentsuke
         picMentsuke.Image = Nothing
 
         sPdfFile = gf_FileFolder_Get("work\", False) & "PreviewMentsuke_" & Format(Now, "yyyyMMddHHmmss") & ".pdf"
-        sJpgFile = gf_FileFolder_Get("work\", False) & "PreviewMentsuke_" & Format(Now, "yyyyMMddHHmmss") & ".jpg"
+        sJpgFile = Path.ChangeExtension(sPdfFile, ".jpg")
 
         hDC = getDC(Me)
 
