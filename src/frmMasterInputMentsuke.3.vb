@@ -434,7 +434,12 @@ Partial Public Class frmMasterInputMentsuke
 
                     If gf_Config_Get(ConfigKeys.UraPrintRotate) = "1" Then
                         cRow.Item("sUraMentsukeID") = Me.cbUraMentsuke.SelectedItem.value
-                        cRow.Item("lUraAngle") = Me.cbUraRotateAngle.SelectedItem.value
+                        ' An empty back-side pattern ID forces the angle to 0.
+                        If cRow.Item("sUraMentsukeID") = "" Then
+                            cRow.Item("lUraAngle") = "0"
+                        Else
+                            cRow.Item("lUraAngle") = Me.cbUraRotateAngle.SelectedItem.value
+                        End If
 
                     End If
 
