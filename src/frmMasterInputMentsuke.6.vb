@@ -339,11 +339,11 @@ Partial Public Class frmMasterInputMentsuke
         ' The sensor size and margins are in millimetres and become pixels as mm × dpi / 25.4. For
         ' example, 10 mm + 2 × 1 mm at 254 dpi gives 120 px. Assigning to Integer rounds the
         ' result.
-        Dim height As Integer = (iSensorHeight + dSensorHeightMargin * 2) * xdpi / 25.4
-        Dim width As Integer = (iSensorWidth + dSensorWidthMargin * 2) * ydpi / 25.4
+        Dim height As Integer = (iSensorHeight + dSensorHeightMargin * 2) * ydpi / 25.4
+        Dim width As Integer = (iSensorWidth + dSensorWidthMargin * 2) * xdpi / 25.4
 
-        Dim iObjWidth As Integer = iSensorHeight * xdpi / 25.4
-        Dim iObjHeight As Integer = iSensorWidth * ydpi / 25.4
+        Dim iObjWidth As Integer = iSensorHeight * ydpi / 25.4
+        Dim iObjHeight As Integer = iSensorWidth * xdpi / 25.4
         ' This centres the black mark in the canvas. For example, a 70 px canvas with a 50 px mark
         ' gives (70 - 50) / 2 = 10 px on each side.
         Dim iLeft As Integer = (width - iObjHeight) / 2
@@ -367,9 +367,12 @@ Partial Public Class frmMasterInputMentsuke
         g.Dispose()
 
         ' TIFF形式で保存する（JPEGでもBMPでも同じ方法で保存できる）
-        img.Save(sSensorMarkName, Imaging.ImageFormat.Tiff)
-        ' The bitmap holds a GDI+ handle, so it is released as soon as the file is written.
-        img.Dispose()
+        Try
+            img.Save(sSensorMarkName, Imaging.ImageFormat.Tiff)
+        Finally
+            ' The bitmap holds a GDI+ handle, so it is released as soon as the save ends.
+            img.Dispose()
+        End Try
 
     End Sub
 
