@@ -152,6 +152,10 @@ Public Class frmMasterInputPattern
 
                 'フォームコントロールに設定
                 SetFormControl(table.GetRow(0))
+                If Not _bUpdate Then
+                    'コピー画面の場合
+                    txtPatternID.Text = ""
+                End If
             End If
         End If
     End Sub
