@@ -149,6 +149,12 @@ Public Class frmMentUseFontCheck
                     With vFontUse(lCnt)
                         .lID = i + 1
                         .sPattern = vPatternFiles(i)
+                        .vFontJNo = New String() {}
+                        .vFontJ = New String() {}
+                        .vFontENo = New String() {}
+                        .vFontE = New String() {}
+                        .vFontNNo = New String() {}
+                        .vFontN = New String() {}
                         Dim j As Long = 0
                         'J
                         For j = 0 To dicFontJ.Count - 1
@@ -183,14 +189,18 @@ Public Class frmMentUseFontCheck
 
             ' This runs even when the folder has no .dtf files. vFontUse is then Nothing and the
             ' log holds only the header line.
-            UseFontCheck_MakeResult(vFontUse, dicFontJ, dicFontE, dicFontN)
+            If Not UseFontCheck_MakeResult(vFontUse, dicFontJ, dicFontE, dicFontN) Then
+                sMsg = "結果ファイル[log\" & RESULT_FILE & "]を作成できませんでした。"
+                MsgBox(sMsg, MsgBoxStyle.Critical, "エラー")
+                isSuccess = False
+            End If
             pbMain.Value = 4
             Application.DoEvents()
 
         Else
         End If
         pbMain.Visible = False
-        ret = True
+        ret = isSuccess
 
         Return ret
     End Function
