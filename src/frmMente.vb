@@ -243,9 +243,15 @@ Public Class frmMente
 
     Private Sub btnPatternConvert_Click(sender As Object, e As EventArgs) Handles btnPatternConvert.Click
 
-        Dim exepParam As String = "/ls " & txtPatternFolderFrom.Text & " " & txtPatternFolderTo.Text
+        Dim exepParam As String = "/ls " & QuoteArg(txtPatternFolderFrom.Text) & " " & QuoteArg(txtPatternFolderTo.Text)
         ProcessStart("DTF.exe", exepParam, False, False, True)
 
     End Sub
+
+    'スペースを含むパスを引用符で囲む
+    Private Function QuoteArg(ByVal str_Path As String) As String
+        If str_Path.Contains(" ") Then Return """" & str_Path & """"
+        Return str_Path
+    End Function
 
 End Class
