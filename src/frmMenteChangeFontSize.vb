@@ -105,12 +105,11 @@ Public Class frmMenteChangeFontSize
 
                 Original.AddRange(Split(LOFText, vbCrLf))
 
-                ' A VB local without an initializer is not reset on later passes. These font
-                ' numbers therefore persist from row to row, and a CSIZE row is matched against
-                ' the last FONT row read before it.
-                Dim FontNoJ As Integer
-                Dim FontNoE As Integer
-                Dim FontNoN As Integer
+                ' These font numbers are reset for each file and persist from row to row, so a
+                ' CSIZE row is matched against the last FONT row read before it.
+                Dim FontNoJ As Integer = 0
+                Dim FontNoE As Integer = 0
+                Dim FontNoN As Integer = 0
 
                 For Each Row As String In Original
                     If Row.Contains("FONT") = False And Row.Contains("CSIZE") = False Then
@@ -223,6 +222,12 @@ Public Class frmMenteChangeFontSize
 
                 Original.AddRange(Split(DTFText, vbCrLf))
 
+                ' These keep their values between rows in the same way as in the LOF loop,
+                ' and are reset for each file.
+                Dim FontNoJ As Integer = 0
+                Dim FontNoE As Integer = 0
+                Dim FontNoN As Integer = 0
+
                 For Each Row As String In Original
 
                     If Row.Contains("FontNO") = False And Row.Contains("FontSize") = False Then
@@ -231,11 +236,6 @@ Public Class frmMenteChangeFontSize
 
                     Else
                         Dim Revise As String = Row
-                        ' These keep their values between rows in the same way as in the LOF loop,
-                        ' because VB does not reinitialize them on each pass.
-                        Dim FontNoJ As Integer
-                        Dim FontNoE As Integer
-                        Dim FontNoN As Integer
 
                         If Row.Contains("FontNOJ") Then
                             Dim matches As MatchCollection = Regex.Matches(Row, "[0-9]+\.?[0-9]*")
