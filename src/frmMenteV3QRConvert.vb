@@ -156,8 +156,8 @@ Public Class frmMenteV3QRConvert
 
         'パターンXMLのみ対象(@がファイル名に含まれているものは破棄)
         For lLoop = 0 To sPatternFile.Count - 1
-            ' The check runs on the full path, so an @ in the folder name also drops the file.
-            If sPatternFile(lLoop).Contains("@") Then Continue For
+            ' The check runs on the file name only, so an @ in the folder name is ignored.
+            If Path.GetFileName(sPatternFile(lLoop)).Contains("@") Then Continue For
 
             lIdx += 1
             ReDim Preserve sQRFile(lIdx)
@@ -185,62 +185,70 @@ Public Class frmMenteV3QRConvert
         clsLog.info("sOutFile=" & sOutFile)
 
         ' False overwrites any script from an earlier run.
-        Dim sw As New StreamWriter(sOutFile, False) 'UTF-8
+        Try
+            Using sw As New StreamWriter(sOutFile, False) 'UTF-8
 
-        Dim ltQR() As tQR = Nothing
+                Dim ltQR() As tQR = Nothing
 
-        For lLoop = 0 To sQRFile.Count - 1
-            ' Reset for each file so a file with no rows, or one that fails to load, reaches the
-            ' checks below as Nothing instead of keeping the previous file's rows.
-            ltQR = Nothing
+                For lLoop = 0 To sQRFile.Count - 1
+                    ' Reset for each file so a file with no rows, or one that fails to load, reaches the
+                    ' checks below as Nothing instead of keeping the previous file's rows.
+                    ltQR = Nothing
 
-            'QRXMLファイルの中身をQRパターンに従って再度構築(一旦ちゃんと読めることを信じて処理する(ダメそうならその前にforeachして再構築))
-            'パターンXMLの中身の配列を取得
-            GetPatternXML(sQRFile(lLoop), ltQR)
-            If ltQR Is Nothing Then Continue For
-            If ltQR.Count() = 0 Then
-                Continue For
-            End If
+                    'QRXMLファイルの中身をQRパターンに従って再度構築(一旦ちゃんと読めることを信じて処理する(ダメそうならその前にforeachして再構築))
+                    'パターンXMLの中身の配列を取得
+                    GetPatternXML(sQRFile(lLoop), ltQR)
+                    If ltQR Is Nothing Then Continue For
+                    If ltQR.Count() = 0 Then
+                        Continue For
+                    End If
 
-            ' Six slots: QR No 1 to 3 on side 0 (front), then on side 1 (back). A slot with no
-            ' matching row keeps sQR as Nothing and is skipped when the SQL is built.
-            Dim ltQRValue(5) As tQRValue
+                    ' Six slots: QR No 1 to 3 on side 0 (front), then on side 1 (back). A slot with no
+                    ' matching row keeps sQR as Nothing and is skipped when the SQL is built.
+                    Dim ltQRValue(5) As tQRValue
 
-            '印刷面0番目の1枚目
-            GetQRValue(ltQR, ltQRValue(0), "1", "0")
+                    '印刷面0番目の1枚目
+                    GetQRValue(ltQR, ltQRValue(0), "1", "0")
 
-            '印刷面0番目の2枚目
-            GetQRValue(ltQR, ltQRValue(1), "2", "0")
+                    '印刷面0番目の2枚目
+                    GetQRValue(ltQR, ltQRValue(1), "2", "0")
 
-            '印刷面0番目の3枚目
-            GetQRValue(ltQR, ltQRValue(2), "3", "0")
+                    '印刷面0番目の3枚目
+                    GetQRValue(ltQR, ltQRValue(2), "3", "0")
 
-            '印刷面1番目の1枚目
-            GetQRValue(ltQR, ltQRValue(3), "1", "1")
+                    '印刷面1番目の1枚目
+                    GetQRValue(ltQR, ltQRValue(3), "1", "1")
 
-            '印刷面1番目の2枚目
-            GetQRValue(ltQR, ltQRValue(4), "2", "1")
+                    '印刷面1番目の2枚目
+                    GetQRValue(ltQR, ltQRValue(4), "2", "1")
 
-            '印刷面1番目の3枚目
-            GetQRValue(ltQR, ltQRValue(5), "3", "1")
+                    '印刷面1番目の3枚目
+                    GetQRValue(ltQR, ltQRValue(5), "3", "1")
 
-            Dim sOMTQuery As String = ""
-            Dim sURAQuery As String = ""
+                    Dim sOMTQuery As String = ""
+                    Dim sURAQuery As String = ""
 
-            'QRXMLファイル-->SQL文作成
-            QRQueryMakeLine(
-                sQRFile(lLoop),
-                sSQLOutDir,
-                ltQRValue,
-                sOMTQuery,
-                sURAQuery
-            )
+                    'QRXMLファイル-->SQL文作成
+                    QRQueryMakeLine(
+                        sQRFile(lLoop),
+                        sSQLOutDir,
+                        ltQRValue,
+                        sOMTQuery,
+                        sURAQuery
+                    )
 
-            If sOMTQuery.Length > 0 Then sw.WriteLine(sOMTQuery)
-            If sURAQuery.Length > 0 Then sw.WriteLine(sURAQuery)
-        Next lLoop
+                    If sOMTQuery.Length > 0 Then sw.WriteLine(sOMTQuery)
+                    If sURAQuery.Length > 0 Then sw.WriteLine(sURAQuery)
+                Next lLoop
 
-        sw.Close()
+            End Using
+        Catch ex As Exception
+            sMsg = "SQLファイルの出力失敗[" & ex.Message & "]"
+            MsgBox(sMsg, MsgBoxStyle.Critical, "エラー")
+            clsLog.info(ex.Message)
+
+            Exit Function
+        End Try
 
         QRQueryMake = True
         clsLog.info("E n d-----")
@@ -280,7 +288,10 @@ Public Class frmMenteV3QRConvert
         Dim lIdx As Long = -1
 
         Try
-            Dim xmlDOC As XDocument = XDocument.Load(sFile)
+            Dim xmlDOC As XDocument
+            Using sr As New StreamReader(sFile, enc)
+                xmlDOC = XDocument.Load(sr)
+            End Using
             Dim xmlDocum As XElement = xmlDOC.Element("document")
             Dim xmlData As XElement = xmlDocum.Element("data")
 
