@@ -433,7 +433,7 @@ Partial Public Class frmOutput
 
                 If bResult Then
                     ShowMessage("I", My.Resources.Msg_I_Delete_Success, "")
-                    cOffset.DBSelect("", "lID", Nothing, 0, False)
+                    _cOffset.DBSelect("", "lID", Nothing, 0, False)
                     ComboBox_Set(cbOffset, "tblOffset", "", Nothing, True)
                     clsLog.info("Offsetの削除に成功")
                 Else
