@@ -418,7 +418,9 @@ Partial Public Class frmOutput : Inherits AsysExtendControl.AefBase
         Dim lstUraPrintNoList As New List(Of Integer)
 
         Dim bRet As Boolean = False
+        Dim bPrintFail As Boolean = False
 
+        Try
         clsLog.info("データ出力開始")
         Me.Cursor = Cursors.WaitCursor
 
@@ -515,6 +517,7 @@ Partial Public Class frmOutput : Inherits AsysExtendControl.AefBase
                         bRet = PDFPrint_AcrobatWithNoDialog(lstUraPrint, lstUraPrintNoList, Microsoft.VisualBasic.IIf(rbRyomen.Checked = True And chkHyouriDouji.Checked = True, True, False), bTate, sErrorMsg, PrintInfo_LE, sCardPrinter)
                         If bRet = False Then
                             clsLog.info("Acrobatでの出力に失敗")
+                            bPrintFail = True
                         End If
                     Else
                         PDFCopyExportFolder(lstUraPrint)
@@ -537,10 +540,10 @@ Partial Public Class frmOutput : Inherits AsysExtendControl.AefBase
                                     ' opened from the list and that number is set and not "0".
                                     If lLastMoskmID <> 0 Then
                                         '最終印刷年月日更新(面付端材印刷を除く）
-                                        cTblMoskm.DBUpdate("dLastPrintDate=" & Add_SingleQuotes(String.Format(Now(), "yyyy/MM/dd HH:mm:ss")), "lMoskmID=" & lLastMoskmID.ToString, True)
+                                        cTblMoskm.DBUpdate("dLastPrintDate=" & Add_SingleQuotes(Now().ToString("yyyy/MM/dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)), "lMoskmID=" & lLastMoskmID.ToString, True)
                                     Else
                                         If _bCallFromList = False And _sEditDataNo <> "" And _sEditDataNo <> "0" Then
-                                            cTblMoskm.DBUpdate("dLastPrintDate=" & Add_SingleQuotes(String.Format(Now(), "yyyy/MM/dd HH:mm:ss")), "lMoskmID=" & _sEditDataNo, True)
+                                            cTblMoskm.DBUpdate("dLastPrintDate=" & Add_SingleQuotes(Now().ToString("yyyy/MM/dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)), "lMoskmID=" & _sEditDataNo, True)
                                         End If
                                     End If
 
@@ -570,7 +573,7 @@ Partial Public Class frmOutput : Inherits AsysExtendControl.AefBase
                             ' Updates every row of the table, not only this pass's rows, on each
                             ' successful pass.
                             For Each row As DataRow In _cPrintData.TableValue.Rows
-                                cTblDaicho.DBUpdate("dMeishiPrint=" & Add_SingleQuotes(String.Format(Now(), "yyyy/MM/dd HH:mm:ss")), "lGenkoID=" & row.Item("lGenkoID"), True)
+                                cTblDaicho.DBUpdate("dMeishiPrint=" & Add_SingleQuotes(Now().ToString("yyyy/MM/dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)), "lGenkoID=" & row.Item("lGenkoID"), True)
                             Next
                         End If
                     End If
@@ -582,6 +585,7 @@ Partial Public Class frmOutput : Inherits AsysExtendControl.AefBase
             i = i + iPrintIndex
         Next i
         clsLog.Debug("出力終了", Nothing)
+        If bPrintFail Then bRet = False
 
 
         ' 複数部出力　アドオン対応 2020.06.29
@@ -615,10 +619,12 @@ Partial Public Class frmOutput : Inherits AsysExtendControl.AefBase
             gfLE_PrintUpdateAndInsert(lstLastPrintLIBID, lstRIREKI, PrintInfo_LE, _cPrintData, cTblMoskm, _bCallFromList, _sEditDataNo, iPrintSide)
         End If
 
+        Finally
         Me.Cursor = Cursors.Default
 
         '印刷時の重複チェックを外す
         gf_Lock_Release(0)
+        End Try
 
 
         '出力完了メッセージ
@@ -699,9 +705,10 @@ Partial Public Class frmOutput : Inherits AsysExtendControl.AefBase
                 If lstCode128(iCntC).Contains("%") Then
                     iPoint = lstCode128(iCntC).IndexOf("%") + 1
                     iPointEnd = lstCode128(iCntC).IndexOf("%", iPoint + 1)
+                    If iPointEnd < 0 Then iPointEnd = iPoint
                     sColName = lstCode128(iCntC).Substring(iPoint, iPointEnd - iPoint)
                     If dRow.Table.Columns.Contains(sColName) Then
-                        sVal = dRow.Item(sColName)
+                        sVal = dRow.Item(sColName).ToString()
                         lstCode128(iCntC) = lstCode128(iCntC).Replace("%" & sColName & "%", sVal)
                     End If
                 End If
