@@ -54,6 +54,9 @@ Partial Public Class frmOutput
         If bWithNoAcrobatPrintDialog Then
             '印刷ダイアログウィンドウなし
             lf_PDFPrint = PDFPrint_AcrobatWithNoDialog(lstPDF, lstPDFPrintNum, bRyomenHyoriDouji, bTate, sErrorMsg, lstLEPrint, sSelPrinter)
+            If sErrorMsg <> "" Then
+                ShowMessage("E", My.Resources.Msg_E_Message, sErrorMsg)
+            End If
             Exit Function
         End If
 
@@ -286,9 +289,10 @@ Partial Public Class frmOutput
         'アクロバットでPDF印刷
         Dim bRtn As Boolean
         bRtn = True
+        Dim AcroPDDoc As Acrobat.AcroPDDoc = Nothing
         Try
-            Dim AcroPDDoc As Acrobat.AcroPDDoc
             Dim nRet As Integer
+            Dim bRyomenHyoriDoujiOrg As Boolean = bRyomenHyoriDouji
 
             'Office2016対応
             For i As Integer = 0 To lstPDF.Count - 1
@@ -330,10 +334,10 @@ Partial Public Class frmOutput
                     Dim reader As PdfReader
                     reader = New PdfReader(lstPDF(i))
 
-                    If bRyomenHyoriDouji Then
+                    If bRyomenHyoriDoujiOrg Then
                         bRyomenHyoriDouji = True
-                        ' A one-page file cannot be duplexed, so it prints simplex. Once cleared,
-                        ' the flag stays cleared for every later file in this loop.
+                        ' A one-page file cannot be duplexed, so it prints simplex. The flag is
+                        ' set again from the requested setting for each file in this loop.
                         If reader.NumberOfPages = 1 Then
                             bRyomenHyoriDouji = False
                         End If
@@ -374,6 +378,10 @@ Partial Public Class frmOutput
                 PDFBackGroundProcessEnd()
             End If
         Catch ex As Exception
+            If AcroPDDoc IsNot Nothing Then
+                AcroPDDoc.Close()
+                AcroPDDoc = Nothing
+            End If
             sErrorMsg = ex.ToString & " " & ex.Message
             clsLog.Debug(sErrorMsg, Nothing)
             bRtn = False
