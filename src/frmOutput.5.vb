@@ -173,7 +173,7 @@ Partial Public Class frmOutput
                     bSentaku(4) = True
                 End If
 
-                If sLOFContents(iFNo).Contains("NAME=d_file1") Then
+                If sLOFContents(iFNo).Contains("NAME=d_file1") And sLOFContents(iFNo).Contains("NAME=d_file10") = False Then
                     bFileLine(1) = True
                 End If
                 If sLOFContents(iFNo).Contains("NAME=d_file2") Then
@@ -200,8 +200,8 @@ Partial Public Class frmOutput
                 If sLOFContents(iFNo).Contains("NAME=d_file9") Then
                     bFileLine(9) = True
                 End If
-                ' Contains() also matches "NAME=d_file10" here, so a layout that names d_file10
-                ' sets slot 1 as well as slot 10 and both part columns get checked.
+                ' The slot 1 test above skips "NAME=d_file10", so a layout that names d_file10
+                ' sets slot 10 only and only that part column gets checked.
                 If sLOFContents(iFNo).Contains("NAME=d_file10") Then
                     bFileLine(10) = True
                 End If
