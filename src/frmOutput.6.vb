@@ -98,7 +98,7 @@ Partial Public Class frmOutput
             Next
         Next
 
-        If bAddEmptyPage Then
+        If readerE IsNot Nothing Then
             readerE.Close()
             File.Delete(gf_FileFolder_Get("work\", False) & "emptyPage.pdf")
         End If
@@ -141,7 +141,7 @@ Partial Public Class frmOutput
                     doc.Close()
 
                     'ファイルに保存する
-                    Using bw As New BinaryWriter(File.OpenWrite(sEmpFile))
+                    Using bw As New BinaryWriter(File.Create(sEmpFile))
                         ' The bytes are taken only after doc.Close, because the PDF is finished on
                         ' close. MemoryStream.ToArray still works after the stream has been
                         ' closed.
