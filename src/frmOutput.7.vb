@@ -312,7 +312,7 @@ Partial Public Class frmOutput
             ' Records that an order sheet was printed on this screen.
             _bPrint = True
         Else
-            ShowMessage("E", My.Resources.Msg_E_Label_Fail, "")
+            ShowMessage("E", My.Resources.Msg_E_Report_Fail, "")
         End If
 
         Cursor = Cursors.Default
@@ -513,6 +513,10 @@ Partial Public Class frmOutput
             ' If any order has no tblEPOCH row, the whole run stops. Envelopes already collected
             ' for earlier orders are not passed to lf_PDFPrint_Envelop.
             If drNonyu Is Nothing Then
+                If bUse And bPrintDialog And printerName <> "" Then
+                    'もとのプリンタに戻す
+                    gf_SetDefaultPrinter(printerName)
+                End If
                 ShowMessage("E", My.Resources.Msg_E_PBSWebData_NotFound, "")
                 Cursor = Cursors.Default
 
