@@ -663,11 +663,11 @@ Partial Public Class frmOutput
             End If
 
 
-            ' When both boxes are checked, bReturn keeps only this receipt result, and the message
-            ' reflects that alone.
+            ' When both boxes are checked, bReturn combines both results, and the message reflects
+            ' success only when both reports succeed.
             If chkJyuryo.Checked = True Then
                 clsLog.info("べんりねっと帳票出力　START")
-                bReturn = gf_Report_QuavelinNohinJuryoMake(gf_FileFolder_Get("受領書quavelin.xlsx", False), _cPrintData, dParam, lstDate)
+                bReturn = gf_Report_QuavelinNohinJuryoMake(gf_FileFolder_Get("受領書quavelin.xlsx", False), _cPrintData, dParam, lstDate) And (bReturn Or Not chkNohin.Checked)
                 clsLog.info("べんりねっと帳票出力　E N D 　結果：" & bReturn)
             End If
 
