@@ -709,7 +709,7 @@ Partial Class frmOutput
         Me.txtResizeUY.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtResizeUY.InitValue = "100"
         Me.txtResizeUY.Location = New System.Drawing.Point(251, 168)
-        Me.txtResizeUY.MaxLength = 3
+        Me.txtResizeUY.MaxLength = 6
         Me.txtResizeUY.Name = "txtResizeUY"
         Me.txtResizeUY.NotInitialize = False
         Me.txtResizeUY.Required_Input = AsysExtendControl.AecTextBox.emRequiredInput.Already_Clear
@@ -729,7 +729,7 @@ Partial Class frmOutput
         Me.txtResizeOY.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtResizeOY.InitValue = "100"
         Me.txtResizeOY.Location = New System.Drawing.Point(185, 168)
-        Me.txtResizeOY.MaxLength = 3
+        Me.txtResizeOY.MaxLength = 6
         Me.txtResizeOY.Name = "txtResizeOY"
         Me.txtResizeOY.NotInitialize = False
         Me.txtResizeOY.Required_Input = AsysExtendControl.AecTextBox.emRequiredInput.Already_Clear
@@ -749,7 +749,7 @@ Partial Class frmOutput
         Me.txtResizeUT.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtResizeUT.InitValue = "100"
         Me.txtResizeUT.Location = New System.Drawing.Point(251, 141)
-        Me.txtResizeUT.MaxLength = 3
+        Me.txtResizeUT.MaxLength = 6
         Me.txtResizeUT.Name = "txtResizeUT"
         Me.txtResizeUT.NotInitialize = False
         Me.txtResizeUT.Required_Input = AsysExtendControl.AecTextBox.emRequiredInput.Already_Clear
@@ -769,7 +769,7 @@ Partial Class frmOutput
         Me.txtResizeOT.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtResizeOT.InitValue = "100"
         Me.txtResizeOT.Location = New System.Drawing.Point(185, 141)
-        Me.txtResizeOT.MaxLength = 3
+        Me.txtResizeOT.MaxLength = 6
         Me.txtResizeOT.Name = "txtResizeOT"
         Me.txtResizeOT.NotInitialize = False
         Me.txtResizeOT.Required_Input = AsysExtendControl.AecTextBox.emRequiredInput.Already_Clear
@@ -825,7 +825,7 @@ Partial Class frmOutput
         Me.txtOffsetUY.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtOffsetUY.InitValue = "0"
         Me.txtOffsetUY.Location = New System.Drawing.Point(251, 110)
-        Me.txtOffsetUY.MaxLength = 5
+        Me.txtOffsetUY.MaxLength = 6
         Me.txtOffsetUY.Name = "txtOffsetUY"
         Me.txtOffsetUY.NotInitialize = False
         Me.txtOffsetUY.Required_Input = AsysExtendControl.AecTextBox.emRequiredInput.Already_Clear
@@ -845,7 +845,7 @@ Partial Class frmOutput
         Me.txtOffsetOY.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtOffsetOY.InitValue = "0"
         Me.txtOffsetOY.Location = New System.Drawing.Point(185, 110)
-        Me.txtOffsetOY.MaxLength = 5
+        Me.txtOffsetOY.MaxLength = 6
         Me.txtOffsetOY.Name = "txtOffsetOY"
         Me.txtOffsetOY.NotInitialize = False
         Me.txtOffsetOY.Required_Input = AsysExtendControl.AecTextBox.emRequiredInput.Already_Clear
@@ -865,7 +865,7 @@ Partial Class frmOutput
         Me.txtOffsetUX.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtOffsetUX.InitValue = "0"
         Me.txtOffsetUX.Location = New System.Drawing.Point(251, 83)
-        Me.txtOffsetUX.MaxLength = 5
+        Me.txtOffsetUX.MaxLength = 6
         Me.txtOffsetUX.Name = "txtOffsetUX"
         Me.txtOffsetUX.NotInitialize = False
         Me.txtOffsetUX.Required_Input = AsysExtendControl.AecTextBox.emRequiredInput.Already_Clear
@@ -885,7 +885,7 @@ Partial Class frmOutput
         Me.txtOffsetOX.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtOffsetOX.InitValue = "0"
         Me.txtOffsetOX.Location = New System.Drawing.Point(185, 83)
-        Me.txtOffsetOX.MaxLength = 5
+        Me.txtOffsetOX.MaxLength = 6
         Me.txtOffsetOX.Name = "txtOffsetOX"
         Me.txtOffsetOX.NotInitialize = False
         Me.txtOffsetOX.Required_Input = AsysExtendControl.AecTextBox.emRequiredInput.Already_Clear
