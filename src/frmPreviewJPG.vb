@@ -235,15 +235,15 @@ Public Class frmPreviewJPG
                         clsLog.info("DllAutoMain4 sTextFile=" & EpsTextFile)
                         iDllAuto_Return = DllAutoMain4(sLOFFile, EpsTextFile, "", 1, 0, gf_FileFolder_Get("BCPInstallPath", False), sCorpFile)
                         clsLog.info("iDllAuto_Return:" & iDllAuto_Return)
-                        If iRet = -1 Then
+                        If iDllAuto_Return = -1 Then
                             clsLog.Err("フォントテーブル（IFontTbl）のインスタンス生成に失敗 OR アイテムオブジェクト参照エラー", Nothing)
-                        ElseIf iRet = -3 Then
+                        ElseIf iDllAuto_Return = -3 Then
                             clsLog.Err("フォントテーブル（IFontTbl）CreateDispatchに失敗", Nothing)
-                        ElseIf iRet = -2 Then
+                        ElseIf iDllAuto_Return = -2 Then
                             clsLog.Err("フォントテーブル（IFontTbl）の読込に失敗", Nothing)
-                        ElseIf iRet = -1110 Then
+                        ElseIf iDllAuto_Return = -1110 Then
                             clsLog.Err("LOFファイル、あるいは関連する外部定義ファイルが開けない", Nothing)
-                        ElseIf iRet = -1220 Then
+                        ElseIf iDllAuto_Return = -1220 Then
                             clsLog.Err("アイテムオブジェクト(block要素)参照エラー", Nothing)
                         End If
                     End If
@@ -365,9 +365,9 @@ Public Class frmPreviewJPG
             End If
         Next
 
-        ' Starts True and stays True when no back JPG is loaded, so the block below then counts
-        ' the back as sized.
-        bResizeUra = True
+        ' Starts False and stays False when no back JPG is loaded, so the block below then does
+        ' not count the back as sized.
+        bResizeUra = False
 
         'リサイズ
         'おもて面
@@ -403,7 +403,7 @@ Public Class frmPreviewJPG
 
         ' If only one side was resized, the other is matched to it; if neither was, each is sized
         ' from its lWayOfWrite with the 1.65 factor.
-        If iJobsthcdFromMoskm = 1 Then
+        If iJobsthcdFromMoskm = 1 And bParent_Wk.Count > 1 Then
             If bResizeOmote = False And bResizeUra = True Then
                 clsLog.Debug("裏をベースに表のサイズを変更する", Nothing)
                 Call ResizePictureBox(bParent_Wk, pic_ura, pic_omote)
@@ -415,8 +415,8 @@ Public Class frmPreviewJPG
                 ResizePictureBox(CInt(bParent_Wk(0)), 1.65, pic_omote)
                 ResizePictureBox(CInt(bParent_Wk(1)), 1.65, pic_ura)
             End If
-        Else
-            If bResizeOmote = False Then
+        ElseIf iJobsthcdFromMoskm = 0 Then
+            If bResizeOmote = False And bParent_Wk.Count > 0 Then
                 ResizePictureBox(CInt(bParent_Wk(0)), 1.65, pic_omote)
             End If
         End If
