@@ -353,6 +353,7 @@ Public Class frmPreviewWebView2
                                     ' written file.
                                     .Source = New Uri(sPdfFile)
                                     .ZoomFactor = _dZoom
+                                    .Visible = True
                                     If i = 0 And _bFirstPreviewOmote = False Then
                                         .Reload()
                                     End If
@@ -410,6 +411,10 @@ Public Class frmPreviewWebView2
                 btnPatternEditUra.Visible = True
             End If
             btnCheckUra.Visible = True
+            If gf_Config_Get(ConfigKeys.PrintLocalCopy) = "1" Then
+                btnPatternEditUra.Visible = False
+                btnCheckUra.Visible = False
+            End If
 
         Else
             '片面時、うら面画面は非表示とする
