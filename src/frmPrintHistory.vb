@@ -266,7 +266,7 @@ Public Class frmPrintHistory
 
             ' Both files are written from the same extracted table; only the first argument (40 or
             ' 41) differs.
-            CSVExportToFile(40, sFileName, tblList, ",", True, b_Double_Quotation, sChar_Code)
+            Dim bResult_Export As Boolean = CSVExportToFile(40, sFileName, tblList, ",", True, b_Double_Quotation, sChar_Code)
 
 
             ' The cost file name is derived from the chosen name with "_cost", so the user picks
@@ -274,12 +274,12 @@ Public Class frmPrintHistory
             sFileName = gf_File_Rename(sFileName, "_cost", True)
             clsLog.info("集計Cost CSV出力 出力ファイル名：" & sFileName)
 
-            CSVExportToFile(41, sFileName, tblList, ",", True, b_Double_Quotation, sChar_Code)
+            bResult_Export = CSVExportToFile(41, sFileName, tblList, ",", True, b_Double_Quotation, sChar_Code) And bResult_Export
 
 
-            Dim bResult_Shukei As Boolean = True
+            Dim bResult_Shukei As Boolean = bResult_Export
 
-            ' Success here follows only from a file name being chosen.
+            ' Success here requires both files to be written.
             bResult = bResult_Shukei
         End If
         Me.Cursor = Windows.Forms.Cursors.Default

@@ -1642,7 +1642,7 @@ Module mdCommon
     End Function
 
     ''' <summary>
-    ''' Returns False only when the save dialog gives no file name.
+    ''' Returns False when the save dialog gives no file name or the file is not written.
     ''' </summary>
     Public Function CSVExport(ByRef cData As clsDataTable, ByVal iCSVType As Integer, Optional sSepChar As String = ",", Optional bSetCSVOutputDate As Boolean = True, Optional bHeaderDoubleQuotation As Boolean = False, Optional ByVal sCharCode As String = "") As Boolean
         Dim sSaveFile As String
@@ -1653,9 +1653,7 @@ Module mdCommon
         If Not sSaveFile = "" Then
             clsLog.info("CSV出力 出力ファイル名：" & sSaveFile)
 
-            CSVExportToFile(iCSVType, sSaveFile, cData, sSepChar, bSetCSVOutputDate, bHeaderDoubleQuotation, sCharCode)
-
-            CSVExport = True
+            CSVExport = CSVExportToFile(iCSVType, sSaveFile, cData, sSepChar, bSetCSVOutputDate, bHeaderDoubleQuotation, sCharCode)
         End If
 
     End Function
@@ -1767,7 +1765,7 @@ Module mdCommon
     ''' writes one line per side, and type 4 adds sample-order and pattern data. Types 6, 20, 30, 40
     ''' and 41 use their own line builders, and any other type copies columns as they are.
     ''' </summary>
-    Public Sub CSVExportToFile(ByVal lExportType As Long, ByVal sSaveFile As String, ByVal cData As clsDataTable, Optional sSepChar As String = ",", Optional bSetCSVOutputDate As Boolean = True, Optional bHeaderDoubleQuotation As Boolean = False, Optional ByVal sCharCode As String = "")
+    Public Function CSVExportToFile(ByVal lExportType As Long, ByVal sSaveFile As String, ByVal cData As clsDataTable, Optional sSepChar As String = ",", Optional bSetCSVOutputDate As Boolean = True, Optional bHeaderDoubleQuotation As Boolean = False, Optional ByVal sCharCode As String = "") As Boolean
 
         Dim cTableCSVExportDef As New clsDataTable("tblCSVExportDef", Nothing)
         Dim dtDef As DataTable
@@ -2086,7 +2084,7 @@ Module mdCommon
             sCharCodeTrn = sCharCode
         End If
 
-        gf_TextFile_Save(sSaveFile, lstRows, False, sCharCodeTrn, True)
+        CSVExportToFile = gf_TextFile_Save(sSaveFile, lstRows, False, sCharCodeTrn, True)
 
         ' CSV出力する際に、エクスポート処理時に出力日時　を更新
         If bSetCSVOutputDate Then
@@ -2103,7 +2101,7 @@ Module mdCommon
 
         End If
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Builds one line for export type 6. lstDBCol is ByRef, so lSeisakuPatternID is renamed to
