@@ -405,7 +405,7 @@ Partial Public Class frmSetting
 
                 ' MailSettingLoad runs after the reload so the owner picks up the new mail
                 ' settings.
-                CType(MyBase.Owner, frmGenkoList).MailSettingLoad()
+                If TypeOf MyBase.Owner Is frmGenkoList Then CType(MyBase.Owner, frmGenkoList).MailSettingLoad()
 
                 '--自動受信の設定を反映(受信開始)
                 If MyBase.Owner IsNot Nothing Then
@@ -443,7 +443,7 @@ Partial Public Class frmSetting
                 clsXML.LoadConfig()
 
                 '-- frmGenkoList設定再読込み
-                CType(MyBase.Owner, frmGenkoList).DisplayPreset()
+                If TypeOf MyBase.Owner Is frmGenkoList Then CType(MyBase.Owner, frmGenkoList).DisplayPreset()
 
             Case My.Resources.Column_Setting_PDFOutput
                 '表示設定XML保存
@@ -569,9 +569,9 @@ Partial Public Class frmSetting
         sBackUpPath = txtBackup.Text
         sInstallFolder = gf_Config_Get(ConfigKeys.BizCardInstallPath)
 
-        ' This is a plain substring test. Example: install folder "C:\App" rejects both
-        ' "C:\App\Bak" and "C:\App2".
-        If sBackUpPath.Contains(sInstallFolder) Then     'バックアップ格納先がインストール配下にある場合
+        ' This is a folder prefix test. Example: install folder "C:\App" rejects "C:\App\Bak"
+        ' but not "C:\App2".
+        If sInstallFolder <> "" AndAlso (sBackUpPath.TrimEnd("\"c) & "\").StartsWith(sInstallFolder.TrimEnd("\"c) & "\", StringComparison.OrdinalIgnoreCase) Then     'バックアップ格納先がインストール配下にある場合
             ShowMessage("E", My.Resources.Msg_E_BackupPath_Fail, "")
             Exit Sub
         End If
