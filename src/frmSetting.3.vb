@@ -187,7 +187,7 @@ Partial Public Class frmSetting
 
                 'DTF.exeを起動してバックアップフォルダのパターンファイルをパターンファイルに変換する
                 Dim sInstallFolder As String = gf_FileFolder_Get("BCPInstallPath", False) & "pattern\"
-                Dim sStartArgument As String = "/ls " & sInstallFolder & " " & sInstallFolder
+                Dim sStartArgument As String = "/ls """ & sInstallFolder & "\"" """ & sInstallFolder & "\"""
                 ' DTF.exe starts only after FileConvert has copied the pattern folder. It gets the
                 ' same folder as both source and target, so the copied files are converted where
                 ' they lie.
@@ -217,7 +217,7 @@ Partial Public Class frmSetting
                     Call mdDataConvert.FileConvert(frm, txtResult, "封筒パターン", sOldBizCardPath, bLogOut)
                     'DTF.exeを起動して封筒パターンファイルをパターンファイルに変換する
                     Dim sInstallFolder As String = gf_FileFolder_Get("BCPInstallPath", False) & "PrintInfo\"
-                    Dim sStartArgument As String = "/ls " & sInstallFolder & " " & sInstallFolder
+                    Dim sStartArgument As String = "/ls """ & sInstallFolder & "\"" """ & sInstallFolder & "\"""
                     ' This is the same conversion as for the pattern folder, run on PrintInfo\
                     ' after the envelope patterns have been copied.
                     Call mdCommon.ProcessStart("DTF.exe", sStartArgument, False, False, True)
