@@ -120,7 +120,11 @@ Public Class frmWEBImport
             End If
         End If
 
-        txtFolder.Text = gf_Dialog_FolderSelect(strSetFolder, False, False)
+        Dim strSelectedFolder As String = gf_Dialog_FolderSelect(strSetFolder, False, False)
+        If strSelectedFolder = "" Then
+            Exit Sub
+        End If
+        txtFolder.Text = strSelectedFolder
 
         ' Clearing the file box is needed because a leftover file path would take precedence over
         ' the chosen folder.
