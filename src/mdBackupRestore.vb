@@ -53,12 +53,14 @@ Module mdBackupRestore
 
         ' Any exception is logged and returns False. No error propagates to the caller.
         Dim bRet As Boolean = False
+        Dim conn As New SqlConnection
+        Dim cmd As SqlCommand = Nothing
+        Dim da As SqlDataAdapter = Nothing
         Try
             ''リストアの場合は「master」データベースに接続
             Dim sConnectionstring As String = "Server=" & sServer & ";Database=" & IIf(bBackUp, sDatabase, "master") & ";" _
                                                & "User ID=" & sID & ";" _
                                                & "Password=" & sPassword & ";"
-            Dim conn As New SqlConnection
             conn.ConnectionString = sConnectionstring
             '接続
             conn.Open()
@@ -79,7 +81,8 @@ Module mdBackupRestore
             End If
 
             ''バックアップ、リストア実行
-            Dim cmd As New SqlCommand(sSql, conn)
+            cmd = New SqlCommand(sSql, conn)
+            cmd.CommandTimeout = 0
             cmd.Parameters.AddWithValue("@Database", sDatabase)
             If bBackUp Then
                 ' SQL Server resolves this path on the server machine. The file is written under
@@ -89,7 +92,7 @@ Module mdBackupRestore
             Else
                 cmd.Parameters.AddWithValue("@Disk", sPath)
             End If
-            Dim da As New SqlDataAdapter(cmd)
+            da = New SqlDataAdapter(cmd)
 
             ''リストアの場合のみ実行
             If Not bBackUp Then Kill_User(conn, sDatabase)
@@ -106,11 +109,15 @@ Module mdBackupRestore
             bRet = True
 
             If bBackUp Then
-                gf_File_Copy(sInstallpath & "SQLServer.bak", sPath & "SQLServer.bak", True)
+                bRet = gf_File_Copy(sInstallpath & "SQLServer.bak", sPath & "SQLServer.bak", True)
             End If
         Catch ex As Exception
             clsLog.Err(ex.Message, Nothing)
             clsLog.Err("Err.Number：" & Err.Number, Nothing)
+        Finally
+            If da IsNot Nothing Then da.Dispose()
+            If cmd IsNot Nothing Then cmd.Dispose()
+            conn.Dispose()
         End Try
 
         Return bRet
@@ -245,7 +252,7 @@ Module mdBackupRestore
 
             If bFolder Then
                 ''バックアップの場合ファイルが存在する場合、その中身フォルダ、ファイル削除
-                If Directory.Exists(sSetPath) Then gf_Folder_AllFileDelete(sSetPath)
+                If bBackUp AndAlso Directory.Exists(sSetPath) Then gf_Folder_AllFileDelete(sSetPath)
 
                 ''フォルダのバックアップorリストア
                 FolderBackUpOrRestore(gf_FileFolder_Get("BCPInstallPath", False), sSetPath, bBackUp)
@@ -271,9 +278,8 @@ Module mdBackupRestore
 
         Dim sBCPInstallPath As String = gf_Config_Get(ConfigKeys.BizCardInstallPath)
 
-        ' Folder copy is switched off below when the target path contains the install path, since
-        ' copying the install folder into itself would recurse. The check is a case-sensitive
-        ' substring match.
+        ' Folder copy is switched off below when the target path lies in the install folder, since
+        ' copying the install folder into itself would recurse. The check is a folder prefix test.
         Dim bFolder As Boolean = True
 
         If Directory.Exists(sBackupPath) Then
@@ -293,7 +299,7 @@ Module mdBackupRestore
             End If
 
             ' フォルダのバックアップ先にBCPインストールパスが含まれている場合
-            If sBackupPath.Contains(sBCPInstallPath) Then
+            If sBCPInstallPath <> "" AndAlso sBackupPath.StartsWith(sBCPInstallPath.TrimEnd("\"c) & "\", StringComparison.OrdinalIgnoreCase) Then
                 ' フォルダバックアップはOFFにする
                 bFolder = False
                 clsLog.info("フォルダのバックアップ先にBCPインストールパスが含まれているため、フォルダバックアップはOFFにする")
