@@ -646,9 +646,10 @@ Module mdBugFix
             '========================================================================
             clsLog.Debug("DBトランザクションの開始", Nothing)
             DBCon.DBBeginTransaction()
-            ' A separate transaction overwrites sUraMentsukeID with '' and lUraAngle with 0 on
-            ' every row. It runs whatever the outcome of the first transaction.
-            bRtn = DBCon.QueryExecute("update tblMentsuke set sUraMentsukeID='',lUraAngle=0", True)
+            ' A separate transaction sets sUraMentsukeID to '' and lUraAngle to 0 on every row,
+            ' each only when its column was added here and the first transaction committed.
+            If bRtn And bUraMentsuke Then bRtn = DBCon.QueryExecute("update tblMentsuke set sUraMentsukeID=''", True)
+            If bRtn And bUraAngle Then bRtn = DBCon.QueryExecute("update tblMentsuke set lUraAngle=0", True)
             If bRtn = True Then
                 clsLog.Debug("DBコミット", Nothing)
                 DBCon.DBCommit()
