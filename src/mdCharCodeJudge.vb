@@ -227,7 +227,7 @@ Module mdCharCodeJudge
 			If bytCode(i) = &H1B Then
 				'エラーチェック・第2バイト
 				If i <= UBound(bytCode) - 2 Then
-					If bytCode(i + 1) = &H28 And bytCode(i + 1) <= &H42 Then
+					If bytCode(i + 1) = &H28 And bytCode(i + 2) = &H42 Then
 						nMode = JISMODE.asci
 						nSum = nSum + (3 * Multi_ByteWeight)
 						i = i + 2
@@ -236,7 +236,7 @@ Module mdCharCodeJudge
 							Exit Function
 						End If
 					End If
-					If bytCode(i + 1) = &H28 And bytCode(i + 1) <= &H4A Then
+					If bytCode(i + 1) = &H28 And bytCode(i + 2) = &H4A Then
 						nMode = JISMODE.roma
 						nSum = nSum + (3 * Multi_ByteWeight)
 						i = i + 2
@@ -245,7 +245,7 @@ Module mdCharCodeJudge
 							Exit Function
 						End If
 					End If
-					If bytCode(i + 1) = &H28 And bytCode(i + 1) <= &H49 Then
+					If bytCode(i + 1) = &H28 And bytCode(i + 2) = &H49 Then
 						nMode = JISMODE.kana
 						nSum = nSum + (3 * Multi_ByteWeight)
 						i = i + 2
@@ -254,7 +254,7 @@ Module mdCharCodeJudge
 							Exit Function
 						End If
 					End If
-					If bytCode(i + 1) = &H24 And bytCode(i + 1) <= &H40 Then
+					If bytCode(i + 1) = &H24 And bytCode(i + 2) = &H40 Then
 						nMode = JISMODE.kanO
 						nSum = nSum + (3 * Multi_ByteWeight)
 						i = i + 2
@@ -263,7 +263,7 @@ Module mdCharCodeJudge
 							Exit Function
 						End If
 					End If
-					If bytCode(i + 1) = &H24 And bytCode(i + 1) <= &H42 Then
+					If bytCode(i + 1) = &H24 And bytCode(i + 2) = &H42 Then
 						nMode = JISMODE.kanN
 						nSum = nSum + (3 * Multi_ByteWeight)
 						i = i + 2
@@ -272,7 +272,7 @@ Module mdCharCodeJudge
 							Exit Function
 						End If
 					End If
-					If bytCode(i + 1) = &H24 And bytCode(i + 1) <= &H44 Then
+					If bytCode(i + 1) = &H24 And bytCode(i + 2) = &H44 Then
 						nMode = JISMODE.kanH
 						nSum = nSum + (3 * Multi_ByteWeight)
 						i = i + 2
