@@ -324,6 +324,10 @@ Module mdCommon
                 ' The lGenkoID replaces sID here, so both the log line and the update use the
                 ' lGenkoID.
                 cTableView.DBSelect("lMoskmID=" & sID, "", Nothing, 0, False)
+                If cTableView.TableValue.Rows.Count = 0 Then
+                    bRtn = False
+                    Exit For
+                End If
                 sDBNamTrn = gf_DataRow_GetData(cTableView.TableValue.Rows(0), "lGenkoID")
                 sID = sDBNamTrn
             End If
@@ -363,6 +367,7 @@ Module mdCommon
         Dim bRtn As Boolean
         Dim cConnection As New clsDBConnection
         cConnection.DBBeginTransaction()
+        Try
 
         Dim cTableGenko As New clsDataTable("tblGenko", cConnection)
         Dim cTableMoskm As New clsDataTable("tblMoskm", cConnection)
@@ -959,7 +964,14 @@ Module mdCommon
             clsLog.info("データ登録　ロールバック")
         End If
 
-        cConnection.DBClose()
+        Catch
+            gf_MSD_REGIST = False
+            cConnection.DBRollBack()
+            clsLog.info("データ登録　ロールバック")
+            Throw
+        Finally
+            cConnection.DBClose()
+        End Try
 
     End Function
     ''' <summary>
@@ -1356,6 +1368,7 @@ Module mdCommon
                     If dColumn.MaxLength < sValue.Length Then
                         iRtn = 2
                         sRegistValue = ""
+                        sValue = ""
                     End If
                     ' Removes U+200B and every control character, including tab, CR and LF, so "A"
                     ' & vbTab & "B" becomes "AB".
@@ -1619,6 +1632,7 @@ Module mdCommon
         psi.Arguments = sArguments
         '管理者権限で実行
         If bRunas Then
+            psi.UseShellExecute = True
             psi.Verb = "runas"
         End If
 
@@ -1679,7 +1693,7 @@ Module mdCommon
                 cData.TableValue.Clear()
                 'メイン検索データ行をループ
                 For iRowIndex As Integer = 0 To lstCheckID.Count - 1
-                    lstWhere = lstCheckID(iRowIndex)
+                    lstWhere = lstCheckID(iRowIndex).Replace(",", " and ")
 
                     ' One query runs per checked row. Each row must still exist, because Rows(0)
                     ' is read without a count check.
@@ -1718,7 +1732,7 @@ Module mdCommon
                 cListTmp.DBSelect(sListWhere, sSort, Nothing, CInt(lListMax), False)
                 'メイン検索データ行をループ
                 For iRowIndex As Integer = 0 To lstCheckID.Count - 1
-                    lstWhere = lstCheckID(iRowIndex)
+                    lstWhere = lstCheckID(iRowIndex).Replace(",", " and ")
                     ' The entries are used as DataTable.Select filters here, so they must be valid
                     ' filter expressions as well as SQL.
                     rowList = cListTmp.TableValue.Select(lstWhere)
@@ -1900,7 +1914,7 @@ Module mdCommon
                             ElseIf Not rowWk.Table.Columns.Contains(sColName_Ura) And rowWk.Table.Columns.Contains(sColCheck) Then
                                 sHeaderTrn = sHeaderTrn & pf_CsvExport_GetEachTypeColumn(lstColType.Item(Index), gf_DataRow_GetData(rowWk, sColCheck))
                             Else
-                                If sColName_Ura = "sGenkoGaiji" Or sColName_Ura = "sGaiji" Then
+                                If sColCheck = "sGenkoGaiji" Or sColCheck = "sGaiji" Then
                                     sHeaderTrn = sHeaderTrn & pf_CsvExport_GetEachTypeColumn(C_CSVExport_TYPE_STRING, gf_GenkoGaiji_MakeLine(CLng(Val(gf_DataRow_GetData(rowWk, "lGenkoID"))), 1))
 
                                 Else
@@ -2553,7 +2567,7 @@ Module mdCommon
                     sRtn = sValue
                 End If
             Case C_CSVExport_TYPE_DATE, C_CSVExport_TYPE_STRING '日付、文字列
-                sRtn = Chr(34) & sValue & Chr(34)
+                sRtn = Chr(34) & sValue.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34)
             Case Else
                 sRtn = sValue
         End Select
@@ -2776,10 +2790,11 @@ Module mdCommon
                     sExtendValue = ""
                     ' The shown text becomes the ruby type name from gf_Rubi_TypeCheck, not the
                     ' raw value.
-                    sRtn = gf_Rubi_TypeCheck(sRtn, "", sExtendValue, "", "")
+                    Dim sRubiWidth As String = ""
+                    sRtn = gf_Rubi_TypeCheck(sRtn, "", sExtendValue, "", sRubiWidth)
 
-                    If Not sExtendValue = "" Then
-                        sRtn = sRtn & "（" & sExtendValue & "%）"
+                    If Not sRubiWidth = "" Then
+                        sRtn = sRtn & "（" & sRubiWidth & "%）"
                     End If
 
                     If Not sExtendValue = "" Then
@@ -2897,7 +2912,7 @@ Module mdCommon
                     Dim sDeliveryto As String() = Nothing
                     Try
                         sDeliveryto = sValue.Split("|"c)
-                        sValue = sDeliveryto(0)
+                        sRtn = sDeliveryto(0)
                     Catch e As Exception
                     End Try
                 End If
