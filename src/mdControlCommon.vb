@@ -384,6 +384,7 @@ Module mdControlCommon
 
                     ' From here on, the caller's sWhere is replaced, not narrowed. The hit count
                     ' and the limit check above were made with the caller's original condition.
+                    If sMoskmID = "" Then sMoskmID = "NULL"
                     sWhere = "lMoskmID in (" & sMoskmID & ")"
 
                     If sWhereAutoVerification <> "" Then sWhere = sWhere & " and " & sWhereAutoVerification
@@ -568,7 +569,7 @@ Module mdControlCommon
         For Each col As String In asCol
             sTitle = col
             For Each rowlist As DataRow In dtLView.Rows
-                If rowlist.Item(C_VIEWLIST_DBCOLNAME).ToString = col Or (col = "iNo" And iType = ViewListType.GenkoMain_Associa) Then
+                If rowlist.Item(C_VIEWLIST_DBCOLNAME).ToString = col Then
                     sTitle = gf_DataRow_GetData(rowlist, C_VIEWLIST_LISTTITLE)
                     'リストを表示するか？
                     If CType(gf_DataRow_GetData(rowlist, C_VIEWLIST_LISTWIDTH), Integer) = 0 Then
@@ -785,7 +786,7 @@ Module mdControlCommon
             Call dbHeader.DBSelect("lType=" & CStr(iListType) & " and lOutput=1", C_VIEWLIST_LISTNUMBER)
 
             '保存
-            For cnt = 1 To dbHeader.TableValue.Rows.Count - 1
+            For cnt = 1 To dbHeader.TableValue.Rows.Count
 
                 ' The width at position cnt is saved to view row cnt-1, so entry 0 of
                 ' GetHeaderWidth is never saved. The rows are read in lListNumber order with
@@ -983,6 +984,11 @@ Module mdControlCommon
             cCombo.Items.Add(New KeyValuePair(Of String, String)(reg(sID).ToString, sTmpText))
         Next
 
+        '最初に空の行を追加するかを判断する
+        If bFirstIsEmpty = True Then
+            cCombo.Items.Insert(0, New KeyValuePair(Of String, String)("0", ""))
+        End If
+
         If TypeOf oSel Is String Then
             ' An empty string or an Integer 0 leaves the selection unchanged.
             If CStr(oSel) <> "" Then
@@ -996,12 +1002,7 @@ Module mdControlCommon
             cCombo.SelectedItem = oSel
         End If
 
-        '最初に空の行を追加するかを判断する
-        If bFirstIsEmpty = True Then
-            cCombo.Items.Insert(0, New KeyValuePair(Of String, String)("0", ""))
-        End If
-
-        If cCombo.Items.Count > 0 Then cCombo.SelectedIndex = 0
+        If cCombo.Items.Count > 0 And cCombo.SelectedIndex < 0 Then cCombo.SelectedIndex = 0
         Call cCombo.EndUpdate()
     End Sub
 
