@@ -1363,7 +1363,7 @@ Module mdDataConvert
                 drNewRow0.Item("sBusyoNm3") = drOld("sUBusyoNm3")
 
                 drNewRow0.Item("sYakuNm1") = drOld("sUYakuNm1")
-                drNewRow0.Item("sYakuNm1") = drOld("sUYakuNm1")
+                drNewRow0.Item("sYakuNm2") = drOld("sUYakuNm2")
 
                 drNewRow0.Item("sSikakuNm1") = drOld("sUSikakuNm1")
                 drNewRow0.Item("sSikakuNm2") = drOld("sUSikakuNm2")
@@ -1415,8 +1415,9 @@ Module mdDataConvert
                         '両面
                         drNewRow1.Item("lOutSide") = 1
                         drNewRow1.Item("lPrintSide") = 1
+                    Case Else
+                        drNewRow1.Item("lOutSide") = iPrintSide
                 End Select
-                drNewRow1.Item("lOutSide") = iPrintSide
 
 
                 dNewTable0.Rows.Add(drNewRow0)
