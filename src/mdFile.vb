@@ -32,13 +32,13 @@ Module mdFile
                 Case "UTF8" : enc = New UTF8Encoding(False)
                 Case "Shift-JIS" : enc = Encoding.GetEncoding(932)
             End Select
-            Dim sr As StreamReader = New StreamReader(sFileName, enc)
-            ' Peek returns -1 at end of file, which ends the loop. ReadLine drops the line breaks.
-            Do While sr.Peek() > 0
-                sValue = sr.ReadLine()
-                lstRead.Add(sValue)
-            Loop
-            sr.Close()
+            Using sr As StreamReader = New StreamReader(sFileName, enc)
+                ' Peek returns -1 at end of file, which ends the loop. ReadLine drops the line breaks.
+                Do While sr.Peek() >= 0
+                    sValue = sr.ReadLine()
+                    lstRead.Add(sValue)
+                Loop
+            End Using
         Catch ex As Exception
             ' Failures are logged and turned into False, and lstRead keeps the lines read so far.
             clsLog.Err(ex.Message)
@@ -83,13 +83,13 @@ Module mdFile
             Case "Shift-JIS" : enc = Encoding.GetEncoding(932)
         End Select
         Try
-            Dim wr As StreamWriter = New StreamWriter(sFileName, bAppend, enc)
-            For index As Integer = 0 To lstWrite.Count - 1
-                ' WriteLine ends every item with CRLF, including the last, so an empty list writes
-                ' nothing.
-                wr.WriteLine(lstWrite(index))
-            Next
-            wr.Close()
+            Using wr As StreamWriter = New StreamWriter(sFileName, bAppend, enc)
+                For index As Integer = 0 To lstWrite.Count - 1
+                    ' WriteLine ends every item with CRLF, including the last, so an empty list writes
+                    ' nothing.
+                    wr.WriteLine(lstWrite(index))
+                Next
+            End Using
         Catch ex As Exception
             clsLog.Err(ex.Message)
             clsLog.Err("Err.Number" & CStr(Err.Number))
@@ -132,10 +132,10 @@ END_FUNCTION:
             Case "Shift-JIS" : enc = Encoding.GetEncoding(932)
         End Select
         Try
-            Dim wr As StreamWriter = New StreamWriter(sFileName, bAppend, enc)
-            ' Unlike the list overload, no line break is added.
-            wr.Write(sWrite)
-            wr.Close()
+            Using wr As StreamWriter = New StreamWriter(sFileName, bAppend, enc)
+                ' Unlike the list overload, no line break is added.
+                wr.Write(sWrite)
+            End Using
         Catch ex As Exception
             clsLog.Err(ex.Message)
             clsLog.Err("Err.Number" & CStr(Err.Number))
@@ -281,7 +281,7 @@ END_FUNCTION:
         objSaveFileDialog.InitialDirectory = sInitDirectory
         Select Case sExt
             Case ".csv"
-                objSaveFileDialog.Filter = "CSVファイル(*.csv)|*.*"
+                objSaveFileDialog.Filter = "CSVファイル(*.csv)|*.csv"
             Case Else
                 objSaveFileDialog.Filter = "すべてのファイル(*.*)|*.*"
         End Select
@@ -776,7 +776,9 @@ END_FUNCTION:
             sKeyName = arKey(1) & "_" & arName(1) & "_*.rle"
             lstFile = gf_File_GetFolderAllFile(gf_FileFolder_Get("rule\", False), sKeyName, True, False)
             For iii = 0 To lstFile.Count - 1
-                gf_File_Delete(lstFile(iii))
+                If Path.GetFileName(lstFile(iii)).StartsWith(arKey(1) & "_" & arName(1) & "_", StringComparison.OrdinalIgnoreCase) Then
+                    gf_File_Delete(lstFile(iii))
+                End If
             Next
         Next
 
