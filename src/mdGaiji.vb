@@ -165,6 +165,11 @@ Module mdGaiji
             sIndex = ""
             sCode = ""
 
+            If sGArr(i) <> "" AndAlso sGArr(i).Split(",").Count <> 3 Then
+                sChkFlg = False
+                Exit For
+            End If
+
             GetGaijiValue(sGArr(i), sCol, sIndex, sCode)
 
             ' The code field only has to be non-blank; its value is not checked here.
@@ -192,8 +197,8 @@ Module mdGaiji
                 End If
 
             Else
-                ' Entries with the wrong number of parts read as empty and land here, so they are
-                ' skipped rather than rejected.
+                ' Entries with the wrong number of parts are rejected before reaching here; empty
+                ' entries land here and are skipped.
                 If sCol = "" And sIndex = "" And sCode = "" Then
                     '何もなければ何もしない。
                 Else
@@ -275,11 +280,12 @@ Module mdGaiji
                     sCharCode = Hex(bData(0)).PadLeft(2, "0"c) & Hex(bData(1)).PadLeft(2, "0"c)
 
                 Case "Shift-JIS"
-                    ' A one-byte Shift-JIS character yields a single byte, so bData(1) throws and
-                    ' the function returns False.
+                    ' A one-byte Shift-JIS character yields a single byte and is written as two
+                    ' hex digits.
                     bData = System.Text.Encoding.GetEncoding(932).GetBytes(sChar)
 
-                    sCharCode = Hex(bData(0)).PadLeft(2, "0"c) & Hex(bData(1)).PadLeft(2, "0"c)
+                    sCharCode = Hex(bData(0)).PadLeft(2, "0"c)
+                    If bData.Length > 1 Then sCharCode &= Hex(bData(1)).PadLeft(2, "0"c)
 
             End Select
 
