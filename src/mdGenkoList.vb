@@ -20,6 +20,9 @@ Module mdGenkoList
                     iIndex = dgvRow.Index
                     Exit For
                 Next
+                If iIndex = -1 Then
+                    Exit Sub
+                End If
             End If
 
             '原稿パスチェック
