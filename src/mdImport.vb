@@ -339,6 +339,12 @@ EndProc:
             If PostFlg Then
                 Select Case IntChar
                     Case 0
+                        If Rgth = 1 Then
+                            wStrBuff = param(ch, IntChar)
+                        ElseIf (CPos = 4 Or CPos = 8) And Val(Left(NumChar, Rgth - CPos)) Mod 10000 <> 0 Then
+                            ' 単位が万または億の場合は桁内に数値があれば単位を表示
+                            wStrBuff = unit(ch, CPos) & wStrBuff
+                        End If
                     Case 1
                         If (Rgth = CPos + 1) And ExtFlg Then
                             ' 下一桁を拡張した場合は"一"を必ず記載
@@ -488,6 +494,8 @@ EndProc:
                         If bRet = True Then
                             ' Back  フォルダへ移動
                             gf_File_MoveUnderFolder(sImportFile, "Back\", "")
+                        Else
+                            Call ImportErrorFileCopy(sImportFile, sCSVFile)
                         End If
                     End If
 
@@ -1623,6 +1631,9 @@ EndProc:
                     arrData(i) = sData_Out
                 Next
                 lstRegistCSV(iLine)(iIndexRubiSei) = arrData(0)
+                If iIndexRubiMei <> -1 AndAlso arrData.Count >= 2 AndAlso lstRegistCSV(iLine)(iIndexRubiMei) = "" Then
+                    lstRegistCSV(iLine)(iIndexRubiMei) = arrData(1)
+                End If
             End If
         End If
     End Sub
