@@ -128,7 +128,7 @@ Module mdJidori
                     '空白行は飛ばし
                     GoTo NextLine
                 Else
-                    If sBuff.Trim.Substring(0, 2) = "//" Then
+                    If Microsoft.VisualBasic.Left(sBuff.Trim, 2) = "//" Then
                         GoTo NextLine
                     End If
                 End If
@@ -176,7 +176,7 @@ Module mdJidori
                         ' with the same number only adds lines.
                         objJidoriPtn._sName = sPrevName
                         'デフォルト設定確認
-                        Select Case sBuff.Trim.Substring(0, 2)
+                        Select Case Microsoft.VisualBasic.Left(sBuff.Trim, 2)
                             Case C_JIDORITYPE_SIZE
                                 objJidoriPtn._iJidoriType = 2
                                 ' Replace removes every occurrence of the prefix in the line, not
@@ -194,7 +194,7 @@ Module mdJidori
                         dictJidoriPtn.Add(iJidoriID, objJidoriPtn)
                     Else
                         '既存のタグ数を求める
-                        Select Case sBuff.Trim.Substring(0, 2)
+                        Select Case Microsoft.VisualBasic.Left(sBuff.Trim, 2)
                             Case C_JIDORITYPE_SIZE
                                 sBuff = sBuff.Replace(C_JIDORITYPE_SIZE, "")
                             Case C_JIDORITYPE_PERCENT
