@@ -174,14 +174,14 @@ Module mdLE
                     lGenkoID = Val(cPrintData.GetValue("lMoskmID", lstLEPrint(l).lID))
 
                     If lGenkoID <> 0 Then
-                        cMoskm.DBUpdate("dLastPrintDate=" & Add_SingleQuotes(String.Format(Now, "yyyy/MM/dd HH:mm:ss")), "lMoskmID=" & lGenkoID.ToString(), True)
+                        cMoskm.DBUpdate("dLastPrintDate=" & Add_SingleQuotes(Now.ToString("yyyy/MM/dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)), "lMoskmID=" & lGenkoID.ToString(), True)
                     Else
                         ' A zero ID updates the sEditDataNo record only when not called from the
                         ' list and when it is neither empty nor "0".
                         If bCallFromList = False And sEditDataNo <> "" And sEditDataNo <> "0" Then
                             '現稿一覧から実行されていない場合は、単票編集でなければ更新
                             '更新は選択原稿以外にも必要
-                            cMoskm.DBUpdate("dLastPrintDate=" & Add_SingleQuotes(String.Format(Now, "yyyy/MM/dd HH:mm:ss")), "lMoskmID=" & CLng(Val(sEditDataNo)).ToString(), True)
+                            cMoskm.DBUpdate("dLastPrintDate=" & Add_SingleQuotes(Now.ToString("yyyy/MM/dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)), "lMoskmID=" & CLng(Val(sEditDataNo)).ToString(), True)
                         End If
                     End If
 
