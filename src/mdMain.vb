@@ -601,9 +601,9 @@ Module mdMain
                         End
 
                     Case "/backup"
-                        ' The backup path is always read from position 2, so it must be the
-                        ' argument right after /backup given as the first argument.
-                        Dim strBackUpFilePath As String = cmds(2)
+                        ' The backup path is read from the argument right after /backup.
+                        If ii + 1 > cmds.Count - 1 Then End
+                        Dim strBackUpFilePath As String = cmds(ii + 1)
                         Dim strBackUpName As String = Format(Now, "yyyyMMdd_HHmm")     '例：20210320_1505
 
                         'バックアップを実行
