@@ -28,7 +28,7 @@ Module mdMessage
 
         Next
 
-        ShowMessage(C_MSG_ERROR, sErrorMsg)
+        ShowMessage = ShowMessage(C_MSG_ERROR, sErrorMsg)
     End Function
 
     ' 機能      : メッセージをユーザーに知らせる
