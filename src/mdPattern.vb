@@ -262,7 +262,7 @@ Module mdPattern
         Dim iTwoByte As Integer
         Dim sBoaderSXpos As String
 
-        For lCnt = 0 To lstRead.Count - 1
+        For lCnt = 0 To lstRead.Count - 2
             ' Page size comes from the SIZE line directly after PAGEDEF. For example, "SIZE =
             ' 91.00, 55.00" gives width "91.00" and height "55.00". Any other count of values
             ' leaves the layout unchanged.
@@ -344,7 +344,7 @@ Module mdPattern
                 bAddBorderLine = True
 
             End If
-            If lCnt < lstRead.Count Then
+            If lCnt < lstRead.Count - 1 Then
                 ' The frame is referenced by an INAME line, inserted once before the ">" line that
                 ' directly precedes MEISI.TRL.
                 If InStr(1, lstRead(lCnt), ">") <> 0 And InStr(1, lstRead(lCnt + 1), "MEISI.TRL") <> 0 And bAddInameLine = False Then
@@ -465,7 +465,7 @@ Module mdPattern
         '登録文字数カウント for Font_Rule
         Dim sParts() As String
         Dim sColumnData As String
-        Dim tRule() As tyRule
+        Dim tRule() As tyRule = New tyRule() {}
         Dim lPRecordCnt As Long = 0
         Dim sBName As String = ""
         For lIndex = 0 To lstFontRuleFile.Count - 1
@@ -491,11 +491,11 @@ Module mdPattern
                 '(郵便番号を半角サイズに合わせて変換)
                 Case "d_zip_po1", "d_zip_po2", "d_zip_po3"
                     ' Post-office part of the postal code: the first three characters, so
-                    ' "123-4567" gives "123". Values shorter than three characters throw.
-                    sValue = sValue.Substring(0, 3)
+                    ' "123-4567" gives "123". Shorter values are kept whole.
+                    sValue = Left(sValue, 3)
                 Case "d_zip_twn1", "d_zip_twn2", "d_zip_twn3"
                     ' Town part: the last four characters, so "123-4567" gives "4567".
-                    sValue = sValue.Substring(sValue.Length - 4)
+                    sValue = Right(sValue, 4)
             End Select
 
             '登録文字数取得
@@ -881,7 +881,7 @@ Module mdPattern
                     ' Property lines are rewritten from here until the MAXLNO line.
                     Dim iProc As Integer = CharCount + 1
                     'ブロック単位のループです MAXLNO以下にあるキーワードを処理する
-                    Do While (InStr(1, sChangeData(iProc), "MAXLNO") = 0)
+                    Do While iProc < sChangeData.Count AndAlso InStr(1, sChangeData(iProc), "MAXLNO") = 0
                         'CS
                         If (InStr(1, sChangeData(iProc), "CH")) Then
                             If tRule.sHenkei <> "" Then
@@ -918,7 +918,7 @@ Module mdPattern
                             sChangeData(iProc) = vbTab & "BASELINEN = " & Format(tRule.lBaseNum, "0.00")
                         End If
                         iProc += 1
-                        If iProc > sChangeData.Count Then
+                        If iProc >= sChangeData.Count Then
                             Exit Do
                         End If
                     Loop
@@ -967,7 +967,7 @@ Module mdPattern
                         End If
                         If InStr(1, lstLofRead(lIndex2), ">") <> 0 Then
                             lIndex2 = lIndex2 + 1
-                            lIndex = lIndex2
+                            lIndex = lIndex2 - 1
                             Exit Do
                         End If
                         lIndex2 = lIndex2 + 1
@@ -1514,11 +1514,10 @@ Module mdPattern
         End If
 
         'LOFファイル読込
-        Dim sr As IO.StreamReader
+        Dim lstLOFData As New List(Of String)
         Dim sLOFData As String
-        sr = New IO.StreamReader(sLOFFile)
-        sLOFData = sr.ReadToEnd
-        sr.Close()
+        gf_TextFile_Open(sLOFFile, lstLOFData, gf_Config_Get(ConfigKeys.CharCode))
+        sLOFData = String.Join(vbCrLf, lstLOFData)
 
         'LOFファイルの中身が無い
         If sLOFData.Length = 0 Then
@@ -1562,17 +1561,8 @@ Module mdPattern
                 lLineNo += 1
             Loop
 
-            Dim sw As IO.StreamWriter
-
-            sw = New IO.StreamWriter(sLOFFile, False)
-
-            lLineNo = 0
-            Do While lLineNo < aWork.Count
-                '内容をファイルに書く
-                sw.WriteLine(aWork(lLineNo))
-                lLineNo += 1
-            Loop
-            sw.Close()
+            '内容をファイルに書く
+            gf_TextFile_Save(sLOFFile, New List(Of String)(aWork), False, gf_Config_Get(ConfigKeys.CharCode), False)
             gf_Pattern_StrKPrint = True
         End If
 
@@ -1589,11 +1579,7 @@ Module mdPattern
             ' 0,0,0,100" unchanged.
             sLOFData = Replace(sLOFData, vbTab & "COLOR=" & sTargetColor, vbTab & "COLOR=" & sConvertionColor)
 
-            Dim sw As IO.StreamWriter
-
-            sw = New IO.StreamWriter(sLOFFile, False)
-            sw.Write(sLOFData)
-            sw.Close()
+            gf_TextFile_Save(sLOFFile, New List(Of String)(Split(sLOFData, vbCrLf)), False, gf_Config_Get(ConfigKeys.CharCode), False)
             gf_Pattern_StrKPrint = True
         End If
 
