@@ -1986,6 +1986,7 @@ Module mdReport
                 & "%BR%バーコード文字列：" & sBarcodeString
             '-----------------------------------------------------------------------
             ShowMessage("E", sMessage, "")
+            Exit Sub
         End If
         picBar = wSheet.AddPicture(sBarcode)
         With picBar
@@ -2486,9 +2487,11 @@ Exit_Function:
 
             ' 改ページ
             If bFoot = False Then
-                ' CheckRePage runs only when neither test above closed the block. On those rows
-                ' the stored key values stay at the earlier row.
+                ' CheckRePage runs on every row, so the stored key values always follow the
+                ' current row, even when a test above closed the block.
                 bFoot = CheckRePage(dRow, dicNoData, lstRePageCol)
+            Else
+                CheckRePage(dRow, dicNoData, lstRePageCol)
             End If
             ' The totals go to the sheet still in wSheet, before a new sheet may be added below.
             ' This also moves iRowStart to the next block's first row and clears the pattern
