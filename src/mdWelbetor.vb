@@ -87,7 +87,7 @@ Module mdWelbetor
         '閉じる
         cReadEps.Close()
 
-        If sMenData.Length = 0 Then
+        If Len(sMenData) = 0 Then
             sMsg = "面付け情報の取得に失敗しました。[" & sMenData & "]"
             MsgBox("gm_EPSOut_LocationCodeSet() " & sMsg, MsgBoxStyle.Critical, "エラー")
             Exit Function
@@ -138,7 +138,7 @@ Module mdWelbetor
             sLine = cReadEps.ReadLine()
             ' Only the first line containing the pattern name is used, and its OFFSET line must
             ' sit exactly three lines below it.
-            If InStr(1, sLine, sMenPtn) > 0 Then
+            If sMenPtn.Length > 0 AndAlso InStr(1, sLine, sMenPtn) > 0 Then
                 sLine = cReadEps.ReadLine()
                 sLine = cReadEps.ReadLine()
                 sLine = cReadEps.ReadLine()
@@ -170,11 +170,11 @@ Module mdWelbetor
 
         End Try
 
-        If Trim(Str(sMenPtnX)) = 0 Then
+        If Val(sMenPtnX) = 0 Then
             sMenPtnX = "0,0"
         End If
 
-        If Trim(Str(sMenPtnY)) = 0 Then
+        If Val(sMenPtnY) = 0 Then
             sMenPtnY = "0,0"
         End If
 
@@ -257,7 +257,7 @@ Module mdWelbetor
             System.IO.File.Copy(sUtfName, sTmpPath, True) ' コピー
 
         Catch ex As Exception
-
+            Return False
         End Try
 
         Try
@@ -269,14 +269,20 @@ Module mdWelbetor
 
         ' 書き込み
         Try
-            Dim sw As New System.IO.StreamWriter(sUtfName, False)
-            sw.Write(sWriteData)
-            sw.Close()
+            Using sw As New System.IO.StreamWriter(sUtfName, False)
+                sw.Write(sWriteData)
+            End Using
 
         Catch ex As Exception
             ' If the rewrite fails, the original is restored from the backup taken before the
             ' delete.
             System.IO.File.Copy(sTmpPath, sUtfName, True) ' コピー
+            Return False
+        End Try
+
+        Try
+            System.IO.File.Delete(sTmpPath)
+        Catch ex As Exception
 
         End Try
 
