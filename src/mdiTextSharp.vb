@@ -157,6 +157,7 @@ Module mdiTextSharp
                 Debug.WriteLine(sResultFile)
             Catch e As Exception
                 Debug.WriteLine(e.Message)
+                pdfReader.Close()
                 ' Files already written for earlier pages stay on disk when a later page fails.
                 Exit Function
             Finally
@@ -213,6 +214,7 @@ Module mdiTextSharp
         Try
             oReader = New iTextSharp.text.pdf.PdfReader(sTrgFile1)
         Catch ex As Exception
+            oFs.Close()
             MsgBox(ex.Message, MsgBoxStyle.Critical, "エラー")
             Exit Function
         End Try
@@ -236,6 +238,8 @@ Module mdiTextSharp
             Try
                 oReader = New iTextSharp.text.pdf.PdfReader(sTrgFile2)
             Catch ex As Exception
+                oDocument.Close()
+                oCopy.Close()
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "エラー")
                 Exit Function
             End Try
