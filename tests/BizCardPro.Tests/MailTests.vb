@@ -4,7 +4,7 @@ Public Class MailTests
     Private Const C_TITLE As String = "名刺注文"
 
     ''' <summary>A stored mail: Japanese subject, a text body and the .bwd (made with the code's own encryption) attached.</summary>
-    Private Shared Function MakeMail(sDir As String, sOrderNo As String) As String
+    Private Shared Function MakeMail(sDir As String, sOrderNo As String, Optional sAlsoAttached As String = "") As String
         File.WriteAllText(sDir & sOrderNo & ".csv", "lPrintSide,lPatternID,sMoskmKaisyaNm,sKaisyaNm,sNameSei,sNameMei,lMoskmNum,sOrderNo" & vbCrLf &
                           "0,1,メール商事,メール商事株式会社,田中,三郎,300," & sOrderNo & vbCrLf, Text.Encoding.UTF8)
         clsCipher_Decording.EncryptFile(sDir & sOrderNo & ".csv", sDir & sOrderNo & ".bwd", gf_Config_Get(ConfigKeys.CipherKey))
@@ -17,6 +17,8 @@ Public Class MailTests
             "--b1" & vbCrLf & "Content-Type: application/octet-stream" & vbCrLf & "Content-Transfer-Encoding: base64" & vbCrLf &
             "Content-Disposition: attachment; filename=""" & sOrderNo & ".bwd""" & vbCrLf & vbCrLf &
             Convert.ToBase64String(File.ReadAllBytes(sDir & sOrderNo & ".bwd"), Base64FormattingOptions.InsertLineBreaks) & vbCrLf &
+            If(sAlsoAttached = "", "", "--b1" & vbCrLf & "Content-Type: text/plain; charset=UTF-8" & vbCrLf &
+               "Content-Disposition: attachment; filename=""" & sAlsoAttached & """" & vbCrLf & vbCrLf & "memo" & vbCrLf) &
             "--b1--" & vbCrLf
         File.WriteAllText(sDir & sOrderNo & ".eml", sEml.Replace(vbCrLf, vbLf))
         Return sDir & sOrderNo & ".eml"
@@ -135,6 +137,20 @@ Public Class MailTests
         Assert.Equal("メール商事株式会社", ImportTests.Scalar("select g.sKaisyaNm as v from tblMoskm m join tblGenko g on g.lGenkoID=m.lGenkoID where m.sOrderNo='J16M1'"))
         Assert.NotEqual("", ImportTests.Scalar("select sMailID as v from tblMoskm where sOrderNo='J16M1'"))
         Assert.Empty(Directory.GetFiles("/var/tmp/bizcardpro-mail/mail/bizcardpro/new"))
+    End Sub
+
+    ''' <summary>A second attachment of the order's name with another extension does not stop the import.</summary>
+    <Fact>
+    Public Sub MailReceive_TwoAttachmentsOfOneName_ImportsTheOrder()
+        TestEnv.Init()
+        ImportTests.DeleteOrders("J16M")
+        MailServer(MakeMail(NewDir(), "J16M3", "J16M3.txt"))
+        Using New ImportTests.ConfigKept()
+            PopConfig()
+            Dim lstSeen As List(Of String) = ImportTests.ImportFromMainWindow(Sub(f) f.tsmiMailRecv.PerformClick(), Nothing)
+            Assert.Contains(lstSeen, Function(s) s.Contains(BizCardPro.My.Resources.Resources.Msg_I_Mail_Success))
+        End Using
+        Assert.Equal("メール商事株式会社", ImportTests.Scalar("select g.sKaisyaNm as v from tblMoskm m join tblGenko g on g.lGenkoID=m.lGenkoID where m.sOrderNo='J16M3'"))
     End Sub
 
     <Fact>

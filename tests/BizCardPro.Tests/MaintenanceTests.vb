@@ -456,6 +456,9 @@ Public Class MaintenanceTests
         Dim sDir As String = NewDir()
         File.WriteAllText(Path.Combine(sDir, "p.LOF"), String.Join(vbCrLf, {"FONT=5", "CSIZE=10.5", "CSIZEN=9", "FONT=6", "CSIZE=10.5"}) & vbCrLf)
         File.WriteAllText(Path.Combine(sDir, "p.DTF"), String.Join(vbCrLf, {"FontNOJ=5", "FontSizeJ=10.5", "FontNOJ=6", "FontSizeJ=10.5"}) & vbCrLf)
+        ' A numeral or Western font set in one file does not carry over to the next.
+        File.WriteAllText(Path.Combine(sDir, "a.LOF"), String.Join(vbCrLf, {"FONTN=2", "FONT=5", "CSIZEN=9", "CSIZEE=9"}) & vbCrLf)
+        File.WriteAllText(Path.Combine(sDir, "b.LOF"), String.Join(vbCrLf, {"FONTE=3", "FONT=5", "CSIZEN=9", "CSIZEE=9"}) & vbCrLf)
         Dim sFtf As String = gf_FileFolder_Get("NameCard_TT.ftf", False).Replace("\", "/")
         Dim sFtfOld As String = If(File.Exists(sFtf), File.ReadAllText(sFtf), Nothing)
         WriteFtf(sFtf)
@@ -475,6 +478,8 @@ Public Class MaintenanceTests
         ' LOF sizes round to 2 decimals, DTF sizes to whole numbers; the numeral size follows the Japanese font when none is set.
         Assert.Equal({"FONT=5", "CSIZE=12.6", "CSIZEN=10.8", "FONT=6", "CSIZE=10.5"}, File.ReadAllLines(Path.Combine(sDir, "p.LOF")))
         Assert.Equal({"FontNOJ=5", "FontSizeJ=13", "FontNOJ=6", "FontSizeJ=10.5"}, File.ReadAllLines(Path.Combine(sDir, "p.DTF")))
+        Assert.Equal({"FONTN=2", "FONT=5", "CSIZEN=9", "CSIZEE=10.8"}, File.ReadAllLines(Path.Combine(sDir, "a.LOF")))
+        Assert.Equal({"FONTE=3", "FONT=5", "CSIZEN=10.8", "CSIZEE=9"}, File.ReadAllLines(Path.Combine(sDir, "b.LOF")))
     End Sub
 
     <Fact>

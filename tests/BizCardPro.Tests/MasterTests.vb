@@ -233,16 +233,21 @@ Public Class MasterTests
         Assert.EndsWith("rule\170000_0_j17.rle", sRule)
         gf_Folder_Create(gf_FileFolder_Get("rule\", False))
         File.WriteAllText(sRule, "1")
+        ' The rule file of pattern 1170000, whose name ends the same way, is kept.
+        Dim sOther As String = gf_FontRule_GetFileName(1170000, 0, "j17.LOF")
+        File.WriteAllText(sOther, "1")
         Dim f As frmMasterList = OpenList(11)
         Try
             Assert.Contains(Rows(f), Function(s) s.Contains("j17pattern"))
             Check(f, "j17pattern")
             Assert.Contains(Click(f, "btnDelete", Nothing), Function(s) s.Contains("削除しました"))
             Assert.False(File.Exists(sRule))
+            Assert.True(File.Exists(sOther))
             Dim cRule As New clsDataTable("tblFontRule", Nothing)
             Assert.Equal(0, cRule.DBSelectCount("lPatternID=170000"))
         Finally
             f.Close()
+            File.Delete(sOther)
         End Try
     End Sub
 

@@ -152,6 +152,20 @@ Public Class OutputPrintTests
         Next
     End Sub
 
+    ''' <summary>The frame line asked for on a layout with no BLKARY.LOF line leaves the layout as it is, and the run prints.</summary>
+    <Fact>
+    Public Sub FrameLine_OnALayoutWithoutItsAnchor_Prints()
+        lf_Orders(100)
+        Dim fList As frmGenkoList = lf_List()
+        Dim lstSeen As List(Of String) = lf_Output(fList, Sub(f)
+                                                           f.chkPDFPrint.Checked = True
+                                                           f.chkWakusen.Checked = True
+                                                       End Sub)
+        lf_Close(fList)
+        Assert.Contains("MessageBoxForm:" & BizCardPro.My.Resources.Msg_I_Print_Success, lstSeen)
+        Assert.Single(lf_Printed())
+    End Sub
+
     <Fact>
     Public Sub J42_PdfInsteadOfPrint_FromThePreview_CopiesThePdfToTheOutputFolder()
         lf_Orders(100)

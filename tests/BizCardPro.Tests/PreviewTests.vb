@@ -35,6 +35,10 @@ Public Class PreviewTests
             Assert.NotNull(fNext.pic_omote.Image)
             fNext.Close()
             Assert.Empty(w.Seen)
+            ' With no row selected the button opens nothing.
+            OrderEntryTests.Ctl(Of AecDataGridView)(gl, "dgvList").ClearSelection()
+            OrderEntryTests.Ctl(Of Button)(gl, "btnPreview").PerformClick()
+            Assert.Empty(Application.OpenForms.OfType(Of frmPreviewJPG)())
         End Using
         OrderEntryTests.CloseList(gl)
     End Sub

@@ -355,10 +355,11 @@ Public Class ReportCsvTests
         End Using
     End Sub
 
-    ''' <summary>CSV columns come from tblCSVExportDef (lOutput=1, lSort order); numbers blank → 0, dates and strings quoted, other types bare.</summary>
+    ''' <summary>CSV columns come from tblCSVExportDef (lOutput=1, lSort order); numbers blank → 0, dates and strings quoted (a quote inside doubled), other types bare.</summary>
     <Fact>
     Public Sub Rule_CsvColumnDefinitions_AndQuoting()
         MakeOrders()
+        TestEnv.Sql("update tblMoskm set sMoskmKaisyaNm='川口""工業' where lMoskmID=150004")
         TestEnv.Sql("delete from tblCSVExportDef where lID between 150000 and 159999")
         TestEnv.Sql("insert into tblCSVExportDef (lID, sName, sDBColName, sHeaderColName, lDBColType, lType, lSort, lOutput) values " &
                     "(150001,'t','lMoskmNum','枚数',1,150,2,1), (150002,'t','sMoskmKaisyaNm','会社',3,150,1,1), (150003,'t','sBiko','備考',3,150,3,0)," &
@@ -368,7 +369,7 @@ Public Class ReportCsvTests
         Dim sFile As String = Path.Combine(Path.GetTempPath(), "j15_rule.csv")
         Try
             CSVExportToFile(150, sFile, cData, ",", False, True)
-            Assert.Equal({"""会社"",""枚数"",""配送"",""無し""", """川口工業"",50,H2,0", """川口工業"",0,,0"}, File.ReadAllLines(sFile))
+            Assert.Equal({"""会社"",""枚数"",""配送"",""無し""", """川口工業"",50,H2,0", """川口""""工業"",0,,0"}, File.ReadAllLines(sFile))
         Finally
             TestEnv.Sql("delete from tblCSVExportDef where lID between 150000 and 159999")
         End Try
