@@ -1,4 +1,4 @@
-''' <summary>Issue 5: clsDataTable over the PostgreSQL stand-in (rows 190000–199999 are this file's).</summary>
+''' <summary>clsDataTable over the PostgreSQL stand-in (rows 190000–199999 are this file's).</summary>
 Public Class DataTableTests
 
     Private Const C_RANGE As String = " between 190000 and 199999"

@@ -1,4 +1,4 @@
-''' <summary>Issue 16: order import from Web files (.bwd), CSV through a column mapping, and the automatic CSV import.</summary>
+''' <summary>Order import from Web files (.bwd), CSV through a column mapping, and the automatic CSV import.</summary>
 Public Class ImportTests
 
     Private Shared Function NewDir(sName As String) As String
@@ -188,7 +188,7 @@ Public Class ImportTests
         Assert.Contains(lstSeen, Function(s) s.Contains(BizCardPro.My.Resources.Resources.Msg_I_Import_Success))
         Assert.Equal("カブシキガイシャ見本", Scalar("select g.sKaisyaNm as v from tblMoskm m join tblGenko g on g.lGenkoID=m.lGenkoID where m.sOrderNo='J16C2'"))
         Assert.Equal("160001", Scalar("select g.lPatternID as v from tblMoskm m join tblGenko g on g.lGenkoID=m.lGenkoID where m.sOrderNo='J16C1'"))
-        ' issue 7: the quoted comma stays in its cell, and the next column stays in place
+        ' The quoted comma stays in its cell, and the next column stays in place
         Assert.Equal("千代田区1-1, 見本ビル", Scalar("select a.sAddressA1 as v from tblMoskm m join tblAddress a on a.lGenkoID=m.lGenkoID where m.sOrderNo='J16C1'"))
         Assert.Equal("03-1111-2222", Scalar("select a.sTelA1 as v from tblMoskm m join tblAddress a on a.lGenkoID=m.lGenkoID where m.sOrderNo='J16C1'"))
     End Sub
@@ -284,7 +284,7 @@ Public Class ImportTests
         Assert.Equal("2", Scalar("select count(*) as v from tblMoskm where sOrderNo like 'J16A%'"))
     End Sub
 
-    ''' <summary>Issue 24: makes the old version's database j24old on the stand-in anew, with the given SQL.</summary>
+    ''' <summary>Makes the old version's database j24old on the stand-in anew, with the given SQL.</summary>
     Friend Shared Sub OldDatabase(ParamArray sSQL() As String)
         TestEnv.Sql("drop database if exists j24old with (force)")
         TestEnv.Sql("create database j24old")

@@ -1,4 +1,4 @@
-''' <summary>Issue 16 (and 10): mail receive against the loopback dovecot of stubs/TKMP, and the mail settings in frmSetting.</summary>
+''' <summary>Mail receive against the loopback dovecot of stubs/TKMP, and the mail settings in frmSetting.</summary>
 Public Class MailTests
 
     Private Const C_TITLE As String = "名刺注文"

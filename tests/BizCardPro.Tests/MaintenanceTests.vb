@@ -1,8 +1,8 @@
 Imports System.Text
 
 ''' <summary>
-''' Issue 18: the maintenance menu's tools, backup and restore, the licence screens (J02–J05, J28, J71–J80);
-''' and the config loading of issue 6 and the refused licence sign-in of issue 8.
+''' The maintenance menu's tools, backup and restore, the licence screens (J02–J05, J28, J71–J80);
+''' and the config loading and the refused licence sign-in.
 ''' </summary>
 Public Class MaintenanceTests
 
@@ -28,7 +28,7 @@ Public Class MaintenanceTests
         End Using
     End Function
 
-#Region "issue 6: config"
+#Region "config"
     <Fact>
     Public Sub Config_ShippedFileLoads_AndGivesTheDSNDecrypted()
         TestEnv.Init()
@@ -53,7 +53,7 @@ Public Class MaintenanceTests
     End Sub
 #End Region
 
-#Region "J05 licence (issue 8: the sign-in refuses)"
+#Region "J05 licence (the sign-in refuses)"
     <Fact>
     Public Sub LicenseLogin_RefusesTheSignIn()
         TestEnv.Init()

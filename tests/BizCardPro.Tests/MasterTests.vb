@@ -1,4 +1,4 @@
-''' <summary>Issue 17: each master through frmMasterList as the main window opens it (J15, J56–J70).</summary>
+''' <summary>Each master through frmMasterList as the main window opens it (J15, J56–J70).</summary>
 Public Class MasterTests
 
     Private Shared Function C(Of T As Control)(f As Control, sName As String) As T
@@ -74,7 +74,7 @@ Public Class MasterTests
         End Try
     End Sub
 
-    ''' <summary>Issue 8 too: the list opens the category-1 master for a new row, and the saved row is listed.</summary>
+    ''' <summary>The list opens the category-1 master for a new row, and the saved row is listed.</summary>
     <Fact>
     Public Sub Bunrui1_SavedListedEditedDeleted()
         TestEnv.Init()
@@ -279,7 +279,7 @@ Public Class MasterTests
     End Function
 
     ''' <summary>
-    ''' Issue 26: a rule made, edited and deleted through the list's rule editor; the list counts it, and a
+    ''' A rule made, edited and deleted through the list's rule editor; the list counts it, and a
     ''' previewed card whose company name reaches the rule's byte count gets the rule's size in its work LOF.
     ''' </summary>
     <Fact>
@@ -588,7 +588,7 @@ Public Class MasterTests
         Assert.Contains(lstMasters, Function(s) s.Contains("面付"))
     End Sub
 
-    ''' <summary>Issue 4: a master form fills its controls from a row and reports an empty required field.</summary>
+    ''' <summary>A master form fills its controls from a row and reports an empty required field.</summary>
     <Fact>
     Public Sub Bunrui1Input_FillsFromTheRow_ReportsAnEmptyRequiredField()
         TestEnv.Init()
@@ -610,7 +610,7 @@ Public Class MasterTests
         End Try
     End Sub
 
-    ''' <summary>Issue 7: a font saved through SaveFontItem reads back through FontTableOpen; a name used by another ID is refused.</summary>
+    ''' <summary>A font saved through SaveFontItem reads back through FontTableOpen; a name used by another ID is refused.</summary>
     <Fact>
     Public Sub SaveFontItem_ReadsBackThroughFontTableOpen()
         TestEnv.Init()
@@ -632,7 +632,7 @@ Public Class MasterTests
         FontCleanup()
     End Sub
 
-    ''' <summary>Issue 8: the Associa list shows an order found through its search.</summary>
+    ''' <summary>The Associa list shows an order found through its search.</summary>
     <Fact>
     Public Sub GenkoListAssocia_ListsAnOrderFoundBySearch()
         TestEnv.Init()

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 13: orders entered and edited in frmGenkoInput from the main window, and the helpers the
+''' Orders entered and edited in frmGenkoInput from the main window, and the helpers the
 ''' editor opens (layout designer, automatic pattern selection, gaiji, postcodes, images, PBS data).
 ''' Own rows: IDs 130000–139999, new orders marked by an order company name starting "j13".
 ''' </summary>
@@ -450,7 +450,7 @@ Public Class OrderEntryTests
         Assert.Equal("j13名刺", dicShown("商品名"))
     End Sub
 
-    ''' <summary>Issue 5: the MSD view returns an order entered through gf_MSD_REGIST.</summary>
+    ''' <summary>The MSD view returns an order entered through gf_MSD_REGIST.</summary>
     <Fact>
     Public Sub MSDView_ReturnsAnOrderEnteredThroughMSDRegist()
         Seed(False)

@@ -1,7 +1,7 @@
 Imports R = BizCardPro.My.Resources.Resources
 Imports System.Reflection
 
-''' <summary>Issue 12: the order list (frmGenkoList) and what it reaches: searches, sorts, delete, replace, settings, exit, the Easy and Associa lists.</summary>
+''' <summary>The order list (frmGenkoList) and what it reaches: searches, sorts, delete, replace, settings, exit, the Easy and Associa lists.</summary>
 Public Class OrderListTests
 
     ''' <summary>An order (tblMoskm) with its front (and back) rows; lMoskmID = lGenkoID = lID.</summary>
@@ -578,7 +578,7 @@ Public Class OrderListTests
         Assert.Equal("12", GetIDValue("lMoskmID='12'"))
     End Sub
 
-    ' issue 3: a value written under one name is read back under the same name
+    ' A value written under one name is read back under the same name
     <Fact>
     Public Sub SearchDialogs_WhatTheyWriteToSearchXml_TheyReadBackNextTime()
         TestEnv.Init()

@@ -2,8 +2,8 @@ Imports System.Reflection
 Imports iTextSharp.text.pdf
 
 ''' <summary>
-''' Issue 14 (J41–J45, J55): printing and PDF output from frmOutput as the list, the editor's preview
-''' and the preview open it; and the issue-9 engine chain (ls_DllInit, JPG preview, merged PDF).
+''' J41–J45, J55: printing and PDF output from frmOutput as the list, the editor's preview
+''' and the preview open it; and the engine chain (ls_DllInit, JPG preview, merged PDF).
 ''' The engine and Acrobat are the stand-ins of stubs/Hosts; a print goes to the default printer of stubs/cups.
 ''' </summary>
 Public Class OutputPrintTests
@@ -142,7 +142,7 @@ Public Class OutputPrintTests
         Dim lstSeen As List(Of String) = lf_Output(fList, Sub(f) f.chkPDFPrint.Checked = True)
         lf_Close(fList)
         Assert.Contains("MessageBoxForm:" & BizCardPro.My.Resources.Msg_I_Print_Success, lstSeen)
-        ' Two 1-up sheets, merged into one PDF (issue 9) that went to the printer once.
+        ' Two 1-up sheets, merged into one PDF that went to the printer once.
         Assert.Equal(2, lf_Files(sWork).Length)
         Assert.Equal(2, lf_Pages(lf_Files(sWork & "combine").Single()))
         Assert.Single(lf_Printed())
@@ -418,7 +418,7 @@ Public Class OutputPrintTests
     End Sub
 
     <Fact>
-    Public Sub Issue9_DllInitGaveTheEngineItsFolders_AndTheJpgPreviewOfASavedOrderIsMade()
+    Public Sub DllInitGaveTheEngineItsFolders_AndTheJpgPreviewOfASavedOrderIsMade()
         lf_Orders(100)
         Dim sLog As String = TestEnv.BinDir & "log/BizCardPro_" & Format(Now, "yyyyMMdd") & ".log"
         Using fs As New IO.FileStream(sLog, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite), sr As New IO.StreamReader(fs)

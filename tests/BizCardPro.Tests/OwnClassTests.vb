@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports System.Reflection
 
-''' <summary>Issue 7: the program's own classes clsControlEnable and clsYubinCustomBarcode.</summary>
+''' <summary>The program's own classes clsControlEnable and clsYubinCustomBarcode.</summary>
 Public Class OwnClassTests
 
 #Region "clsControlEnable"

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 13: the card preview (frmPreviewJPG through the engine stand-in, UtfToPdf and PDFToJPG.exe)
+''' The card preview (frmPreviewJPG through the engine stand-in, UtfToPdf and PDFToJPG.exe)
 ''' opened from the main window, stepping through the listed orders, and its font/image check and
 ''' layout edit. Rows and layouts come from OrderEntryTests.Seed (IDs 130000–139999).
 ''' </summary>

@@ -1,6 +1,6 @@
 Imports R = BizCardPro.My.Resources.Resources
 
-''' <summary>Issue 12: print history (frmPrintHistory): browse, search, delete, its CSV and the cost CSV.</summary>
+''' <summary>Print history (frmPrintHistory): browse, search, delete, its CSV and the cost CSV.</summary>
 Public Class PrintHistoryTests
 
     ''' <summary>A history entry (tblRireki*, lID) of order lMoskmID, front (and back) side.</summary>

@@ -3,7 +3,7 @@ Imports ClosedXML.Excel
 Imports R = BizCardPro.My.Resources.Resources
 
 ''' <summary>
-''' Issue 15: the CSV exports and Excel documents of frmOutput (J46–J54), opened on the orders the
+''' The CSV exports and Excel documents of frmOutput (J46–J54), opened on the orders the
 ''' list extracts, and the rules of mdReport and CSVExportToFile they rest on. Orders 150001–150099.
 ''' </summary>
 Public Class ReportCsvTests

@@ -1,4 +1,4 @@
-''' <summary>Issue 11: the program starts, the switches work, and past the licence check the main window opens.</summary>
+''' <summary>The program starts, the switches work, and past the licence check the main window opens.</summary>
 Public Class StartupTests
 
     Private Shared Function RunExe(sArgs As String, iWaitMs As Integer) As Process
