@@ -365,9 +365,9 @@ Public Class clsMailRecieve
         End Try
     End Function
 
-    'すべての証明書を信頼(知らない人からのメールを受信する場合に必要)
+    '検証できないサーバー証明書では接続しない
     Private Sub pop_CertificateValidation(ByVal sender As Object, ByVal e As Net.CertificateValidationArgs)
-        e.Cancel = False
+        e.Cancel = True
     End Sub
 
     Private Sub pop_MessageSend(ByVal sender As Object, ByVal e As Net.MessageArgs)

@@ -67,9 +67,9 @@ Partial Public Class frmGaijiImgMake
             Dim sSaveFolderPath As String = txtGaijiPath.Text
             sSaveFolderPath = gf_Path_EndsWith(sSaveFolderPath, "\")
 
-            ' Needs at least two characters. The first two pick the subfolder, so "F040" is saved
-            ' as <folder>\F0\F040.jpg.
-            Dim sFirstCode As String = sGaiji.Substring(0, 2)
+            ' The first two characters pick the subfolder, so "F040" is saved as
+            ' <folder>\F0\F040.jpg, and a one-character code "A" as <folder>\A\A.jpg.
+            Dim sFirstCode As String = Microsoft.VisualBasic.Left(sGaiji, 2)
             sSaveFolderPath = sSaveFolderPath & sFirstCode & "\"
 
             If Not IO.Directory.Exists(sSaveFolderPath) Then

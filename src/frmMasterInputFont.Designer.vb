@@ -194,7 +194,7 @@ Partial Class frmMasterInputFont
         Me.txtFontName.ColumnName = "名称"
         Me.txtFontName.CustomBorderColor = System.Drawing.Color.LightGray
         Me.txtFontName.DateTimeType = AsysExtendControl.AecTextBox.emDateTimeType.NONE
-        Me.txtFontName.DBColumn = "lID"
+        Me.txtFontName.DBColumn = "sName"
         Me.txtFontName.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtFontName.InitValue = Nothing
         Me.txtFontName.Location = New System.Drawing.Point(133, 131)
@@ -333,7 +333,7 @@ Partial Class frmMasterInputFont
         Me.txtPDFFontName.ColumnName = "PDFフォント名"
         Me.txtPDFFontName.CustomBorderColor = System.Drawing.Color.LightGray
         Me.txtPDFFontName.DateTimeType = AsysExtendControl.AecTextBox.emDateTimeType.NONE
-        Me.txtPDFFontName.DBColumn = "lID"
+        Me.txtPDFFontName.DBColumn = "sOutFont"
         Me.txtPDFFontName.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtPDFFontName.InitValue = Nothing
         Me.txtPDFFontName.Location = New System.Drawing.Point(133, 194)

@@ -191,7 +191,7 @@ Partial Class frmMasterInputFontCombi
         Me.txtCombiName.ColumnName = "名称"
         Me.txtCombiName.CustomBorderColor = System.Drawing.Color.LightGray
         Me.txtCombiName.DateTimeType = AsysExtendControl.AecTextBox.emDateTimeType.None
-        Me.txtCombiName.DBColumn = "lID"
+        Me.txtCombiName.DBColumn = "sName"
         Me.txtCombiName.Font = New System.Drawing.Font("メイリオ", 9.0!)
         Me.txtCombiName.InitValue = Nothing
         Me.txtCombiName.Location = New System.Drawing.Point(73, 125)

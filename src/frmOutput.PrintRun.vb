@@ -607,10 +607,10 @@ Partial Public Class frmOutput : Inherits AsysExtendControl.AefBase
             End If
         Else
             ' In the other mode, the pages still held are printed here. bRet takes this result,
-            ' which decides the final message.
+            ' and stays False when a pass failed; it decides the final message.
             bRet = lf_PDFPrint(lstUraPrint, lstUraPrintNoList, sMentsukeID,
                                 True, bChouhyou, iMentsukeBunshi, bPrintMen, bChgPrinter,
-                               PrintInfo_LE, sCardPrinter)
+                               PrintInfo_LE, sCardPrinter) And bRet
 
         End If
 

@@ -534,11 +534,11 @@ END_FUNCTION:
     Public Function gf_Gaiji_GetFilePath(ByVal iGaijiType As String, ByVal sGaijiCode As String) As String
         gf_Gaiji_GetFilePath = ""
         If sGaijiCode <> "" Then
-            ' Example: type "1" and code "AB12" give "<FontType>1\AB\AB12.jpg". A code shorter
-            ' than two characters makes Substring throw. A missing image falls back to NON.jpg,
-            ' and an empty code returns "".
+            ' Example: type "1" and code "AB12" give "<FontType>1\AB\AB12.jpg", and a
+            ' one-character code "A" gives "<FontType>1\A\A.jpg". A missing image falls back to
+            ' NON.jpg, and an empty code returns "".
             Dim sGaijiFilePath As String = gf_FileFolder_Get("FontType", False) & iGaijiType & _
-                                           "\" & sGaijiCode.Substring(0, 2) & "\" & sGaijiCode & ".jpg"
+                                           "\" & Left(sGaijiCode, 2) & "\" & sGaijiCode & ".jpg"
             If Not File.Exists(sGaijiFilePath) Then sGaijiFilePath = gf_FileFolder_Get("NON.jpg", False)
             gf_Gaiji_GetFilePath = sGaijiFilePath
         End If

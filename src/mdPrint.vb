@@ -257,7 +257,7 @@ Module mdPrint
         Dim s_list As New List(Of String)
         s_list.Add(sHeader)
 
-        gf_TextFile_Save(sFileName, s_list, False, gf_Config_Get(ConfigKeys.CharCode), False)
+        lf_EpsText_HeaderAdd = gf_TextFile_Save(sFileName, s_list, False, gf_Config_Get(ConfigKeys.CharCode), False)
 
     End Function
     ''' <summary>

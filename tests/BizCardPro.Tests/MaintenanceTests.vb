@@ -386,7 +386,7 @@ Public Class MaintenanceTests
             f.Show()
             Assert.NotEmpty(f.cbWindowsFont.Items)
             f.cbWindowsFont.Text = f.cbWindowsFont.Items.Cast(Of String).FirstOrDefault(Function(s) s.Contains("CJK JP"))
-            f.txtFontCode.Text = "3042" & vbCrLf & "4E00"
+            f.txtFontCode.Text = "A" & vbCrLf & "3042" & vbCrLf & "4E00"
             f.txtGaijiPath.Text = sDir
             Click(f.btnMake)
         End Using
@@ -403,6 +403,8 @@ Public Class MaintenanceTests
                 Assert.True(bDark, sCode & " has no glyph")
             End Using
         Next
+        ' A one-character code goes to the subfolder of that character.
+        Assert.True(File.Exists(Path.Combine(sDir, "A", "A.jpg")))
     End Sub
 #End Region
 

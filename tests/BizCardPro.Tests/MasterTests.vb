@@ -549,7 +549,8 @@ Public Class MasterTests
                 C(Of Button)(f, "btnSearch").PerformClick()
             End Using
             Assert.Equal({"j17たかし2"}, Rows(f).Select(Function(s) s.Split("|"c)(3)).ToArray())
-            ' 編集は外字一覧（同じ種別・親字）を開く
+            ' 編集は外字一覧（同じ種別・親字）を開く。表示IDが1文字の外字もそこに出る
+            TestEnv.Sql("insert into tblGaiji (lID, lGaijiType, sFontCode, sConvFontCode, sOyamoji, sYomi) values (179999, 1, 'F041', 'G', '高', 'j17ぐ')")
             Dim lstGaiji As New List(Of String)
             Check(f, "j17G1")
             Using w As New DialogWatcher(Function(d)
@@ -559,6 +560,8 @@ Public Class MasterTests
                 C(Of Button)(f, "btnUpdate").PerformClick()
             End Using
             Assert.Contains(lstGaiji, Function(s) s.Contains("j17たかし2"))
+            Assert.Contains(lstGaiji, Function(s) s.Contains("j17ぐ"))
+            TestEnv.Sql("delete from tblGaiji where lID=179999")
             Check(f, "j17G1")
             Assert.Contains(Click(f, "btnDelete", Nothing), Function(s) s.Contains("削除しました"))
             Assert.Empty(Rows(f))
